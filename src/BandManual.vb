@@ -1,0 +1,6 @@
+''' <summary>
+''' Picture-only help window whose whole layout is in its designer file.
+''' </summary>
+Public Class BandManual
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Setting_GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents OptionCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents TxtMessage As System.Windows.Forms.TextBox
+    Friend WithEvents cmdCheck As System.Windows.Forms.Button
+    Friend WithEvents cmbBps As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPort As System.Windows.Forms.ComboBox
+    Friend WithEvents lblBps As System.Windows.Forms.Label
+    Friend WithEvents lblPort As System.Windows.Forms.Label
+    Friend WithEvents cmdOpen As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Bank4Title As System.Windows.Forms.TextBox
+    Friend WithEvents Bank3Title As System.Windows.Forms.TextBox
+    Friend WithEvents Bank2Title As System.Windows.Forms.TextBox
+    Friend WithEvents PrintDialogBank As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintDocumentBank As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PageSetupDialogBank As System.Windows.Forms.PageSetupDialog
+    Friend WithEvents ログファイルを開くToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveFileDialogBank As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ファイルToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents バンクファイルの作成ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents バンドファイルの作成ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ログファイルの作成ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents バンクファイルを開くToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents バンドファイルを開くToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents PRINTToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents バンクデータ印刷ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ページ設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 印刷ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents バンドデータ印刷ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ページ設定ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 印刷ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ログデータ印刷ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ページ設定ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 印刷ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HELPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Radio8600の操作方法ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Radio8600のバージョン情報ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveFileDialogBand As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents SaveFileDialogLog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents lblShiftStep As System.Windows.Forms.Label
+    Friend WithEvents Shift_GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdShift As System.Windows.Forms.Button
+End Class

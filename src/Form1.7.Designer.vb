@@ -1,0 +1,55 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdBank8 As System.Windows.Forms.Button
+    Friend WithEvents cmdBank7 As System.Windows.Forms.Button
+    Friend WithEvents cmdBank6 As System.Windows.Forms.Button
+    Friend WithEvents cmdBank5 As System.Windows.Forms.Button
+    Friend WithEvents cmdBank4 As System.Windows.Forms.Button
+    Friend WithEvents cmdBank3 As System.Windows.Forms.Button
+    Friend WithEvents cmdBank2 As System.Windows.Forms.Button
+    Friend WithEvents cmdBank1 As System.Windows.Forms.Button
+    Friend WithEvents cmdBank0 As System.Windows.Forms.Button
+    Friend WithEvents cmdSoftScan As Button
+    Friend WithEvents TrackBarPause As TrackBar
+    Friend WithEvents TrackBarDelay As TrackBar
+    Friend WithEvents Dial_GroupBox As GroupBox
+    Friend WithEvents lblDialStep As Label
+    Friend WithEvents cmdEnter As Button
+    Friend WithEvents cmdBs As Button
+    Friend WithEvents cmdC As Button
+    Friend WithEvents cmdDot As Button
+    Friend WithEvents cmd0 As Button
+    Friend WithEvents cmd3 As Button
+    Friend WithEvents cmd2 As Button
+    Friend WithEvents cmd1 As Button
+    Friend WithEvents cmd6 As Button
+    Friend WithEvents cmd5 As Button
+    Friend WithEvents cmd4 As Button
+    Friend WithEvents cmd9 As Button
+    Friend WithEvents cmd8 As Button
+    Friend WithEvents cmd7 As Button
+    Friend WithEvents cmdAdd As Button
+    Friend WithEvents cmbWriteBank As ComboBox
+    Friend WithEvents lblMemoryWrite As Label
+    Friend WithEvents cmdAtt As Button
+    Friend WithEvents cmdCw As Button
+    Friend WithEvents cmdUsb As Button
+    Friend WithEvents cmdLsb As Button
+    Friend WithEvents cmdAm As Button
+    Friend WithEvents cmdWfm As Button
+    Friend WithEvents cmdNfm As Button
+    Friend WithEvents Memo_GroupBox As GroupBox
+    Friend WithEvents txtPrioBank As TextBox
+    Friend WithEvents lblPrioInterval As Label
+    Friend WithEvents Prio_GroupBox As GroupBox
+    Friend WithEvents txtPrioMemoryName As TextBox
+    Friend WithEvents CmbPrioInterval As ComboBox
+    Friend WithEvents cmdPrioSet As Button
+    Friend WithEvents PrintPreviewDialogBank As PrintPreviewDialog
+    Friend WithEvents Panel9 As Panel
+    Friend WithEvents ProgressBar As ProgressBar
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents PageSetupDialogLog As PageSetupDialog
+    Friend WithEvents PrintDocumentLog As System.Drawing.Printing.PrintDocument
+End Class

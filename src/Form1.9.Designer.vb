@@ -1,0 +1,56 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents バンドファイルを保存ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ログファイルを保存ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents SaveFileDialogComment As SaveFileDialog
+    Friend WithEvents OpenFileDialogComment As OpenFileDialog
+    Friend WithEvents cmdAdj As Button
+    Friend WithEvents Timer9 As Timer
+    Friend WithEvents 印刷プレビューToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 印刷プレビューToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents 印刷プレビューToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents TexBandFileName As TextBox
+    Friend WithEvents TexBankFileName As TextBox
+    Friend WithEvents TexLogFileName As TextBox
+    Friend WithEvents TexPanelFileName As TextBox
+    Friend WithEvents BANKDIAL操作方法ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BAND操作方法ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents cmdNam As Button
+    Friend WithEvents cmdWam As Button
+    Friend WithEvents cmdSfm As Button
+    Friend WithEvents cmdAut As Button
+    Friend WithEvents cmbStep As ComboBox
+    Friend WithEvents cmdReadBank As Button
+    Friend WithEvents Timer10 As Timer
+    Friend WithEvents Timer11 As Timer
+    Friend WithEvents Label56 As Label
+    Friend WithEvents Label57 As Label
+    Friend WithEvents Label58 As Label
+    Friend WithEvents Label59 As Label
+    Friend WithEvents Label60 As Label
+    Friend WithEvents Bank19Title As TextBox
+    Friend WithEvents Bank18Title As TextBox
+    Friend WithEvents Bank17Title As TextBox
+    Friend WithEvents Bank16Title As TextBox
+    Friend WithEvents Bank15Title As TextBox
+    Friend WithEvents Label76 As Label
+    Friend WithEvents Label77 As Label
+    Friend WithEvents Label78 As Label
+    Friend WithEvents Label79 As Label
+    Friend WithEvents Label80 As Label
+    Friend WithEvents Bank14Title As TextBox
+    Friend WithEvents Bank13Title As TextBox
+    Friend WithEvents Bank12Title As TextBox
+    Friend WithEvents Bank11Title As TextBox
+    Friend WithEvents Bank10Title As TextBox
+    Friend WithEvents Label31 As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents Label35 As Label
+    Friend WithEvents Bank9Title As TextBox
+    Friend WithEvents Bank8Title As TextBox
+    Friend WithEvents Bank7Title As TextBox
+    Friend WithEvents Bank6Title As TextBox
+End Class
