@@ -3,6 +3,7 @@ Partial Public Class Form1
 
 	'[ﾒﾓﾘｰ登録用変数]「DataBank」
 	Dim DataBank() As BankData
+	Dim DataBankTemp() As BankData
 
 	'[ﾒﾓﾘｰ名登録用変数]「Subtitle」
 

@@ -395,4 +395,63 @@ Partial Public Class Form1
 
 
     End Sub
+    ''' <summary>
+    ''' Blinks the button of the running transfer every 200 ms. The step timer that is enabled says
+    ''' which transfer runs: Timer8, Timer16 and Timer9 for READ ALL BANK, Timer12, Timer17, Timer10
+    ''' and Timer11 for WRITE ALL BANK, Timer13 for READ BAND SEARCH and Timer15 for WRITE BAND
+    ''' SEARCH. The end handlers stop this timer and set the button back to White.
+    ''' </summary>
+    Private Sub Timer18_Tick(sender As Object, e As EventArgs) Handles Timer18.Tick
+        Dim FlashColor As Color
+
+        '転送中ボタンの点滅処理
+        If Flashing = "OFF" Then
+            Flashing = "ON"
+            FlashColor = Color.FromArgb(255, Color3, 0)
+        Else
+            Flashing = "OFF"
+            FlashColor = Color.White
+        End If
+
+        If Timer8.Enabled = True Or Timer16.Enabled = True Or Timer9.Enabled = True Then
+            cmdReadBank.BackColor = FlashColor
+        ElseIf Timer12.Enabled = True Or Timer17.Enabled = True Or Timer10.Enabled = True Or Timer11.Enabled = True Then
+            cmdWriteBank.BackColor = FlashColor
+        ElseIf Timer13.Enabled = True Then
+            cmdReadSearch.BackColor = FlashColor
+        ElseIf Timer15.Enabled = True Then
+            cmdWriteSearch.BackColor = FlashColor
+        End If
+
+    End Sub
+    ''' <summary>
+    ''' Shows the progress of the running step on its button every 10 ms. Each step has its own
+    ''' counter: ARTitleNo, ARSplitNo and ARReadNo count the replies of the reads, ARReadSearchNo
+    ''' those of the band-search read, and RecievedNo the acknowledgements of every write step. The
+    ''' end handlers stop this timer and put the button text back.
+    ''' </summary>
+    Private Sub Timer20_Tick(sender As Object, e As EventArgs) Handles Timer20.Tick
+
+        '転送中ボタンの進行表示
+        If Timer8.Enabled = True Then
+            cmdReadBank.Text = "READ TITLE " & ARTitleNo & "/20"
+        ElseIf Timer16.Enabled = True Then
+            cmdReadBank.Text = "READ SPLIT " & ARSplitNo & "/10"
+        ElseIf Timer9.Enabled = True Then
+            cmdReadBank.Text = "READ BANK " & ARReadNo
+        ElseIf Timer12.Enabled = True Then
+            cmdWriteBank.Text = "DELETE BANK " & RecievedNo & "/20"
+        ElseIf Timer17.Enabled = True Then
+            cmdWriteBank.Text = "WRITE SPLIT " & RecievedNo & "/20"
+        ElseIf Timer10.Enabled = True Then
+            cmdWriteBank.Text = "WRITE BANK " & RecievedNo & "/" & Data_Size
+        ElseIf Timer11.Enabled = True Then
+            cmdWriteBank.Text = "WRITE TITLE " & RecievedNo & "/20"
+        ElseIf Timer13.Enabled = True Then
+            cmdReadSearch.Text = "READ BAND " & ARReadSearchNo & "/20"
+        ElseIf Timer15.Enabled = True Then
+            cmdWriteSearch.Text = "WRITE BAND " & RecievedNo & "/20"
+        End If
+
+    End Sub
 End Class

@@ -135,7 +135,7 @@ Partial Public Class Form1
 
                     ' The title runs from the given position to the end of the reply, without its
                     ' final character.
-                    DataBank(Data_Size).MemoryTitle = Left(Mid(AR8600ReadRawData(Point), 47), Len(Mid(AR8600ReadRawData(Point), 47)) - 1)
+                    DataBank(Data_Size).MemoryTitle = Microsoft.VisualBasic.Left(Mid(AR8600ReadRawData(Point), 47), Len(Mid(AR8600ReadRawData(Point), 47)) - 1)
 
                 ElseIf Mid(AR8600ReadRawData(Point), 32, 1) = "+" Then
 
@@ -183,7 +183,7 @@ Partial Public Class Form1
 
                     End If
 
-                    DataBank(Data_Size).MemoryTitle = Left(Mid(AR8600ReadRawData(Point), 48), Len(Mid(AR8600ReadRawData(Point), 48)) - 1)
+                    DataBank(Data_Size).MemoryTitle = Microsoft.VisualBasic.Left(Mid(AR8600ReadRawData(Point), 48), Len(Mid(AR8600ReadRawData(Point), 48)) - 1)
 
                 End If
 
@@ -364,6 +364,84 @@ Partial Public Class Form1
         ARWriteTitleData(19) = Mid(AR8600ReadTitleRawData(19), 4)
         cmdBank19.Text = (Mid(AR8600ReadTitleRawData(19), 4))
         Bank19Title.Text = (Mid(AR8600ReadTitleRawData(19), 4))
+
+    End Sub
+
+    ''' <summary>
+    ''' Builds DataBand from the twenty band-search replies in AR8600SearchRawData(0 to 19), in
+    ''' AR8600No order, and sets Band_Size to 20.
+    ''' </summary>
+    Private Sub DataBandDataMake()
+
+        Dim Point As Integer = 0
+
+        'AR8600バンドサーチデータ(SR)からDataBandを作成
+        Band_Size = 0
+
+        For Point = 0 To 19 Step 1
+
+            ReDim Preserve DataBand(Band_Size)
+            ' Character 3 is the band letter, for example "SRA ..." gives "BAND-A".
+            DataBand(Band_Size).BandNo = ("BAND-" & Mid(AR8600SearchRawData(Point), 3, 1))
+            ' The 10-digit limits are in Hz, for example "0000540000" gives 0.54 (MHz).
+            DataBand(Band_Size).F_Frequency = Val(Mid(AR8600SearchRawData(Point), 7, 10)) / 1000000
+            DataBand(Band_Size).E_Frequency = Val(Mid(AR8600SearchRawData(Point), 20, 10)) / 1000000
+            ' The 6-digit step is in Hz, for example "012500" gives 12.5 (kHz).
+            DataBand(Band_Size).BandStep = (Val(Mid(AR8600SearchRawData(Point), 33, 6)) / 1000)
+
+            If Mid(AR8600SearchRawData(Point), 42, 1) = "0" Then
+                DataBand(Band_Size).BandAuto = "OFF"
+
+            ElseIf Mid(AR8600SearchRawData(Point), 42, 1) = "1" Then
+                DataBand(Band_Size).BandAuto = "ON"
+
+            End If
+
+            Select Case (Mid(AR8600SearchRawData(Point), 46, 1))
+                Case (0)
+                    DataBand(Band_Size).BandMode = "WFM"
+
+                Case (1)
+                    DataBand(Band_Size).BandMode = "NFM"
+
+                Case (2)
+                    DataBand(Band_Size).BandMode = "AM"
+
+                Case (3)
+                    DataBand(Band_Size).BandMode = "USB"
+
+                Case (4)
+                    DataBand(Band_Size).BandMode = "LSB"
+
+                Case (5)
+                    DataBand(Band_Size).BandMode = "CW"
+
+                Case (6)
+                    DataBand(Band_Size).BandMode = "SFM"
+
+                Case (7)
+                    DataBand(Band_Size).BandMode = "WAM"
+
+                Case (8)
+                    DataBand(Band_Size).BandMode = "NAM"
+
+            End Select
+
+            If Mid(AR8600SearchRawData(Point), 50, 1) = "0" Then
+                DataBand(Band_Size).BandAtt = "OFF"
+
+            ElseIf Mid(AR8600SearchRawData(Point), 50, 1) = "1" Then
+                DataBand(Band_Size).BandAtt = "ON"
+
+            End If
+
+            ' The title runs from position 54 to the end of the reply, without its final character.
+            DataBand(Band_Size).BandTitle = Microsoft.VisualBasic.Left(Mid(AR8600SearchRawData(Point), 54), Len(Mid(AR8600SearchRawData(Point), 54)) - 1)
+
+            DataBand(Band_Size).Del = False
+            Band_Size += 1
+
+        Next
 
     End Sub
 

@@ -54,7 +54,7 @@ Partial Public Class Form1
                     ' Only the last character of BankNo is used, and MemoryNo is padded to two
                     ' digits. For example, BankNo "A", MemoryNo "5" and Frequency "145.5" give
                     ' "A05 RF145.50000 AU0 MD1 ...".
-                    ARWriteData(MemoryCount) = Right(DataBank(J).BankNo, 1) & Format(Val(DataBank(J).MemoryNo), "00") & Space(1) _
+                    ARWriteData(MemoryCount) = Microsoft.VisualBasic.Right(DataBank(J).BankNo, 1) & Format(Val(DataBank(J).MemoryNo), "00") & Space(1) _
                         & "RF" & Format(Val(DataBank(J).Frequency), "0.00000") & Space(1) & "AU" & CMD_AU & Space(1) _
                         & "MD" & CMD_MD & Space(1) & "ST" & DataBank(J).M_Step & Space(1) _
                         & "AT" & CMD_AT & Space(1) & "TM" & DataBank(J).MemoryTitle
@@ -62,7 +62,7 @@ Partial Public Class Form1
 
                 ElseIf CMD_AU = 1 Then
                     ' With auto mode on, the MD and ST fields are left out of the command.
-                    ARWriteData(MemoryCount) = Right(DataBank(J).BankNo, 1) & Format(Val(DataBank(J).MemoryNo), "00") & Space(1) _
+                    ARWriteData(MemoryCount) = Microsoft.VisualBasic.Right(DataBank(J).BankNo, 1) & Format(Val(DataBank(J).MemoryNo), "00") & Space(1) _
                         & "RF" & Format(Val(DataBank(J).Frequency), "0.00000") & Space(1) & "AU" & CMD_AU & Space(1) _
                          & "AT" & CMD_AT & Space(1) & "TM" & DataBank(J).MemoryTitle
 
@@ -91,6 +91,76 @@ Partial Public Class Form1
         Next
         ' Entries from Data_Size onward keep their old contents.
         Data_Size = MemoryCount
+
+    End Sub
+
+    ''' <summary>
+    ''' Builds the twenty SE lines in ARWriteSearchData(0 to 19) from DataBand(0 to 19), for example
+    ''' "A SL0.54000 SU1.60200 ST9 AU1 MD7 AT0 TTAM BCAST".
+    ''' </summary>
+    Private Sub ARWriteSearchDataMake()
+        Dim J = 0
+
+        ' As in ARWriteDataMake, a Mode, Auto or Att value matching no case keeps the previous
+        ' band's code.
+        Dim CMD_MD As String = ""
+        Dim CMD_AU As String = ""
+        Dim CMD_AT As String = ""
+        Dim CMD_TT As String = ""
+
+        For J = 0 To 19
+            Select Case DataBand(J).BandMode
+                Case "WFM"
+                    CMD_MD = 0
+                Case "NFM"
+                    CMD_MD = 1
+                Case "AM"
+                    CMD_MD = 2
+                Case "USB"
+                    CMD_MD = 3
+                Case "LSB"
+                    CMD_MD = 4
+                Case "CW"
+                    CMD_MD = 5
+                Case "SFM"
+                    CMD_MD = 6
+                Case "WAM"
+                    CMD_MD = 7
+                Case "NAM"
+                    CMD_MD = 8
+
+            End Select
+
+            Select Case DataBand(J).BandAuto
+                Case "OFF"
+                    CMD_AU = 0
+                Case "ON"
+                    CMD_AU = 1
+            End Select
+            Select Case DataBand(J).BandAtt
+                Case "OFF"
+                    CMD_AT = 0
+                Case "ON"
+                    CMD_AT = 1
+
+            End Select
+
+            ' 空白のタイトルは "BAND-" とバンド記号にする
+            If Trim(DataBand(J).BandTitle) = "" Then
+                CMD_TT = "BAND-" & Microsoft.VisualBasic.Right(DataBand(J).BandNo, 1)
+            Else
+                CMD_TT = DataBand(J).BandTitle
+            End If
+
+            ' Only the last character of BandNo is used. The limits go out in MHz and the step in
+            ' kHz, as DataBand holds them.
+            ARWriteSearchData(J) = Microsoft.VisualBasic.Right(DataBand(J).BandNo, 1) & Space(1) _
+                & "SL" & Format(Val(DataBand(J).F_Frequency), "0.00000") & Space(1) _
+                & "SU" & Format(Val(DataBand(J).E_Frequency), "0.00000") & Space(1) _
+                & "ST" & DataBand(J).BandStep & Space(1) & "AU" & CMD_AU & Space(1) _
+                & "MD" & CMD_MD & Space(1) & "AT" & CMD_AT & Space(1) & "TT" & CMD_TT
+
+        Next
 
     End Sub
 End Class

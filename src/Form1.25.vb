@@ -239,9 +239,102 @@ Partial Public Class Form1
 
     '印刷関連 ここから -3
     Private PrintBandIndex As Integer '印刷時に使用するデータ配列用インデックス
+    Private PrintBankIndex As Integer '印刷時に使用するバンクグリッド行用インデックス
     '印刷関連 ここまで -3
     ''印刷用の文字列バッファ
     Private StrPrint As String
+
+    ''' <summary>
+    ''' Prints the rows of the bank grid starting at PrintBankIndex, which persists across calls, so
+    ''' each page continues where the previous one stopped. Callers reset it to 0 before every print
+    ''' or preview.
+    ''' </summary>
+    Private Sub PrintDocumentBank_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocumentBank.PrintPage
+
+        Dim i As Integer
+        Dim x, y, dy As Integer
+        Dim ItemNum As Integer
+        Dim prt As String
+
+        x = e.MarginBounds.Left
+        y = e.MarginBounds.Top
+        Dim height As Integer = e.MarginBounds.Height
+        Dim fnt As New Font("MS UI Gothic", 8)
+
+        dy = e.Graphics.MeasureString("#", fnt).Height
+        ItemNum = Int(height / dy)
+
+        Dim itemIndex As Integer = 0
+        ' The grid shows Bank_Size rows, the same bound ScanMake uses. Columns: 2 FREQ, 4 MODE,
+        ' 5 STEP, 6 ATT, 10 BANK, 11 CH, 12 MEMORYTITLE, 13 MEMORYNAME.
+        For i = PrintBankIndex To Bank_Size - 1
+            With DataGridViewBank.Rows(i)
+                prt = .Cells(10).Value
+                e.Graphics.DrawString(prt, fnt, Brushes.Black, x, y + itemIndex * dy)
+                prt = .Cells(11).Value
+                e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 45, y + itemIndex * dy)
+                prt = Format(Val(.Cells(2).Value), "0.00000") & "MHz"
+                e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 70, y + itemIndex * dy)
+                prt = .Cells(4).Value
+                e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 145, y + itemIndex * dy)
+                prt = .Cells(5).Value
+                e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 180, y + itemIndex * dy)
+                If .Cells(6).Value = "OFF" Then
+                    prt = "ATT-OFF   "
+                Else
+                    prt = "ATT-ON"
+                End If
+                e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 218, y + itemIndex * dy)
+                prt = .Cells(12).Value
+                e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 265, y + itemIndex * dy)
+                prt = .Cells(13).Value
+                e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 345, y + itemIndex * dy)
+                itemIndex += 1
+                PrintBankIndex += 1
+                If ItemNum - itemIndex < 1 Then
+                    e.HasMorePages = True
+                    Return
+                End If
+            End With
+        Next
+        e.HasMorePages = False
+        itemIndex = 0
+
+    End Sub
+
+    Private Sub 印刷プレビューToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 印刷プレビューToolStripMenuItem.Click
+
+        Dim PrintBank_TS As ToolStrip = TryCast(PrintPreviewDialogBank.Controls("toolStrip1"), ToolStrip)
+        If PrintBank_TS IsNot Nothing Then
+            PrintBank_TS.Items("printToolStripButton").Visible = False
+        End If
+        PrintDocumentBank.DefaultPageSettings = PageSettingBank
+        PrintBankIndex = 0 '最初から印刷する指定
+        PrintPreviewDialogBank.ShowDialog()
+
+    End Sub
+
+    Private Sub ページ設定ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ページ設定ToolStripMenuItem.Click
+
+        PageSetupDialogBank.PageSettings = PageSettingBank
+        PageSetupDialogBank.ShowDialog()
+
+    End Sub
+
+    Private Sub 印刷ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 印刷ToolStripMenuItem.Click
+
+        Try
+            PrintDocumentBank.DefaultPageSettings = PageSettingBank
+            PrintBankIndex = 0 '最初から印刷する指定
+            PrintDialogBank.Document = PrintDocumentBank
+            If PrintDialogBank.ShowDialog() = DialogResult.OK Then
+                PrintDocumentBank.Print()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+
+    End Sub
 
     ''' <summary>
     ''' Prints band rows starting at PrintBandIndex, which persists across calls, so each page
@@ -326,6 +419,28 @@ Partial Public Class Form1
         ' nothing.
         PrintBandIndex = 0 '最初から印刷する指定
         PrintPreviewDialogBand.ShowDialog()
+
+    End Sub
+
+    Private Sub ページ設定ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ページ設定ToolStripMenuItem1.Click
+
+        PageSetupDialogBand.PageSettings = PageSettingBand
+        PageSetupDialogBand.ShowDialog()
+
+    End Sub
+
+    Private Sub 印刷ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 印刷ToolStripMenuItem1.Click
+
+        Try
+            PrintDocumentBand.DefaultPageSettings = PageSettingBand
+            PrintBandIndex = 0 '最初から印刷する指定
+            PrintDialogBand.Document = PrintDocumentBand
+            If PrintDialogBand.ShowDialog() = DialogResult.OK Then
+                PrintDocumentBand.Print()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
 
     End Sub
 

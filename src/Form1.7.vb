@@ -4,6 +4,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Dim Subtitle() As MemoryNameData
+    Dim SubtitleTemp() As MemoryNameData
 
 
     Dim PanelBox As Graphics        '表示エリア描写領域サービス
@@ -17,6 +18,8 @@ Partial Public Class Form1
     Dim Radio8600_Path As String    'System file path
 
     Dim BankFile_Path As String     'System file path
+
+    Dim SubtitleFile_Path As String
 
     ''' <summary>
     ''' Application.Exit raises FormClosing, so this menu item still shows the save prompt and can
@@ -222,6 +225,51 @@ Partial Public Class Form1
 
         cmbBank9Split.Text = Initial(1).I_BankJ_Split
         Bank19Split.Text = 100 - Val(Initial(1).I_BankJ_Split)
+    End Sub
+
+    ''' <summary>
+    ''' One handler serves the ten split combos. Bank N's combo holds its share of the bank pair,
+    ''' and Bank(10+N)Split shows 100 minus it, as InitialFileOpen sets them.
+    ''' </summary>
+    Private Sub BankSplit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbBank0Split.SelectedIndexChanged, cmbBank1Split.SelectedIndexChanged, cmbBank2Split.SelectedIndexChanged, cmbBank3Split.SelectedIndexChanged, cmbBank4Split.SelectedIndexChanged, cmbBank5Split.SelectedIndexChanged, cmbBank6Split.SelectedIndexChanged, cmbBank7Split.SelectedIndexChanged, cmbBank8Split.SelectedIndexChanged, cmbBank9Split.SelectedIndexChanged
+
+        'バンク分割変更処理
+        Dim Name As String = DirectCast(sender, System.Windows.Forms.ComboBox).Name
+
+        Select Case Name
+
+            Case "cmbBank0Split"
+                Bank10Split.Text = 100 - Val(cmbBank0Split.Text)
+
+            Case "cmbBank1Split"
+                Bank11Split.Text = 100 - Val(cmbBank1Split.Text)
+
+            Case "cmbBank2Split"
+                Bank12Split.Text = 100 - Val(cmbBank2Split.Text)
+
+            Case "cmbBank3Split"
+                Bank13Split.Text = 100 - Val(cmbBank3Split.Text)
+
+            Case "cmbBank4Split"
+                Bank14Split.Text = 100 - Val(cmbBank4Split.Text)
+
+            Case "cmbBank5Split"
+                Bank15Split.Text = 100 - Val(cmbBank5Split.Text)
+
+            Case "cmbBank6Split"
+                Bank16Split.Text = 100 - Val(cmbBank6Split.Text)
+
+            Case "cmbBank7Split"
+                Bank17Split.Text = 100 - Val(cmbBank7Split.Text)
+
+            Case "cmbBank8Split"
+                Bank18Split.Text = 100 - Val(cmbBank8Split.Text)
+
+            Case "cmbBank9Split"
+                Bank19Split.Text = 100 - Val(cmbBank9Split.Text)
+
+        End Select
+
     End Sub
 
     ''' <summary>

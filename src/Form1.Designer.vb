@@ -5,6 +5,861 @@ Partial Class Form1
     'Windows フォーム デザイナーを使用して変更できます。  
     'コード エディターを使って変更しないでください。
 
+    'Windows フォーム デザイナーで必要です。最初の部分でコントロールを作成し、Part2 から Part5 がそのプロパティを設定します。
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.Setting_GroupBox = New System.Windows.Forms.GroupBox()
+        Me.OptionCheckBox = New System.Windows.Forms.CheckBox()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.TxtMessage = New System.Windows.Forms.TextBox()
+        Me.cmdCheck = New System.Windows.Forms.Button()
+        Me.cmbBps = New System.Windows.Forms.ComboBox()
+        Me.cmbPort = New System.Windows.Forms.ComboBox()
+        Me.lblBps = New System.Windows.Forms.Label()
+        Me.lblPort = New System.Windows.Forms.Label()
+        Me.cmdOpen = New System.Windows.Forms.Button()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Bank4Title = New System.Windows.Forms.TextBox()
+        Me.Bank3Title = New System.Windows.Forms.TextBox()
+        Me.Bank2Title = New System.Windows.Forms.TextBox()
+        Me.PrintDialogBank = New System.Windows.Forms.PrintDialog()
+        Me.PrintDocumentBank = New System.Drawing.Printing.PrintDocument()
+        Me.PageSetupDialogBank = New System.Windows.Forms.PageSetupDialog()
+        Me.ログファイルを開くToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveFileDialogBank = New System.Windows.Forms.SaveFileDialog()
+        Me.ファイルToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.バンクファイルの作成ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.バンドファイルの作成ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ログファイルの作成ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.バンクファイルを開くToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.バンドファイルを開くToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.PRINTToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.バンクデータ印刷ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ページ設定ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.印刷ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.バンドデータ印刷ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ページ設定ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.印刷ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ログデータ印刷ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ページ設定ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.印刷ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HELPToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Radio8600の操作方法ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Radio8600のバージョン情報ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveFileDialogBand = New System.Windows.Forms.SaveFileDialog()
+        Me.SaveFileDialogLog = New System.Windows.Forms.SaveFileDialog()
+        Me.lblShiftStep = New System.Windows.Forms.Label()
+        Me.Shift_GroupBox = New System.Windows.Forms.GroupBox()
+        Me.cmdShift = New System.Windows.Forms.Button()
+        Me.cmbShiftData = New System.Windows.Forms.ComboBox()
+        Me.cmdShiftUp = New System.Windows.Forms.Button()
+        Me.cmdShiftDown = New System.Windows.Forms.Button()
+        Me.rdoNormal = New System.Windows.Forms.RadioButton()
+        Me.Timer3 = New System.Windows.Forms.Timer(Me.components)
+        Me.lblSpeedDisp = New System.Windows.Forms.Label()
+        Me.cmdBand = New System.Windows.Forms.Button()
+        Me.PanelEditPage = New System.Windows.Forms.TabPage()
+        Me.Bank1Title = New System.Windows.Forms.TextBox()
+        Me.Bank0Title = New System.Windows.Forms.TextBox()
+        Me.lblPause = New System.Windows.Forms.Label()
+        Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.lbldelay = New System.Windows.Forms.Label()
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
+        Me.Timer4 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer5 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer6 = New System.Windows.Forms.Timer(Me.components)
+        Me.BankCopyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BankContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.BankDeleteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BandContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.BandDeleteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DataGridViewBank = New System.Windows.Forms.DataGridView()
+        Me.TabArea = New System.Windows.Forms.TabControl()
+        Me.BankBandEditPage = New System.Windows.Forms.TabPage()
+        Me.DataGridViewTemp = New System.Windows.Forms.DataGridView()
+        Me.DataGridViewBand = New System.Windows.Forms.DataGridView()
+        Me.LogPage = New System.Windows.Forms.TabPage()
+        Me.txtLog = New System.Windows.Forms.TextBox()
+        Me.vsbTune = New System.Windows.Forms.VScrollBar()
+        Me.TxtMemo = New System.Windows.Forms.TextBox()
+        Me.Scan_GroupBox = New System.Windows.Forms.GroupBox()
+        Me.cmdBank19 = New System.Windows.Forms.Button()
+        Me.cmdBank18 = New System.Windows.Forms.Button()
+        Me.cmdBank17 = New System.Windows.Forms.Button()
+        Me.cmdBank16 = New System.Windows.Forms.Button()
+        Me.cmdBank15 = New System.Windows.Forms.Button()
+        Me.cmdBank14 = New System.Windows.Forms.Button()
+        Me.cmdBank13 = New System.Windows.Forms.Button()
+        Me.cmdBank12 = New System.Windows.Forms.Button()
+        Me.cmdBank11 = New System.Windows.Forms.Button()
+        Me.cmdBank10 = New System.Windows.Forms.Button()
+        Me.cmdBank9 = New System.Windows.Forms.Button()
+        Me.cmdBank8 = New System.Windows.Forms.Button()
+        Me.cmdBank7 = New System.Windows.Forms.Button()
+        Me.cmdBank6 = New System.Windows.Forms.Button()
+        Me.cmdBank5 = New System.Windows.Forms.Button()
+        Me.cmdBank4 = New System.Windows.Forms.Button()
+        Me.cmdBank3 = New System.Windows.Forms.Button()
+        Me.cmdBank2 = New System.Windows.Forms.Button()
+        Me.cmdBank1 = New System.Windows.Forms.Button()
+        Me.cmdBank0 = New System.Windows.Forms.Button()
+        Me.cmdSoftScan = New System.Windows.Forms.Button()
+        Me.TrackBarPause = New System.Windows.Forms.TrackBar()
+        Me.TrackBarDelay = New System.Windows.Forms.TrackBar()
+        Me.Dial_GroupBox = New System.Windows.Forms.GroupBox()
+        Me.lblDialStep = New System.Windows.Forms.Label()
+        Me.cmdEnter = New System.Windows.Forms.Button()
+        Me.cmdBs = New System.Windows.Forms.Button()
+        Me.cmdC = New System.Windows.Forms.Button()
+        Me.cmdDot = New System.Windows.Forms.Button()
+        Me.cmd0 = New System.Windows.Forms.Button()
+        Me.cmd3 = New System.Windows.Forms.Button()
+        Me.cmd2 = New System.Windows.Forms.Button()
+        Me.cmd1 = New System.Windows.Forms.Button()
+        Me.cmd6 = New System.Windows.Forms.Button()
+        Me.cmd5 = New System.Windows.Forms.Button()
+        Me.cmd4 = New System.Windows.Forms.Button()
+        Me.cmd9 = New System.Windows.Forms.Button()
+        Me.cmd8 = New System.Windows.Forms.Button()
+        Me.cmd7 = New System.Windows.Forms.Button()
+        Me.cmdAdd = New System.Windows.Forms.Button()
+        Me.cmbWriteBank = New System.Windows.Forms.ComboBox()
+        Me.lblMemoryWrite = New System.Windows.Forms.Label()
+        Me.cmdAtt = New System.Windows.Forms.Button()
+        Me.cmdCw = New System.Windows.Forms.Button()
+        Me.cmdUsb = New System.Windows.Forms.Button()
+        Me.cmdLsb = New System.Windows.Forms.Button()
+        Me.cmdAm = New System.Windows.Forms.Button()
+        Me.cmdWfm = New System.Windows.Forms.Button()
+        Me.cmdNfm = New System.Windows.Forms.Button()
+        Me.Memo_GroupBox = New System.Windows.Forms.GroupBox()
+        Me.txtPrioBank = New System.Windows.Forms.TextBox()
+        Me.lblPrioInterval = New System.Windows.Forms.Label()
+        Me.Prio_GroupBox = New System.Windows.Forms.GroupBox()
+        Me.txtPrioMemoryName = New System.Windows.Forms.TextBox()
+        Me.CmbPrioInterval = New System.Windows.Forms.ComboBox()
+        Me.cmdPrioSet = New System.Windows.Forms.Button()
+        Me.PrintPreviewDialogBank = New System.Windows.Forms.PrintPreviewDialog()
+        Me.Panel9 = New System.Windows.Forms.Panel()
+        Me.ProgressBar = New System.Windows.Forms.ProgressBar()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.PageSetupDialogLog = New System.Windows.Forms.PageSetupDialog()
+        Me.PrintDocumentLog = New System.Drawing.Printing.PrintDocument()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.lbl256 = New System.Windows.Forms.Label()
+        Me.Panel21 = New System.Windows.Forms.Panel()
+        Me.Panel10 = New System.Windows.Forms.Panel()
+        Me.Panel20 = New System.Windows.Forms.Panel()
+        Me.lbl224 = New System.Windows.Forms.Label()
+        Me.lbl192 = New System.Windows.Forms.Label()
+        Me.lbl160 = New System.Windows.Forms.Label()
+        Me.lbl128 = New System.Windows.Forms.Label()
+        Me.lbl96 = New System.Windows.Forms.Label()
+        Me.lbl64 = New System.Windows.Forms.Label()
+        Me.lbl0 = New System.Windows.Forms.Label()
+        Me.lbl32 = New System.Windows.Forms.Label()
+        Me.lblHighFQ = New System.Windows.Forms.Label()
+        Me.Panel0 = New System.Windows.Forms.Panel()
+        Me.Panel19 = New System.Windows.Forms.Panel()
+        Me.Panel8 = New System.Windows.Forms.Panel()
+        Me.Panel18 = New System.Windows.Forms.Panel()
+        Me.Panel7 = New System.Windows.Forms.Panel()
+        Me.Panel17 = New System.Windows.Forms.Panel()
+        Me.Panel6 = New System.Windows.Forms.Panel()
+        Me.Panel16 = New System.Windows.Forms.Panel()
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.Panel15 = New System.Windows.Forms.Panel()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.Panel14 = New System.Windows.Forms.Panel()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Panel11 = New System.Windows.Forms.Panel()
+        Me.Panel13 = New System.Windows.Forms.Panel()
+        Me.Panel12 = New System.Windows.Forms.Panel()
+        Me.lblScope_E = New System.Windows.Forms.Label()
+        Me.lblScope_M = New System.Windows.Forms.Label()
+        Me.lblScope_F = New System.Windows.Forms.Label()
+        Me.lblMemoryName = New System.Windows.Forms.Label()
+        Me.lblyajirusi = New System.Windows.Forms.Label()
+        Me.lblMHz3 = New System.Windows.Forms.Label()
+        Me.lblMHz2 = New System.Windows.Forms.Label()
+        Me.lblCH = New System.Windows.Forms.Label()
+        Me.lblkHz1 = New System.Windows.Forms.Label()
+        Me.lblMHz1 = New System.Windows.Forms.Label()
+        Me.lblAtt = New System.Windows.Forms.Label()
+        Me.lblMode = New System.Windows.Forms.Label()
+        Me.lblMemoryNo = New System.Windows.Forms.Label()
+        Me.lblStep = New System.Windows.Forms.Label()
+        Me.lblFrequency = New System.Windows.Forms.Label()
+        Me.lblNow = New System.Windows.Forms.Label()
+        Me.lblPrioNo = New System.Windows.Forms.Label()
+        Me.lblBandTitle = New System.Windows.Forms.Label()
+        Me.lblBandNo = New System.Windows.Forms.Label()
+        Me.lblBankNo = New System.Windows.Forms.Label()
+        Me.lblNl = New System.Windows.Forms.Label()
+        Me.lblFunction = New System.Windows.Forms.Label()
+        Me.lblSql = New System.Windows.Forms.Label()
+        Me.lblShift = New System.Windows.Forms.Label()
+        Me.lblAdj = New System.Windows.Forms.Label()
+        Me.lblPrio = New System.Windows.Forms.Label()
+        Me.lblLowFQ = New System.Windows.Forms.Label()
+        Me.PrintPreviewDialogLog = New System.Windows.Forms.PrintPreviewDialog()
+        Me.PrintDocumentBand = New System.Drawing.Printing.PrintDocument()
+        Me.PageSetupDialogBand = New System.Windows.Forms.PageSetupDialog()
+        Me.PrintDialogLog = New System.Windows.Forms.PrintDialog()
+        Me.PrintPreviewDialogBand = New System.Windows.Forms.PrintPreviewDialog()
+        Me.OpenFileDialogLog = New System.Windows.Forms.OpenFileDialog()
+        Me.PrintDialogBand = New System.Windows.Forms.PrintDialog()
+        Me.OpenFileDialogBand = New System.Windows.Forms.OpenFileDialog()
+        Me.OpenFileDialogBank = New System.Windows.Forms.OpenFileDialog()
+        Me.txtPrioCh = New System.Windows.Forms.TextBox()
+        Me.TxtMemo_org = New System.Windows.Forms.TextBox()
+        Me.Timer8 = New System.Windows.Forms.Timer(Me.components)
+        Me.バンクファイルを保存ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.バンドファイルを保存ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ログファイルを保存ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveFileDialogComment = New System.Windows.Forms.SaveFileDialog()
+        Me.OpenFileDialogComment = New System.Windows.Forms.OpenFileDialog()
+        Me.cmdAdj = New System.Windows.Forms.Button()
+        Me.Timer9 = New System.Windows.Forms.Timer(Me.components)
+        Me.印刷プレビューToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.印刷プレビューToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.印刷プレビューToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TexBandFileName = New System.Windows.Forms.TextBox()
+        Me.TexBankFileName = New System.Windows.Forms.TextBox()
+        Me.TexLogFileName = New System.Windows.Forms.TextBox()
+        Me.TexPanelFileName = New System.Windows.Forms.TextBox()
+        Me.BANKDIAL操作方法ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BAND操作方法ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmdNam = New System.Windows.Forms.Button()
+        Me.cmdWam = New System.Windows.Forms.Button()
+        Me.cmdSfm = New System.Windows.Forms.Button()
+        Me.cmdAut = New System.Windows.Forms.Button()
+        Me.cmbStep = New System.Windows.Forms.ComboBox()
+        Me.cmdReadBank = New System.Windows.Forms.Button()
+        Me.Timer10 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer11 = New System.Windows.Forms.Timer(Me.components)
+        Me.Label56 = New System.Windows.Forms.Label()
+        Me.Label57 = New System.Windows.Forms.Label()
+        Me.Label58 = New System.Windows.Forms.Label()
+        Me.Label59 = New System.Windows.Forms.Label()
+        Me.Label60 = New System.Windows.Forms.Label()
+        Me.Bank19Title = New System.Windows.Forms.TextBox()
+        Me.Bank18Title = New System.Windows.Forms.TextBox()
+        Me.Bank17Title = New System.Windows.Forms.TextBox()
+        Me.Bank16Title = New System.Windows.Forms.TextBox()
+        Me.Bank15Title = New System.Windows.Forms.TextBox()
+        Me.Label76 = New System.Windows.Forms.Label()
+        Me.Label77 = New System.Windows.Forms.Label()
+        Me.Label78 = New System.Windows.Forms.Label()
+        Me.Label79 = New System.Windows.Forms.Label()
+        Me.Label80 = New System.Windows.Forms.Label()
+        Me.Bank14Title = New System.Windows.Forms.TextBox()
+        Me.Bank13Title = New System.Windows.Forms.TextBox()
+        Me.Bank12Title = New System.Windows.Forms.TextBox()
+        Me.Bank11Title = New System.Windows.Forms.TextBox()
+        Me.Bank10Title = New System.Windows.Forms.TextBox()
+        Me.Label31 = New System.Windows.Forms.Label()
+        Me.Label32 = New System.Windows.Forms.Label()
+        Me.Label33 = New System.Windows.Forms.Label()
+        Me.Label34 = New System.Windows.Forms.Label()
+        Me.Label35 = New System.Windows.Forms.Label()
+        Me.Bank9Title = New System.Windows.Forms.TextBox()
+        Me.Bank8Title = New System.Windows.Forms.TextBox()
+        Me.Bank7Title = New System.Windows.Forms.TextBox()
+        Me.Bank6Title = New System.Windows.Forms.TextBox()
+        Me.Bank5Title = New System.Windows.Forms.TextBox()
+        Me.rdoScope = New System.Windows.Forms.RadioButton()
+        Me.cmdHardScan = New System.Windows.Forms.Button()
+        Me.Timer7 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer12 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer13 = New System.Windows.Forms.Timer(Me.components)
+        Me.WriteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmdWriteBank = New System.Windows.Forms.Button()
+        Me.lblA = New System.Windows.Forms.Label()
+        Me.lblsj = New System.Windows.Forms.Label()
+        Me.lblsi = New System.Windows.Forms.Label()
+        Me.lblsh = New System.Windows.Forms.Label()
+        Me.lblsg = New System.Windows.Forms.Label()
+        Me.lblsf = New System.Windows.Forms.Label()
+        Me.lblse = New System.Windows.Forms.Label()
+        Me.lblsd = New System.Windows.Forms.Label()
+        Me.lblsc = New System.Windows.Forms.Label()
+        Me.lblsb = New System.Windows.Forms.Label()
+        Me.lblsa = New System.Windows.Forms.Label()
+        Me.lblJ = New System.Windows.Forms.Label()
+        Me.lblI = New System.Windows.Forms.Label()
+        Me.lblH = New System.Windows.Forms.Label()
+        Me.lblG = New System.Windows.Forms.Label()
+        Me.lblF = New System.Windows.Forms.Label()
+        Me.lblE = New System.Windows.Forms.Label()
+        Me.lblD = New System.Windows.Forms.Label()
+        Me.lblC = New System.Windows.Forms.Label()
+        Me.lblB = New System.Windows.Forms.Label()
+        Me.OpenFileDialogSubtitle = New System.Windows.Forms.OpenFileDialog()
+        Me.SaveFileDialogSubtitle = New System.Windows.Forms.SaveFileDialog()
+        Me.サブタイトルファイルの作成ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.サブタイトルファイルを開くToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.サブタイトルファイルを保存ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.DataGridViewDataBase = New System.Windows.Forms.DataGridView()
+        Me.SubtitleContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.SubtitleDeleteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.lblBankTitle = New System.Windows.Forms.Label()
+        Me.cmdWriteSearch = New System.Windows.Forms.Button()
+        Me.cmdReadSearch = New System.Windows.Forms.Button()
+        Me.Timer14 = New System.Windows.Forms.Timer(Me.components)
+        Me.TrackBarLevel = New System.Windows.Forms.TrackBar()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.cmdAfc = New System.Windows.Forms.Button()
+        Me.cmdNl = New System.Windows.Forms.Button()
+        Me.lblAfc = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.cmbAdjStep = New System.Windows.Forms.ComboBox()
+        Me.Timer15 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer16 = New System.Windows.Forms.Timer(Me.components)
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.TrackBarSpeed = New System.Windows.Forms.TrackBar()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.TrackBarLcd = New System.Windows.Forms.TrackBar()
+        Me.LevelHyouji = New System.Windows.Forms.Label()
+        Me.cmdRedraw = New System.Windows.Forms.Button()
+        Me.TrackBarColor4 = New System.Windows.Forms.TrackBar()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.TrackBarColor3 = New System.Windows.Forms.TrackBar()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.TrackBarColor2 = New System.Windows.Forms.TrackBar()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.TrackBarColor1 = New System.Windows.Forms.TrackBar()
+        Me.Label73 = New System.Windows.Forms.Label()
+        Me.LcdHyouji = New System.Windows.Forms.Label()
+        Me.Label29 = New System.Windows.Forms.Label()
+        Me.Label30 = New System.Windows.Forms.Label()
+        Me.Label36 = New System.Windows.Forms.Label()
+        Me.Label37 = New System.Windows.Forms.Label()
+        Me.Label38 = New System.Windows.Forms.Label()
+        Me.Bank19Split = New System.Windows.Forms.TextBox()
+        Me.Bank18Split = New System.Windows.Forms.TextBox()
+        Me.Bank17Split = New System.Windows.Forms.TextBox()
+        Me.Bank16Split = New System.Windows.Forms.TextBox()
+        Me.Label24 = New System.Windows.Forms.Label()
+        Me.Label25 = New System.Windows.Forms.Label()
+        Me.Label26 = New System.Windows.Forms.Label()
+        Me.Label27 = New System.Windows.Forms.Label()
+        Me.Label28 = New System.Windows.Forms.Label()
+        Me.Bank14Split = New System.Windows.Forms.TextBox()
+        Me.Bank13Split = New System.Windows.Forms.TextBox()
+        Me.Bank12Split = New System.Windows.Forms.TextBox()
+        Me.Bank11Split = New System.Windows.Forms.TextBox()
+        Me.Bank10Split = New System.Windows.Forms.TextBox()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.Timer17 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer18 = New System.Windows.Forms.Timer(Me.components)
+        Me.cmbBank0Split = New System.Windows.Forms.ComboBox()
+        Me.cmbBank9Split = New System.Windows.Forms.ComboBox()
+        Me.cmbBank8Split = New System.Windows.Forms.ComboBox()
+        Me.cmbBank7Split = New System.Windows.Forms.ComboBox()
+        Me.cmbBank6Split = New System.Windows.Forms.ComboBox()
+        Me.cmbBank5Split = New System.Windows.Forms.ComboBox()
+        Me.cmbBank4Split = New System.Windows.Forms.ComboBox()
+        Me.cmbBank3Split = New System.Windows.Forms.ComboBox()
+        Me.cmbBank2Split = New System.Windows.Forms.ComboBox()
+        Me.cmbBank1Split = New System.Windows.Forms.ComboBox()
+        Me.Bank15Split = New System.Windows.Forms.TextBox()
+        Me.Timer19 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer20 = New System.Windows.Forms.Timer(Me.components)
+        Me.Label39 = New System.Windows.Forms.Label()
+        Me.TextShiftDown = New System.Windows.Forms.TextBox()
+        Me.TextShiftUp = New System.Windows.Forms.TextBox()
+        Me.AgcHyouji = New System.Windows.Forms.Label()
+        Me.Label41 = New System.Windows.Forms.Label()
+        Me.lblMemoryTitle = New System.Windows.Forms.Label()
+        Me.SpeedHyouji = New System.Windows.Forms.Label()
+        Me.PauseHyouji = New System.Windows.Forms.Label()
+        Me.DelayHyouji = New System.Windows.Forms.Label()
+        Me.BANK操作方法２ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmdRelease = New System.Windows.Forms.Button()
+        Me.cmdSelect = New System.Windows.Forms.Button()
+        Me.TEST = New System.Windows.Forms.Label()
+        Me.Timer21 = New System.Windows.Forms.Timer(Me.components)
+        Me.Row = New System.Windows.Forms.Label()
+        Me.Timer22 = New System.Windows.Forms.Timer(Me.components)
+        Me.Column14 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column38 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column15 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column16 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column36 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column19 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column20 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column21 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column1 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.Column2 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column18 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column12 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column13 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column4 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column8 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column35 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column24 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column28 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column23 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column29 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column30 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column31 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column32 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column25 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column26 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column22 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column33 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column37 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column27 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column34 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column39 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn12 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column17 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.Setting_GroupBox.SuspendLayout()
+        CType(Me.TrackBarLcd, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.MenuStrip1.SuspendLayout()
+        Me.Shift_GroupBox.SuspendLayout()
+        Me.PanelEditPage.SuspendLayout()
+        CType(Me.TrackBarColor4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrackBarColor3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrackBarColor2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrackBarColor1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DataGridViewDataBase, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SubtitleContextMenuStrip1.SuspendLayout()
+        Me.BankContextMenuStrip1.SuspendLayout()
+        Me.BandContextMenuStrip1.SuspendLayout()
+        CType(Me.DataGridViewBank, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabArea.SuspendLayout()
+        Me.BankBandEditPage.SuspendLayout()
+        CType(Me.DataGridViewBand, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DataGridViewTemp, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.LogPage.SuspendLayout()
+        Me.Scan_GroupBox.SuspendLayout()
+        CType(Me.TrackBarPause, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrackBarDelay, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrackBarLevel, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrackBarSpeed, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Dial_GroupBox.SuspendLayout()
+        Me.Memo_GroupBox.SuspendLayout()
+        Me.Prio_GroupBox.SuspendLayout()
+        Me.Panel0.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Setting_GroupBox
+        '
+        Me.Setting_GroupBox.BackColor = System.Drawing.Color.Transparent
+        Me.Setting_GroupBox.Controls.Add(Me.lblPort)
+        Me.Setting_GroupBox.Controls.Add(Me.cmbPort)
+        Me.Setting_GroupBox.Controls.Add(Me.lblBps)
+        Me.Setting_GroupBox.Controls.Add(Me.cmbBps)
+        Me.Setting_GroupBox.Controls.Add(Me.cmdOpen)
+        Me.Setting_GroupBox.Controls.Add(Me.cmdCheck)
+        Me.Setting_GroupBox.Controls.Add(Me.OptionCheckBox)
+        Me.Setting_GroupBox.Controls.Add(Me.Label39)
+        Me.Setting_GroupBox.Controls.Add(Me.TxtMessage)
+        Me.Setting_GroupBox.Controls.Add(Me.Label10)
+        Me.Setting_GroupBox.Controls.Add(Me.LcdHyouji)
+        Me.Setting_GroupBox.Controls.Add(Me.TrackBarLcd)
+        Me.Setting_GroupBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Setting_GroupBox.ForeColor = System.Drawing.Color.White
+        Me.Setting_GroupBox.Location = New System.Drawing.Point(3, 160)
+        Me.Setting_GroupBox.Name = "Setting_GroupBox"
+        Me.Setting_GroupBox.Size = New System.Drawing.Size(148, 180)
+        Me.Setting_GroupBox.TabIndex = 0
+        Me.Setting_GroupBox.TabStop = False
+        Me.Setting_GroupBox.Text = "SETUP"
+        Me.lblPort.AutoSize = True
+        Me.lblPort.Location = New System.Drawing.Point(6, 18)
+        Me.lblPort.Name = "lblPort"
+        Me.lblPort.Size = New System.Drawing.Size(29, 12)
+        Me.lblPort.TabIndex = 0
+        Me.lblPort.Text = "PORT"
+        Me.cmbPort.FormattingEnabled = True
+        Me.cmbPort.Items.AddRange(New Object() {"COM1", "COM2", "COM3", "COM4", "COM5", "COM6", "COM7", "COM8", "COM9"})
+        Me.cmbPort.Location = New System.Drawing.Point(40, 14)
+        Me.cmbPort.Name = "cmbPort"
+        Me.cmbPort.Size = New System.Drawing.Size(102, 20)
+        Me.cmbPort.TabIndex = 1
+        Me.ToolTip1.SetToolTip(Me.cmbPort, "通信ポート選択")
+        Me.lblBps.AutoSize = True
+        Me.lblBps.Location = New System.Drawing.Point(6, 40)
+        Me.lblBps.Name = "lblBps"
+        Me.lblBps.Size = New System.Drawing.Size(23, 12)
+        Me.lblBps.TabIndex = 0
+        Me.lblBps.Text = "BPS"
+        Me.cmbBps.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbBps.FormattingEnabled = True
+        Me.cmbBps.Items.AddRange(New Object() {"4800", "9600", "19200"})
+        Me.cmbBps.Location = New System.Drawing.Point(40, 36)
+        Me.cmbBps.Name = "cmbBps"
+        Me.cmbBps.Size = New System.Drawing.Size(102, 20)
+        Me.cmbBps.TabIndex = 2
+        Me.ToolTip1.SetToolTip(Me.cmbBps, "通信速度選択")
+        Me.cmdOpen.BackColor = System.Drawing.Color.DodgerBlue
+        Me.cmdOpen.ForeColor = System.Drawing.Color.Black
+        Me.cmdOpen.Location = New System.Drawing.Point(6, 59)
+        Me.cmdOpen.Name = "cmdOpen"
+        Me.cmdOpen.Size = New System.Drawing.Size(136, 21)
+        Me.cmdOpen.TabIndex = 3
+        Me.cmdOpen.Text = "PORT OPEN"
+        Me.ToolTip1.SetToolTip(Me.cmdOpen, "通信ポートのオープン・クローズ")
+        Me.cmdOpen.UseVisualStyleBackColor = False
+        Me.cmdCheck.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.cmdCheck.ForeColor = System.Drawing.Color.Black
+        Me.cmdCheck.Location = New System.Drawing.Point(6, 83)
+        Me.cmdCheck.Name = "cmdCheck"
+        Me.cmdCheck.Size = New System.Drawing.Size(60, 21)
+        Me.cmdCheck.TabIndex = 4
+        Me.cmdCheck.Text = "CHECK"
+        Me.ToolTip1.SetToolTip(Me.cmdCheck, "送受信データの表示")
+        Me.cmdCheck.UseVisualStyleBackColor = False
+        Me.OptionCheckBox.AutoSize = True
+        Me.OptionCheckBox.Location = New System.Drawing.Point(72, 87)
+        Me.OptionCheckBox.Name = "OptionCheckBox"
+        Me.OptionCheckBox.Size = New System.Drawing.Size(15, 14)
+        Me.OptionCheckBox.TabIndex = 5
+        Me.ToolTip1.SetToolTip(Me.OptionCheckBox, "ポートクローズ時に優先チャンネルを確認")
+        Me.OptionCheckBox.UseVisualStyleBackColor = True
+        Me.Label39.AutoSize = True
+        Me.Label39.Location = New System.Drawing.Point(88, 88)
+        Me.Label39.Name = "Label39"
+        Me.Label39.Size = New System.Drawing.Size(30, 12)
+        Me.Label39.TabIndex = 0
+        Me.Label39.Text = "PRIO"
+        Me.TxtMessage.Location = New System.Drawing.Point(6, 108)
+        Me.TxtMessage.Multiline = True
+        Me.TxtMessage.Name = "TxtMessage"
+        Me.TxtMessage.ReadOnly = True
+        Me.TxtMessage.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.TxtMessage.Size = New System.Drawing.Size(136, 32)
+        Me.TxtMessage.TabIndex = 0
+        Me.TxtMessage.TabStop = False
+        Me.Label10.AutoSize = True
+        Me.Label10.Location = New System.Drawing.Point(6, 150)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(23, 12)
+        Me.Label10.TabIndex = 0
+        Me.Label10.Text = "LCD"
+        Me.LcdHyouji.AutoSize = True
+        Me.LcdHyouji.Location = New System.Drawing.Point(32, 150)
+        Me.LcdHyouji.Name = "LcdHyouji"
+        Me.LcdHyouji.Size = New System.Drawing.Size(11, 12)
+        Me.LcdHyouji.TabIndex = 0
+        Me.LcdHyouji.Text = "0"
+        Me.TrackBarLcd.AutoSize = False
+        Me.TrackBarLcd.Location = New System.Drawing.Point(48, 144)
+        Me.TrackBarLcd.Name = "TrackBarLcd"
+        Me.TrackBarLcd.Size = New System.Drawing.Size(94, 30)
+        Me.TrackBarLcd.TabIndex = 0
+        Me.TrackBarLcd.TabStop = False
+        Me.ToolTip1.SetToolTip(Me.TrackBarLcd, "液晶の明るさ")
+        '
+        'cmdReadBank
+        '
+        Me.cmdReadBank.BackColor = System.Drawing.Color.White
+        Me.cmdReadBank.ForeColor = System.Drawing.Color.Black
+        Me.cmdReadBank.Location = New System.Drawing.Point(3, 344)
+        Me.cmdReadBank.Name = "cmdReadBank"
+        Me.cmdReadBank.Size = New System.Drawing.Size(148, 19)
+        Me.cmdReadBank.TabIndex = 0
+        Me.cmdReadBank.Text = "READ ALL BANK"
+        Me.cmdReadBank.UseVisualStyleBackColor = False
+        Me.cmdWriteBank.BackColor = System.Drawing.Color.White
+        Me.cmdWriteBank.ForeColor = System.Drawing.Color.Black
+        Me.cmdWriteBank.Location = New System.Drawing.Point(3, 364)
+        Me.cmdWriteBank.Name = "cmdWriteBank"
+        Me.cmdWriteBank.Size = New System.Drawing.Size(148, 19)
+        Me.cmdWriteBank.TabIndex = 0
+        Me.cmdWriteBank.Text = "WRITE ALL BANK"
+        Me.cmdWriteBank.UseVisualStyleBackColor = False
+        Me.cmdReadSearch.BackColor = System.Drawing.Color.White
+        Me.cmdReadSearch.ForeColor = System.Drawing.Color.Black
+        Me.cmdReadSearch.Location = New System.Drawing.Point(3, 384)
+        Me.cmdReadSearch.Name = "cmdReadSearch"
+        Me.cmdReadSearch.Size = New System.Drawing.Size(148, 19)
+        Me.cmdReadSearch.TabIndex = 0
+        Me.cmdReadSearch.Text = "READ BAND SEARCH"
+        Me.cmdReadSearch.UseVisualStyleBackColor = False
+        Me.cmdWriteSearch.BackColor = System.Drawing.Color.White
+        Me.cmdWriteSearch.ForeColor = System.Drawing.Color.Black
+        Me.cmdWriteSearch.Location = New System.Drawing.Point(3, 404)
+        Me.cmdWriteSearch.Name = "cmdWriteSearch"
+        Me.cmdWriteSearch.Size = New System.Drawing.Size(148, 19)
+        Me.cmdWriteSearch.TabIndex = 0
+        Me.cmdWriteSearch.Text = "WRITE BAND SEARCH"
+        Me.cmdWriteSearch.UseVisualStyleBackColor = False
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ファイルToolStripMenuItem, Me.PRINTToolStripMenuItem, Me.HELPToolStripMenuItem})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(1008, 24)
+        Me.MenuStrip1.TabIndex = 0
+        Me.MenuStrip1.Text = "MenuStrip1"
+        Me.ファイルToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem5})
+        Me.ファイルToolStripMenuItem.Name = "ファイルToolStripMenuItem"
+        Me.ファイルToolStripMenuItem.Text = "FILE"
+        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.バンクファイルを開くToolStripMenuItem, Me.バンドファイルを開くToolStripMenuItem, Me.ログファイルを開くToolStripMenuItem, Me.サブタイトルファイルを開くToolStripMenuItem})
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ToolStripMenuItem1.Text = "開く"
+        Me.バンクファイルを開くToolStripMenuItem.Name = "バンクファイルを開くToolStripMenuItem"
+        Me.バンクファイルを開くToolStripMenuItem.Text = "バンクファイルを開く"
+        Me.バンドファイルを開くToolStripMenuItem.Name = "バンドファイルを開くToolStripMenuItem"
+        Me.バンドファイルを開くToolStripMenuItem.Text = "バンドファイルを開く"
+        Me.ログファイルを開くToolStripMenuItem.Name = "ログファイルを開くToolStripMenuItem"
+        Me.ログファイルを開くToolStripMenuItem.Text = "ログファイルを開く"
+        Me.サブタイトルファイルを開くToolStripMenuItem.Name = "サブタイトルファイルを開くToolStripMenuItem"
+        Me.サブタイトルファイルを開くToolStripMenuItem.Text = "サブタイトルファイルを開く"
+        Me.ToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.バンクファイルを保存ToolStripMenuItem1, Me.バンドファイルを保存ToolStripMenuItem1, Me.ログファイルを保存ToolStripMenuItem1, Me.サブタイトルファイルを保存ToolStripMenuItem})
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Text = "名前を付けて保存"
+        Me.バンクファイルを保存ToolStripMenuItem1.Name = "バンクファイルを保存ToolStripMenuItem1"
+        Me.バンクファイルを保存ToolStripMenuItem1.Text = "バンクファイルを保存"
+        Me.バンドファイルを保存ToolStripMenuItem1.Name = "バンドファイルを保存ToolStripMenuItem1"
+        Me.バンドファイルを保存ToolStripMenuItem1.Text = "バンドファイルを保存"
+        Me.ログファイルを保存ToolStripMenuItem1.Name = "ログファイルを保存ToolStripMenuItem1"
+        Me.ログファイルを保存ToolStripMenuItem1.Text = "ログファイルを保存"
+        Me.サブタイトルファイルを保存ToolStripMenuItem.Name = "サブタイトルファイルを保存ToolStripMenuItem"
+        Me.サブタイトルファイルを保存ToolStripMenuItem.Text = "サブタイトルファイルを保存"
+        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.バンクファイルの作成ToolStripMenuItem, Me.バンドファイルの作成ToolStripMenuItem, Me.ログファイルの作成ToolStripMenuItem, Me.サブタイトルファイルの作成ToolStripMenuItem})
+        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Text = "新規作成"
+        Me.バンクファイルの作成ToolStripMenuItem.Name = "バンクファイルの作成ToolStripMenuItem"
+        Me.バンクファイルの作成ToolStripMenuItem.Text = "バンクファイルの作成"
+        Me.バンドファイルの作成ToolStripMenuItem.Name = "バンドファイルの作成ToolStripMenuItem"
+        Me.バンドファイルの作成ToolStripMenuItem.Text = "バンドファイルの作成"
+        Me.ログファイルの作成ToolStripMenuItem.Name = "ログファイルの作成ToolStripMenuItem"
+        Me.ログファイルの作成ToolStripMenuItem.Text = "ログファイルの作成"
+        Me.サブタイトルファイルの作成ToolStripMenuItem.Name = "サブタイトルファイルの作成ToolStripMenuItem"
+        Me.サブタイトルファイルの作成ToolStripMenuItem.Text = "サブタイトルファイルの作成"
+        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
+        Me.ToolStripMenuItem5.Text = "終了"
+        Me.PRINTToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.バンクデータ印刷ToolStripMenuItem, Me.バンドデータ印刷ToolStripMenuItem, Me.ログデータ印刷ToolStripMenuItem})
+        Me.PRINTToolStripMenuItem.Name = "PRINTToolStripMenuItem"
+        Me.PRINTToolStripMenuItem.Text = "PRINT"
+        Me.バンクデータ印刷ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.印刷プレビューToolStripMenuItem, Me.ページ設定ToolStripMenuItem, Me.印刷ToolStripMenuItem})
+        Me.バンクデータ印刷ToolStripMenuItem.Name = "バンクデータ印刷ToolStripMenuItem"
+        Me.バンクデータ印刷ToolStripMenuItem.Text = "バンクデータ印刷"
+        Me.印刷プレビューToolStripMenuItem.Name = "印刷プレビューToolStripMenuItem"
+        Me.印刷プレビューToolStripMenuItem.Text = "印刷プレビュー"
+        Me.ページ設定ToolStripMenuItem.Name = "ページ設定ToolStripMenuItem"
+        Me.ページ設定ToolStripMenuItem.Text = "ページ設定"
+        Me.印刷ToolStripMenuItem.Name = "印刷ToolStripMenuItem"
+        Me.印刷ToolStripMenuItem.Text = "印刷"
+        Me.バンドデータ印刷ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.印刷プレビューToolStripMenuItem1, Me.ページ設定ToolStripMenuItem1, Me.印刷ToolStripMenuItem1})
+        Me.バンドデータ印刷ToolStripMenuItem.Name = "バンドデータ印刷ToolStripMenuItem"
+        Me.バンドデータ印刷ToolStripMenuItem.Text = "バンドデータ印刷"
+        Me.印刷プレビューToolStripMenuItem1.Name = "印刷プレビューToolStripMenuItem1"
+        Me.印刷プレビューToolStripMenuItem1.Text = "印刷プレビュー"
+        Me.ページ設定ToolStripMenuItem1.Name = "ページ設定ToolStripMenuItem1"
+        Me.ページ設定ToolStripMenuItem1.Text = "ページ設定"
+        Me.印刷ToolStripMenuItem1.Name = "印刷ToolStripMenuItem1"
+        Me.印刷ToolStripMenuItem1.Text = "印刷"
+        Me.ログデータ印刷ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.印刷プレビューToolStripMenuItem2, Me.ページ設定ToolStripMenuItem2, Me.印刷ToolStripMenuItem2})
+        Me.ログデータ印刷ToolStripMenuItem.Name = "ログデータ印刷ToolStripMenuItem"
+        Me.ログデータ印刷ToolStripMenuItem.Text = "ログデータ印刷"
+        Me.印刷プレビューToolStripMenuItem2.Name = "印刷プレビューToolStripMenuItem2"
+        Me.印刷プレビューToolStripMenuItem2.Text = "印刷プレビュー"
+        Me.ページ設定ToolStripMenuItem2.Name = "ページ設定ToolStripMenuItem2"
+        Me.ページ設定ToolStripMenuItem2.Text = "ページ設定"
+        Me.印刷ToolStripMenuItem2.Name = "印刷ToolStripMenuItem2"
+        Me.印刷ToolStripMenuItem2.Text = "印刷"
+        Me.HELPToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Radio8600の操作方法ToolStripMenuItem, Me.Radio8600のバージョン情報ToolStripMenuItem1})
+        Me.HELPToolStripMenuItem.Name = "HELPToolStripMenuItem"
+        Me.HELPToolStripMenuItem.Text = "HELP"
+        Me.Radio8600の操作方法ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BANKDIAL操作方法ToolStripMenuItem, Me.BANK操作方法２ToolStripMenuItem, Me.BAND操作方法ToolStripMenuItem})
+        Me.Radio8600の操作方法ToolStripMenuItem.Name = "Radio8600の操作方法ToolStripMenuItem"
+        Me.Radio8600の操作方法ToolStripMenuItem.Text = "Radio8600の操作方法"
+        Me.BANKDIAL操作方法ToolStripMenuItem.Name = "BANKDIAL操作方法ToolStripMenuItem"
+        Me.BANKDIAL操作方法ToolStripMenuItem.Text = "BANK・DIAL操作方法"
+        Me.BANK操作方法２ToolStripMenuItem.Name = "BANK操作方法２ToolStripMenuItem"
+        Me.BANK操作方法２ToolStripMenuItem.Text = "BANK操作方法２"
+        Me.BAND操作方法ToolStripMenuItem.Name = "BAND操作方法ToolStripMenuItem"
+        Me.BAND操作方法ToolStripMenuItem.Text = "BAND操作方法"
+        Me.Radio8600のバージョン情報ToolStripMenuItem1.Name = "Radio8600のバージョン情報ToolStripMenuItem1"
+        Me.Radio8600のバージョン情報ToolStripMenuItem1.Text = "Radio8600のバージョン情報"
+        '
+        'Shift_GroupBox
+        '
+        Me.Shift_GroupBox.BackColor = System.Drawing.Color.Transparent
+        Me.Shift_GroupBox.Controls.Add(Me.cmdShift)
+        Me.Shift_GroupBox.Controls.Add(Me.lblShiftStep)
+        Me.Shift_GroupBox.Controls.Add(Me.cmbShiftData)
+        Me.Shift_GroupBox.Controls.Add(Me.cmdShiftUp)
+        Me.Shift_GroupBox.Controls.Add(Me.TextShiftUp)
+        Me.Shift_GroupBox.Controls.Add(Me.cmdShiftDown)
+        Me.Shift_GroupBox.Controls.Add(Me.TextShiftDown)
+        Me.Shift_GroupBox.ForeColor = System.Drawing.Color.White
+        Me.Shift_GroupBox.Location = New System.Drawing.Point(603, 298)
+        Me.Shift_GroupBox.Name = "Shift_GroupBox"
+        Me.Shift_GroupBox.Size = New System.Drawing.Size(399, 37)
+        Me.Shift_GroupBox.TabIndex = 0
+        Me.Shift_GroupBox.TabStop = False
+        Me.cmdShift.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.cmdShift.ForeColor = System.Drawing.Color.Black
+        Me.cmdShift.Location = New System.Drawing.Point(6, 11)
+        Me.cmdShift.Name = "cmdShift"
+        Me.cmdShift.Size = New System.Drawing.Size(60, 20)
+        Me.cmdShift.TabIndex = 0
+        Me.cmdShift.TabStop = False
+        Me.cmdShift.Text = "SHIFT"
+        Me.ToolTip1.SetToolTip(Me.cmdShift, "シフト機能のON/OFF")
+        Me.cmdShift.UseVisualStyleBackColor = False
+        Me.lblShiftStep.AutoSize = True
+        Me.lblShiftStep.Location = New System.Drawing.Point(72, 15)
+        Me.lblShiftStep.Name = "lblShiftStep"
+        Me.lblShiftStep.Size = New System.Drawing.Size(35, 12)
+        Me.lblShiftStep.TabIndex = 0
+        Me.lblShiftStep.Text = "WIDTH"
+        Me.TextShiftUp.Location = New System.Drawing.Point(228, 11)
+        Me.TextShiftUp.Name = "TextShiftUp"
+        Me.TextShiftUp.ReadOnly = True
+        Me.TextShiftUp.Size = New System.Drawing.Size(62, 19)
+        Me.TextShiftUp.TabIndex = 0
+        Me.TextShiftUp.TabStop = False
+        Me.TextShiftDown.Location = New System.Drawing.Point(334, 11)
+        Me.TextShiftDown.Name = "TextShiftDown"
+        Me.TextShiftDown.ReadOnly = True
+        Me.TextShiftDown.Size = New System.Drawing.Size(59, 19)
+        Me.TextShiftDown.TabIndex = 0
+        Me.TextShiftDown.TabStop = False
+        '
+        'PanelEditPage: the titles of banks A-E and their captions
+        '
+        Me.Bank2Title.BackColor = System.Drawing.Color.White
+        Me.Bank2Title.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Bank2Title.ForeColor = System.Drawing.Color.Black
+        Me.Bank2Title.Location = New System.Drawing.Point(191, 64)
+        Me.Bank2Title.MaxLength = 8
+        Me.Bank2Title.Name = "Bank2Title"
+        Me.Bank2Title.Size = New System.Drawing.Size(84, 19)
+        Me.Bank2Title.TabIndex = 3
+        Me.Bank2Title.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.Bank3Title.BackColor = System.Drawing.Color.White
+        Me.Bank3Title.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Bank3Title.ForeColor = System.Drawing.Color.Black
+        Me.Bank3Title.Location = New System.Drawing.Point(281, 64)
+        Me.Bank3Title.MaxLength = 8
+        Me.Bank3Title.Name = "Bank3Title"
+        Me.Bank3Title.Size = New System.Drawing.Size(84, 19)
+        Me.Bank3Title.TabIndex = 4
+        Me.Bank3Title.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.Bank4Title.BackColor = System.Drawing.Color.White
+        Me.Bank4Title.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Bank4Title.ForeColor = System.Drawing.Color.Black
+        Me.Bank4Title.Location = New System.Drawing.Point(371, 64)
+        Me.Bank4Title.MaxLength = 8
+        Me.Bank4Title.Name = "Bank4Title"
+        Me.Bank4Title.Size = New System.Drawing.Size(84, 19)
+        Me.Bank4Title.TabIndex = 5
+        Me.Bank4Title.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.Label6.AutoSize = True
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label6.ForeColor = System.Drawing.Color.Gray
+        Me.Label6.Location = New System.Drawing.Point(19, 30)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(65, 12)
+        Me.Label6.TabIndex = 0
+        Me.Label6.Text = "ARBANK-A"
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label4.ForeColor = System.Drawing.Color.Gray
+        Me.Label4.Location = New System.Drawing.Point(110, 30)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(65, 12)
+        Me.Label4.TabIndex = 0
+        Me.Label4.Text = "ARBANK-B"
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label3.ForeColor = System.Drawing.Color.Gray
+        Me.Label3.Location = New System.Drawing.Point(200, 30)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(65, 12)
+        Me.Label3.TabIndex = 0
+        Me.Label3.Text = "ARBANK-C"
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.Gray
+        Me.Label2.Location = New System.Drawing.Point(290, 30)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(65, 12)
+        Me.Label2.TabIndex = 0
+        Me.Label2.Text = "ARBANK-D"
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.Gray
+        Me.Label1.Location = New System.Drawing.Point(380, 30)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(65, 12)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "ARBANK-E"
+        '
+        'Dialogs, printing, serial port
+        '
+        Me.SaveFileDialogBank.DefaultExt = "csv"
+        Me.SaveFileDialogBank.Filter = "テキストファイル(*.csv)|*.csv"
+        Me.SaveFileDialogBand.DefaultExt = "csv"
+        Me.SaveFileDialogBand.Filter = "テキストファイル(*.csv)|*.csv"
+        Me.SaveFileDialogLog.DefaultExt = "txt"
+        Me.SaveFileDialogLog.Filter = "テキストファイル(*.txt)|*.txt"
+        Me.PrintDocumentBank.DocumentName = "ＢＡＮＫデータ"
+        Me.PageSetupDialogBank.Document = Me.PrintDocumentBank
+        Me.PageSetupDialogBank.EnableMetric = True
+        Me.PrintDialogBank.AllowSelection = True
+        Me.PrintDialogBank.AllowSomePages = True
+        Me.PrintDialogBank.Document = Me.PrintDocumentBank
+        Me.PrintDialogBank.UseEXDialog = True
+        Me.Controls.Add(Me.cmdReadBank)
+        Me.Controls.Add(Me.cmdWriteBank)
+        Me.Controls.Add(Me.cmdReadSearch)
+        Me.Controls.Add(Me.cmdWriteSearch)
+        Me.MainMenuStrip = Me.MenuStrip1
+        Me.cmbShiftData.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbShiftData.FormattingEnabled = True
+        Me.cmbShiftData.Items.AddRange(New Object() {"400k", "500k", "600k", "1.6M", "5.0M", "8.0M", "10.0M"})
+        Me.cmbShiftData.Location = New System.Drawing.Point(112, 11)
+        Me.cmbShiftData.Name = "cmbShiftData"
+        InitializeComponentPart2()
+        InitializeComponentPart3()
+        InitializeComponentPart4()
+        InitializeComponentPart5()
+    End Sub
+
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponentPart2()
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()

@@ -49,6 +49,26 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
+        Friend ReadOnly Property BandManual() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("BandManual", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property BankManual() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("BankManual", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
         Friend ReadOnly Property BankManual2() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("BankManual2", resourceCulture)

@@ -1,0 +1,3 @@
+Public Class ChDeleteForm
+
+End Class

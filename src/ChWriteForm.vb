@@ -1,0 +1,3 @@
+Public Class ChWriteForm
+
+End Class

@@ -1,0 +1,3 @@
+Public Class ReadBankForm
+
+End Class

@@ -1,0 +1,3 @@
+Public Class ReadSearchForm
+
+End Class

@@ -1,0 +1,3 @@
+Public Class SubtitleDeleteForm
+
+End Class

@@ -1,0 +1,3 @@
+Public Class WriteBankForm
+
+End Class

@@ -1,0 +1,3 @@
+Public Class WriteSearchForm
+
+End Class
