@@ -355,6 +355,20 @@ Partial Public Class Form1
                         Exit Sub
                     End If
                     SerialPort1.Open()
+                    ' Mono never raises DataReceived, so there a worker hands each waiting line to
+                    ' its handler while the port is open, as .NET does from its own thread.
+                    If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                        Dim receiver As New System.Threading.Thread(
+                            Sub()
+                                Try
+                                    Do While SerialPort1.IsOpen
+                                        If SerialPort1.BytesToRead > 0 Then SerialPort1_DataReceived(SerialPort1, Nothing) Else System.Threading.Thread.Sleep(5)
+                                    Loop
+                                Catch
+                                End Try
+                            End Sub) With {.IsBackground = True}
+                        receiver.Start()
+                    End If
                     AddData(" --- " & SerialPort1.PortName & "オープン")
                 Catch ex As Exception
                     MessageBox.Show(ex.Message,

@@ -1,0 +1,17 @@
+Public Class StartTests
+
+    <Fact>
+    Public Sub LoadShowsTheRecordsOfTheFirstBankInTheGrid()
+        Using h As New Harness()
+            Dim f = h.Start()
+            Assert.Equal("0", f.lblFunction.Text)
+            Assert.Equal("BANK-A", f.lblBankNo.Text)
+            Dim freqs = (From r As DataGridViewRow In f.DataGridViewBank.Rows Where Not r.IsNewRow Select CStr(r.Cells(2).Value)).ToList()
+            Assert.Equal({"145.50000", "126.20000", "433.00000"}, freqs)
+            Assert.Equal("TOWER", f.DataGridViewBank(12, 1).Value)
+            Assert.Equal("HAM", f.cmdBank0.Text)
+            Assert.Equal("FM", f.cmdBank1.Text)
+        End Using
+    End Sub
+
+End Class
