@@ -164,7 +164,8 @@ Partial Public Class Form1
                 ARReadSearchNo = 0
             End If
         ElseIf Microsoft.VisualBasic.Left(str, 2) = "TB" Then
-            AR8600ReadTitleRawData(ARTitleNo) = str
+            ' ReadLine leaves the CR of the receiver's CR LF; the title is stored without it.
+            AR8600ReadTitleRawData(ARTitleNo) = str.TrimEnd(ControlChars.Cr)
             If SrialCheck = 1 Then
                 TxtMessage.Text = TxtMessage.Text & vbCrLf & ">" & str
             End If
