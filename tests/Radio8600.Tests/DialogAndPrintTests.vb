@@ -1,0 +1,119 @@
+Imports System.Drawing.Printing
+
+Public Class DialogAndPrintTests
+
+    Private Shared Function GridFreqs(f As Form1) As List(Of String)
+        Return (From r As DataGridViewRow In f.DataGridViewBank.Rows Where Not r.IsNewRow Select CStr(r.Cells(2).Value)).ToList()
+    End Function
+
+    <Fact>
+    Public Sub CopyMenuAddsTheSelectedRowToTheBankChosenInTheDialog()
+        Using h As New Harness()
+            Dim f = h.Start()
+            f.DataGridViewBank.CurrentCell = f.DataGridViewBank(2, 1)
+            h.Answer(Sub(d)
+                         CType(d, ChCopyForm).cmbCopyDataBank.SelectedItem = "BANK-B"
+                         d.DialogResult = DialogResult.OK
+                     End Sub)
+            f.BankCopyToolStripMenuItem.PerformClick()
+            Assert.Contains(h.Seen, Function(d) d.StartsWith("ChCopyForm"))
+            Assert.Equal(5, h.Field("Data_Size"))
+            Dim copy = CType(h.Field("DataBank"), Array).GetValue(4)
+            Dim item = Function(n As String) copy.GetType().GetField(n).GetValue(copy)
+            Assert.Equal("BANK-B", item("BankNo"))
+            Assert.Equal("FM", item("BankTitle"))
+            Assert.Equal("TOWER", item("MemoryTitle"))
+            Assert.Equal(126.2, item("Frequency"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteMenuAnsweredCancelKeepsTheRow()
+        Using h As New Harness()
+            Dim f = h.Start()
+            f.DataGridViewBank.CurrentCell = f.DataGridViewBank(2, 1)
+            h.Answer(DialogResult.Cancel)
+            f.BankDeleteToolStripMenuItem.PerformClick()
+            Assert.Contains(h.Seen, Function(d) d.StartsWith("ChDeleteForm"))
+            Assert.Equal({"145.50000", "126.20000", "433.00000"}, GridFreqs(f))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BankPrintDrawsEveryRowOfTheBankGridOnOnePage()
+        Using h As New Harness()
+            Dim f = h.Start()
+            Dim pages = 0
+            AddHandler f.PrintDocumentBank.PrintPage, Sub(s, e) pages += 1
+            f.PrintDocumentBank.PrintController = New PreviewPrintController()
+            f.PrintDocumentBank.Print()
+            Assert.Equal(1, pages)
+            Assert.Equal(f.DataGridViewBank.Rows.Count - 1, h.Field("PrintBankIndex"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BankPrintMenuAnsweredOkStartsFromTheFirstRowAndPrintsToThePdfQueue()
+        Dim dirs = {"/root/PDF", "/var/spool/cups-pdf/ANONYMOUS"}
+        Dim pdfs = Function() (From d In dirs Where Directory.Exists(d) From p In Directory.GetFiles(d, "*.pdf") Select p).ToList()
+        Dim before = pdfs()
+        Using h As New Harness()
+            Dim f = h.Start()
+            Dim starts As New List(Of Integer)
+            AddHandler f.PrintDocumentBank.BeginPrint, Sub(s, e) starts.Add(CInt(h.Field("PrintBankIndex")))
+            h.SetField("PrintBankIndex", 3)
+            h.Answer(DialogResult.OK)
+            f.印刷ToolStripMenuItem.PerformClick()
+            Assert.Contains(h.Seen, Function(d) d.StartsWith("DialogForm:Print"))
+            Assert.Equal({0}, starts)
+            Assert.Equal(3, h.Field("PrintBankIndex"))
+            Assert.True(Harness.WaitFor(Function() pdfs().Except(before).Any(), 30000))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChangingBankASplitSetsBankaToTheRest()
+        Using h As New Harness()
+            Dim f = h.Start()
+            f.cmbBank0Split.SelectedItem = "80"
+            Assert.Equal("20", f.Bank10Split.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LogPrintMenuPrintsTheWholeLogOverSeveralPages()
+        Using h As New Harness()
+            File.WriteAllText(Path.Combine(h.Folder, "Log.txt"),
+                              """" & String.Join(vbCrLf, Enumerable.Range(1, 300).Select(Function(i) "2024/01/15 14:30 145.50000 CALL line " & i)) & """" & vbCrLf)
+            Dim f = h.Start()
+            Dim pages = 0
+            AddHandler f.PrintDocumentLog.PrintPage, Sub(s, e) pages += 1
+            f.PrintDocumentLog.PrintController = New PreviewPrintController()
+            h.Answer(DialogResult.OK)
+            f.印刷ToolStripMenuItem2.PerformClick()
+            Assert.True(pages > 1)
+            Assert.Equal(f.txtLog.Text, h.Field("StrPrint"))
+            Assert.EndsWith("line 300", f.txtLog.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HelpMenuOpensTheThreeManualsAndTheVersionBox()
+        Using h As New Harness()
+            Dim f = h.Start()
+            f.BANKDIAL操作方法ToolStripMenuItem.PerformClick()
+            f.BANK操作方法２ToolStripMenuItem.PerformClick()
+            f.BAND操作方法ToolStripMenuItem.PerformClick()
+            Dim open = (From o As Form In Application.OpenForms Select o.GetType().Name).ToList()
+            For Each o As Form In New ArrayList(Application.OpenForms)
+                If o IsNot f Then o.Close()
+            Next
+            Assert.Contains("BankManual", open)
+            Assert.Contains("BankManual2", open)
+            Assert.Contains("BandManual", open)
+            f.Radio8600のバージョン情報ToolStripMenuItem1.PerformClick()
+            Assert.Contains(h.Seen, Function(d) d.StartsWith("VersionBox"))
+        End Using
+    End Sub
+
+End Class
