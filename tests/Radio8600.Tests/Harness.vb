@@ -87,6 +87,12 @@ Friend Class Harness
         Return GetType(Form1).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
     End Function
 
+    ''' <summary>Reads one field of one entry of a private array of Form1, e.g. DataBank(1).Frequency.</summary>
+    Public Function Record(array As String, index As Integer, name As String) As Object
+        Dim entry = DirectCast(Field(array), Array).GetValue(index)
+        Return entry.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(entry)
+    End Function
+
     Public Sub SetField(name As String, value As Object)
         GetType(Form1).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Form, value)
     End Sub

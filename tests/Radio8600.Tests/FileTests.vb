@@ -1,0 +1,102 @@
+Public Class FileTests
+
+    ''' <summary>
+    ''' Answers a file dialog (on Mono a modal form) as a user does: types the name in its file name
+    ''' box and presses its Open/Save button.
+    ''' </summary>
+    Friend Shared Function Choose(h As Harness, dialog As Func(Of Form1, FileDialog), name As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim shown = Path.GetFileName(dialog(h.Form).FileName)
+                   Dim box = (From c As Control In f.Controls Where TypeOf c Is ComboBox AndAlso c.Text = shown).First()
+                   box.Text = Path.Combine(h.Folder, name)
+                   DirectCast(f.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Initial.csv is written beside the program's assembly (My.Application.Info.DirectoryPath).</summary>
+    Private Shared ReadOnly SavedInitial As String = Path.Combine(Path.GetDirectoryName(GetType(Form1).Assembly.Location), "Initial.csv")
+
+    <Fact>
+    Public Sub MissingInitialFileAnsweredYesGivesTheDefaults()
+        Using h As New Harness()
+            File.Delete(Path.Combine(h.Folder, "Initial.csv"))
+            h.Answer(DialogResult.OK)
+            h.Answer(DialogResult.Yes)
+            Dim f = h.Start()
+            Assert.Equal({"MessageBoxForm::OK", "MessageBoxForm:確認:Yes|No"}, h.Seen.Where(Function(s) s.StartsWith("MessageBox")))
+            Assert.Equal(10, f.TrackBarLevel.Value)
+            Assert.Equal("7k", f.cmbAdjStep.Text)
+            Assert.Equal("50", f.Bank10Split.Text)
+            Assert.Equal("HAM", f.cmdBank0.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MissingBankFileAnsweredYesCreatesOne()
+        Using h As New Harness()
+            File.Delete(Path.Combine(h.Folder, "Bank.csv"))
+            h.Answer(DialogResult.OK)
+            h.Answer(DialogResult.Yes)
+            h.Answer(Choose(h, Function(x) x.SaveFileDialogBank, "NewBank.csv"))
+            Dim f = h.Start()
+            Assert.StartsWith("#TRUE#,#TRUE#,126.2,", File.ReadAllText(Path.Combine(h.Folder, "NewBank.csv")))
+            Assert.Equal("AIR BAND", f.cmdBank0.Text)
+            Assert.Equal("126.20000", CStr(f.DataGridViewBank(2, 0).Value))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithYesSavesTheFilesAndTheNextStartReadsThem()
+        Try
+            Using h As New Harness()
+                Dim f = h.Start()
+                f.Bank0Title.Text = "HAMS"
+                f.TrackBarLevel.Value = 42
+                h.Answer(DialogResult.Yes)
+                f.Close()
+                Assert.Contains("""HAMS""", File.ReadAllText(Path.Combine(h.Folder, "Bank.csv")))
+                File.Copy(SavedInitial, Path.Combine(h.Folder, "Initial.csv"), True)
+                f = h.Start()
+                Assert.Equal("HAMS", f.cmdBank0.Text)
+                Assert.Equal(42, f.TrackBarLevel.Value)
+            End Using
+        Finally
+            File.Delete(SavedInitial)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpeningAnotherBankFileShowsItsBanks()
+        Using h As New Harness()
+            File.WriteAllText(Path.Combine(h.Folder, "Other.csv"),
+                "#TRUE#,#FALSE#,118.1,""OFF"",""AM"",""25k"",""OFF"",#2024-01-15#,#0001-01-01 14:30:00#,0,""BANK-A"",""AIR"",""0"",""APP"",""Approach""" & vbCrLf)
+            Dim f = h.Start()
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.OpenFileDialogBank, "Other.csv"))
+            f.バンクファイルを開くToolStripMenuItem.PerformClick()
+            Assert.Equal("AIR", f.cmdBank0.Text)
+            Assert.Equal("118.10000", CStr(f.DataGridViewBank(2, 0).Value))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavingTheBankAsWritesTheNamedFile()
+        Using h As New Harness()
+            Dim f = h.Start()
+            h.Answer(Choose(h, Function(x) x.SaveFileDialogBank, "Copy.csv"))
+            f.バンクファイルを保存ToolStripMenuItem1.PerformClick()
+            Assert.Equal(4, File.ReadAllLines(Path.Combine(h.Folder, "Copy.csv")).Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavingTheSubtitlesAsWritesTheNamedFile()
+        Using h As New Harness()
+            Dim f = h.Start()
+            h.Answer(Choose(h, Function(x) x.SaveFileDialogSubtitle, "Names.csv"))
+            f.サブタイトルファイルを保存ToolStripMenuItem.PerformClick()
+            Assert.Contains("""TOWER""", File.ReadAllText(Path.Combine(h.Folder, "Names.csv")))
+        End Using
+    End Sub
+
+End Class
