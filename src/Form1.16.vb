@@ -141,7 +141,9 @@ Partial Public Class Form1
                 Case 0
                     Subtitle(r).Frequency = DataGridViewDataBase.Item(0, r).Value
                 Case 1
-                    Subtitle(r).MemoryName = DataGridViewDataBase.Item(1, r).Value
+                    Subtitle(r).MemoryTitle = DataGridViewDataBase.Item(1, r).Value
+                Case 2
+                    Subtitle(r).MemoryName = DataGridViewDataBase.Item(2, r).Value
             End Select
 
         Else     '変更元が追加レコードのcところの場合、FrequencyとmemoryName不足情報を補い追加
@@ -158,7 +160,9 @@ Partial Public Class Form1
                     Case 0
                         Subtitle(Subtitle_Size).Frequency = DataGridViewDataBase.Item(0, r).Value
                     Case 1
-                        Subtitle(Subtitle_Size).MemoryName = DataGridViewDataBase.Item(1, r).Value
+                        Subtitle(Subtitle_Size).MemoryTitle = DataGridViewDataBase.Item(1, r).Value
+                    Case 2
+                        Subtitle(Subtitle_Size).MemoryName = DataGridViewDataBase.Item(2, r).Value
                 End Select
                 ' The count goes up only after the record is filled. A later edit of the same row
                 ' then goes through the update branch instead of appending again.
