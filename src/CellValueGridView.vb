@@ -3,11 +3,13 @@
 ''' CellValueChanged for each value that Rows.Add puts in a new row and for every assignment,
 ''' even of an equal value, where .NET raises it only when a cell's value really changes. Form1's
 ''' handlers write cells of their own grid, so on Mono they would call themselves without end.
-''' Here Mono's extra events are left out, so the handlers run as they do on .NET.
+''' Here Mono's extra events are left out, so the handlers run as they do on .NET. Mono also
+''' draws no text in a text cell lower than 21 pixels, so there its rows are made 22 pixels high.
 ''' </summary>
 Friend Class CellValueGridView
     Inherits DataGridView
 
+    Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
     Private ReadOnly LastValue As New Dictionary(Of DataGridViewCell, Object)
     Private AddingRow As Integer = -1
     Private AddingColumn As Integer = 0
@@ -15,11 +17,16 @@ Friend Class CellValueGridView
     Protected Overrides Sub OnRowsAdded(ByVal e As DataGridViewRowsAddedEventArgs)
         AddingRow = e.RowIndex
         AddingColumn = 0
+        If OnMono Then
+            For i = e.RowIndex To e.RowIndex + e.RowCount - 1
+                Rows(i).Height = Math.Max(Rows(i).Height, 22)
+            Next
+        End If
         MyBase.OnRowsAdded(e)
     End Sub
 
     Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
-        If Type.GetType("Mono.Runtime") Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then
+        If Not OnMono OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then
             MyBase.OnCellValueChanged(e)
             Exit Sub
         End If
