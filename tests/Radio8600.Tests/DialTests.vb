@@ -9,19 +9,12 @@ Public Class DialTests
         f.cmdEnter.PerformClick()
     End Sub
 
-    ''' <summary>Turns the serial monitor (CHECK) on, so each command sent is shown in TxtMessage.</summary>
-    Private Shared Sub Monitor(s As Session)
-        s.F.cmdCheck.PerformClick()
-        Assert.True(Harness.WaitFor(Function() CInt(s.H.Field("SrialCheck")) = 1))
-        Assert.True(Harness.WaitFor(Function() s.F.TxtMessage.Text.Contains(">LM")), "no reply logged")
-    End Sub
-
     <Fact>
     Public Sub KeypadEntryTunesTheReceiverAndShowsTheSubtitleName()
         Using s As New Session()
             Dim f = s.F
             s.Open()
-            Monitor(s)
+            s.Monitor()
             Type(f, "126.2")
             Assert.Equal("126.20000", f.lblFrequency.Text.Trim())
             Assert.Equal("Tower", f.lblMemoryName.Text)
@@ -43,7 +36,7 @@ Public Class DialTests
         Using s As New Session()
             Dim f = s.F
             s.Open()
-            Monitor(s)
+            s.Monitor()
             f.cmdAm.PerformClick()
             Assert.Equal("AM", f.lblMode.Text)
             Assert.True(Harness.WaitFor(Function() f.TxtMessage.Text.Contains("MD2")), f.TxtMessage.Text)

@@ -91,6 +91,13 @@ Friend Class Session
         Assert.True(Harness.WaitFor(Function() button.Text = name AndAlso button.BackColor = Color.White, ms), button.Text)
     End Sub
 
+    ''' <summary>Turns the serial monitor (CHECK) on, so each command sent and each reply is shown in TxtMessage.</summary>
+    Public Sub Monitor()
+        F.cmdCheck.PerformClick()
+        Assert.True(Harness.WaitFor(Function() CInt(H.Field("SrialCheck")) = 1))
+        Assert.True(Harness.WaitFor(Function() F.TxtMessage.Text.Contains(">LM")), "no reply logged")
+    End Sub
+
     Public Shared Function Column(grid As DataGridView, col As Integer) As List(Of String)
         Return (From r As DataGridViewRow In grid.Rows Where Not r.IsNewRow Select CStr(r.Cells(col).Value)).ToList()
     End Function
