@@ -99,4 +99,59 @@ Public Class FileTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub BandFileMenuOpensSavesAsAndCreates()
+        Using h As New Harness()
+            File.WriteAllText(Path.Combine(h.Folder, "Other.csv"), File.ReadAllText(Path.Combine(h.Folder, "Band.csv")).Replace("AM BCAST", "MW"))
+            Dim f = h.Start()
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.OpenFileDialogBand, "Other.csv"))
+            f.バンドファイルを開くToolStripMenuItem.PerformClick()
+            Assert.Equal("MW", f.DataGridViewBand(7, 0).Value)
+            h.Answer(Choose(h, Function(x) x.SaveFileDialogBand, "Copy.csv"))
+            f.バンドファイルを保存ToolStripMenuItem1.PerformClick()
+            Assert.Equal(20, File.ReadAllLines(Path.Combine(h.Folder, "Copy.csv")).Length)
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.SaveFileDialogBand, "New.csv"))
+            f.バンドファイルの作成ToolStripMenuItem.PerformClick()
+            Assert.StartsWith("""BAND-A"",""ON"",""WAM"",""9k""", File.ReadAllText(Path.Combine(h.Folder, "New.csv")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LogFileMenuOpensSavesAsAndCreates()
+        Using h As New Harness()
+            File.WriteAllText(Path.Combine(h.Folder, "Other.txt"), """older log""" & vbCrLf)
+            Dim f = h.Start()
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.OpenFileDialogLog, "Other.txt"))
+            f.ログファイルを開くToolStripMenuItem.PerformClick()
+            Assert.Equal("older log", f.txtLog.Text)
+            h.Answer(Choose(h, Function(x) x.SaveFileDialogLog, "Copy.txt"))
+            f.ログファイルを保存ToolStripMenuItem1.PerformClick()
+            Assert.Contains("older log", File.ReadAllText(Path.Combine(h.Folder, "Copy.txt")))
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.SaveFileDialogLog, "New.txt"))
+            f.ログファイルの作成ToolStripMenuItem.PerformClick()
+            Assert.Equal("", f.txtLog.Text)
+            Assert.True(File.Exists(Path.Combine(h.Folder, "New.txt")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SubtitleFileMenuOpensAndCreates()
+        Using h As New Harness()
+            File.WriteAllText(Path.Combine(h.Folder, "Other.csv"), "433,""UHF"",""Uhf call""" & vbCrLf)
+            Dim f = h.Start()
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.OpenFileDialogSubtitle, "Other.csv"))
+            f.サブタイトルファイルを開くToolStripMenuItem.PerformClick()
+            Assert.Equal("Uhf call", f.DataGridViewDataBase(2, 0).Value)
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.SaveFileDialogSubtitle, "New.csv"))
+            f.サブタイトルファイルの作成ToolStripMenuItem.PerformClick()
+            Assert.Contains("""TOWER"",""Tower""", File.ReadAllText(Path.Combine(h.Folder, "New.csv")))
+        End Using
+    End Sub
+
 End Class

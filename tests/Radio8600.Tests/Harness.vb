@@ -16,6 +16,7 @@ Friend Class Harness
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
     Private ReadOnly Watch As New Timer With {.Interval = 100}
     Public ReadOnly Seen As New List(Of String)
+    Private ReadOnly Answered As New List(Of Form)
 
     Public Sub New(Optional withFiles As Boolean = True)
         Folder = Path.Combine(Path.GetTempPath(), "radio8600-" & Guid.NewGuid().ToString("N"))
@@ -40,9 +41,11 @@ Friend Class Harness
     End Sub
 
     Private Sub AnswerOpenDialog(sender As Object, e As EventArgs)
+        ' Mono shows a file dialog again through the same form, so a form counts as answered only while it stays open.
+        Answered.RemoveAll(Function(x) Not x.Visible)
         For Each f As Form In New ArrayList(Application.OpenForms)
-            If Not f.Modal OrElse f.Tag Is Watch Then Continue For
-            f.Tag = Watch
+            If Not f.Modal OrElse Not f.Visible OrElse Answered.Contains(f) Then Continue For
+            Answered.Add(f)
             Seen.Add(f.GetType().Name & ":" & f.Text & ":" & String.Join("|", (From c As Control In f.Controls Select c.Text)))
             If TypeOf f Is TrialInput Then
                 f.DialogResult = DialogResult.OK
