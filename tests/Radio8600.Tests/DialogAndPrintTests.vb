@@ -53,8 +53,10 @@ Public Class DialogAndPrintTests
 
     <Fact>
     Public Sub BankPrintMenuAnsweredOkStartsFromTheFirstRowAndPrintsToThePdfQueue()
-        Dim dirs = {"/root/PDF", "/var/spool/cups-pdf/ANONYMOUS"}
-        Dim pdfs = Function() (From d In dirs Where Directory.Exists(d) From p In Directory.GetFiles(d, "*.pdf") Select p).ToList()
+        ' cups-pdf writes into PDF/ in the home that the user database gives, not in the tests' HOME.
+        Dim home = (From l In File.ReadAllLines("/etc/passwd") Let p = l.Split(":"c) Where p(0) = Environment.UserName Select p(5)).First()
+        Dim dir = Path.Combine(home, "PDF")
+        Dim pdfs = Function() If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").ToList(), New List(Of String))
         Dim before = pdfs()
         Using h As New Harness()
             Dim f = h.Start()
