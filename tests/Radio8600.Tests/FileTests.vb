@@ -42,6 +42,7 @@ Public Class FileTests
             Assert.StartsWith("#TRUE#,#TRUE#,126.2,", File.ReadAllText(Path.Combine(h.Folder, "NewBank.csv")))
             Assert.Equal("AIR BAND", f.cmdBank0.Text)
             Assert.Equal("126.20000", CStr(f.DataGridViewBank(2, 0).Value))
+            Assert.Equal({"COM1", "9600", "10s"}, {f.cmbPort.Text, f.cmbBps.Text, f.CmbPrioInterval.Text})
         End Using
     End Sub
 
