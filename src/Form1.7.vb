@@ -234,41 +234,9 @@ Partial Public Class Form1
     Private Sub BankSplit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbBank0Split.SelectedIndexChanged, cmbBank1Split.SelectedIndexChanged, cmbBank2Split.SelectedIndexChanged, cmbBank3Split.SelectedIndexChanged, cmbBank4Split.SelectedIndexChanged, cmbBank5Split.SelectedIndexChanged, cmbBank6Split.SelectedIndexChanged, cmbBank7Split.SelectedIndexChanged, cmbBank8Split.SelectedIndexChanged, cmbBank9Split.SelectedIndexChanged
 
         'バンク分割変更処理
-        Dim Name As String = DirectCast(sender, System.Windows.Forms.ComboBox).Name
-
-        Select Case Name
-
-            Case "cmbBank0Split"
-                Bank10Split.Text = 100 - Val(cmbBank0Split.Text)
-
-            Case "cmbBank1Split"
-                Bank11Split.Text = 100 - Val(cmbBank1Split.Text)
-
-            Case "cmbBank2Split"
-                Bank12Split.Text = 100 - Val(cmbBank2Split.Text)
-
-            Case "cmbBank3Split"
-                Bank13Split.Text = 100 - Val(cmbBank3Split.Text)
-
-            Case "cmbBank4Split"
-                Bank14Split.Text = 100 - Val(cmbBank4Split.Text)
-
-            Case "cmbBank5Split"
-                Bank15Split.Text = 100 - Val(cmbBank5Split.Text)
-
-            Case "cmbBank6Split"
-                Bank16Split.Text = 100 - Val(cmbBank6Split.Text)
-
-            Case "cmbBank7Split"
-                Bank17Split.Text = 100 - Val(cmbBank7Split.Text)
-
-            Case "cmbBank8Split"
-                Bank18Split.Text = 100 - Val(cmbBank8Split.Text)
-
-            Case "cmbBank9Split"
-                Bank19Split.Text = 100 - Val(cmbBank9Split.Text)
-
-        End Select
+        ' "cmbBank3Split" pairs with "Bank13Split": the digit at position 8 names the bank.
+        Dim Combo As System.Windows.Forms.ComboBox = DirectCast(sender, System.Windows.Forms.ComboBox)
+        PanelEditPage.Controls("Bank1" & Mid(Combo.Name, 8, 1) & "Split").Text = 100 - Val(Combo.Text)
 
     End Sub
 
