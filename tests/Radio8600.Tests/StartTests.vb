@@ -14,4 +14,15 @@ Public Class StartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub KeypadAndLogMemoFitInTheWindow()
+        Using h As New Harness()
+            Dim f = h.Start()
+            For Each c As Control In {f.cmdEnter, f.TxtMemo}
+                Dim r = f.RectangleToClient(c.RectangleToScreen(c.ClientRectangle))
+                Assert.True(f.ClientRectangle.Contains(r), c.Name & " at " & r.ToString() & " outside " & f.ClientRectangle.ToString())
+            Next
+        End Using
+    End Sub
+
 End Class
