@@ -328,6 +328,8 @@ Partial Public Class Form1
             PrintBankIndex = 0 '最初から印刷する指定
             PrintDialogBank.Document = PrintDocumentBank
             If PrintDialogBank.ShowDialog() = DialogResult.OK Then
+                ' Mono's print preview leaves its own controller on the document: print to the printer again.
+                PrintDocumentBank.PrintController = New System.Drawing.Printing.StandardPrintController()
                 PrintDocumentBank.Print()
             End If
         Catch ex As Exception
@@ -436,6 +438,7 @@ Partial Public Class Form1
             PrintBandIndex = 0 '最初から印刷する指定
             PrintDialogBand.Document = PrintDocumentBand
             If PrintDialogBand.ShowDialog() = DialogResult.OK Then
+                PrintDocumentBand.PrintController = New System.Drawing.Printing.StandardPrintController()
                 PrintDocumentBand.Print()
             End If
         Catch ex As Exception
@@ -464,6 +467,7 @@ Partial Public Class Form1
             StrPrint = txtLog.Text
             PrintDialogLog.Document = PrintDocumentLog
             If PrintDialogLog.ShowDialog() = DialogResult.OK Then
+                PrintDocumentLog.PrintController = New System.Drawing.Printing.StandardPrintController()
                 PrintDocumentLog.Print()
             End If
         Catch ex As Exception

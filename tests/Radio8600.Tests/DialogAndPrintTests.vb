@@ -6,6 +6,14 @@ Public Class DialogAndPrintTests
         Return (From r As DataGridViewRow In f.DataGridViewBank.Rows Where Not r.IsNewRow Select CStr(r.Cells(2).Value)).ToList()
     End Function
 
+    ''' <summary>The PDF files that cups-pdf has written so far.</summary>
+    Private Shared Function PdfFiles() As List(Of String)
+        ' cups-pdf writes into PDF/ in the home that the user database gives, not in the tests' HOME.
+        Dim home = (From l In File.ReadAllLines("/etc/passwd") Let p = l.Split(":"c) Where p(0) = Environment.UserName Select p(5)).First()
+        Dim dir = Path.Combine(home, "PDF")
+        Return If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").ToList(), New List(Of String))
+    End Function
+
     <Fact>
     Public Sub CopyMenuAddsTheSelectedRowToTheBankChosenInTheDialog()
         Using h As New Harness()
@@ -53,11 +61,7 @@ Public Class DialogAndPrintTests
 
     <Fact>
     Public Sub BankPrintMenuAnsweredOkStartsFromTheFirstRowAndPrintsToThePdfQueue()
-        ' cups-pdf writes into PDF/ in the home that the user database gives, not in the tests' HOME.
-        Dim home = (From l In File.ReadAllLines("/etc/passwd") Let p = l.Split(":"c) Where p(0) = Environment.UserName Select p(5)).First()
-        Dim dir = Path.Combine(home, "PDF")
-        Dim pdfs = Function() If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").ToList(), New List(Of String))
-        Dim before = pdfs()
+        Dim before = PdfFiles()
         Using h As New Harness()
             Dim f = h.Start()
             Dim starts As New List(Of Integer)
@@ -68,7 +72,26 @@ Public Class DialogAndPrintTests
             Assert.Contains(h.Seen, Function(d) d.StartsWith("DialogForm:Print"))
             Assert.Equal({0}, starts)
             Assert.Equal(3, h.Field("PrintBankIndex"))
-            Assert.True(Harness.WaitFor(Function() pdfs().Except(before).Any(), 30000))
+            Assert.True(Harness.WaitFor(Function() PdfFiles().Except(before).Any(), 30000))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BankPrintAfterAPreviewStillPrintsToThePdfQueue()
+        Using h As New Harness()
+            Dim f = h.Start()
+            Dim pages = 0
+            AddHandler f.PrintDocumentBank.PrintPage, Sub(s, e) pages += 1
+            h.Answer(Sub(d)
+                         Harness.WaitFor(Function() pages > 0)
+                         d.DialogResult = DialogResult.Cancel
+                     End Sub)
+            f.印刷プレビューToolStripMenuItem.PerformClick()
+            Assert.True(pages > 0)
+            Dim before = PdfFiles()
+            h.Answer(DialogResult.OK)
+            f.印刷ToolStripMenuItem.PerformClick()
+            Assert.True(Harness.WaitFor(Function() PdfFiles().Except(before).Any(), 30000))
         End Using
     End Sub
 
