@@ -38,7 +38,7 @@ Public Class BankGridTests
             f.DataGridViewBank.CurrentCell = f.DataGridViewBank(2, 2)
             h.Answer(DialogResult.OK)
             f.BankDeleteToolStripMenuItem.PerformClick()
-            Dim freqs = (From r As DataGridViewRow In f.DataGridViewBank.Rows Where Not r.IsNewRow Select CStr(r.Cells(2).Value)).ToList()
+            Dim freqs = Harness.Column(f.DataGridViewBank, 2)
             Assert.Equal({"145.50000", "126.20000"}, freqs)
         End Using
     End Sub
@@ -63,7 +63,7 @@ Public Class BankGridTests
             f.cmbWriteBank.Text = "BANK-B"
             f.cmdAdd.PerformClick()
             f.cmdBank1.PerformClick()
-            Dim freqs = (From r As DataGridViewRow In f.DataGridViewBank.Rows Where Not r.IsNewRow Select CStr(r.Cells(2).Value)).ToList()
+            Dim freqs = Harness.Column(f.DataGridViewBank, 2)
             Assert.Equal({"80.00000", "145.50000"}, freqs)
         End Using
     End Sub

@@ -2,10 +2,6 @@ Imports System.Drawing.Printing
 
 Public Class DialogAndPrintTests
 
-    Private Shared Function GridFreqs(f As Form1) As List(Of String)
-        Return (From r As DataGridViewRow In f.DataGridViewBank.Rows Where Not r.IsNewRow Select CStr(r.Cells(2).Value)).ToList()
-    End Function
-
     ''' <summary>The PDF files that cups-pdf has written so far.</summary>
     Private Shared Function PdfFiles() As List(Of String)
         ' cups-pdf writes into PDF/ in the home that the user database gives, not in the tests' HOME.
@@ -42,7 +38,7 @@ Public Class DialogAndPrintTests
             h.Answer(DialogResult.Cancel)
             f.BankDeleteToolStripMenuItem.PerformClick()
             Assert.Contains(h.Seen, Function(d) d.StartsWith("ChDeleteForm"))
-            Assert.Equal({"145.50000", "126.20000", "433.00000"}, GridFreqs(f))
+            Assert.Equal({"145.50000", "126.20000", "433.00000"}, Harness.Column(f.DataGridViewBank, 2))
         End Using
     End Sub
 

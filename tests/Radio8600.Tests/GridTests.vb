@@ -59,8 +59,8 @@ Public Class GridTests
             grid.CurrentCell = grid(0, 0)
             s.H.Answer(DialogResult.OK)
             f.SubtitleDeleteToolStripMenuItem.PerformClick()
-            Assert.DoesNotContain("145.50000", Session.Column(grid, 0))
-            Assert.Contains("126.20000", Session.Column(grid, 0))
+            Assert.DoesNotContain("145.50000", Harness.Column(grid, 0))
+            Assert.Contains("126.20000", Harness.Column(grid, 0))
         End Using
     End Sub
 
@@ -74,8 +74,8 @@ Public Class GridTests
             f.WriteToolStripMenuItem.PerformClick()
             Harness.Pump(1000)
             s.Transfer(f.cmdReadBank, 20000)
-            Assert.Contains("433.00000", Session.Column(f.DataGridViewBank, 2))
-            Assert.Contains("UHF", Session.Column(f.DataGridViewBank, 12))
+            Assert.Contains("433.00000", Harness.Column(f.DataGridViewBank, 2))
+            Assert.Contains("UHF", Harness.Column(f.DataGridViewBank, 12))
         End Using
     End Sub
 

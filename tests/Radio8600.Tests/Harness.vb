@@ -85,6 +85,11 @@ Friend Class Harness
         Return True
     End Function
 
+    ''' <summary>The values of one column of a grid, without its new-row line.</summary>
+    Public Shared Function Column(grid As DataGridView, col As Integer) As List(Of String)
+        Return (From r As DataGridViewRow In grid.Rows Where Not r.IsNewRow Select CStr(r.Cells(col).Value)).ToList()
+    End Function
+
     ''' <summary>Reads or writes a private member of Form1, for routines no control leads to.</summary>
     Public Function Field(name As String) As Object
         Return GetType(Form1).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)

@@ -98,10 +98,6 @@ Friend Class Session
         Assert.True(Harness.WaitFor(Function() F.TxtMessage.Text.Contains(">LM")), "no reply logged")
     End Sub
 
-    Public Shared Function Column(grid As DataGridView, col As Integer) As List(Of String)
-        Return (From r As DataGridViewRow In grid.Rows Where Not r.IsNewRow Select CStr(r.Cells(col).Value)).ToList()
-    End Function
-
     ''' <summary>Closes the port with its button, as the user does, before the form and the stand-in go.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         If F IsNot Nothing AndAlso F.cmdOpen.BackColor = Color.Red Then
@@ -130,8 +126,8 @@ Public Class ReceiverTests
             s.Transfer(s.F.cmdReadBank, 20000)
             Assert.Equal("AIR BAND", s.F.cmdBank0.Text)
             Assert.Equal("2M HAM", s.F.cmdBank1.Text)
-            Assert.Equal({"118.10000", "119.10000", "126.20000", "121.50000"}, Session.Column(s.F.DataGridViewBank, 2))
-            Assert.Equal({"TOKYO TWR", "APPROACH", "TOWER", "EMERGENCY"}, Session.Column(s.F.DataGridViewBank, 12))
+            Assert.Equal({"118.10000", "119.10000", "126.20000", "121.50000"}, Harness.Column(s.F.DataGridViewBank, 2))
+            Assert.Equal({"TOKYO TWR", "APPROACH", "TOWER", "EMERGENCY"}, Harness.Column(s.F.DataGridViewBank, 12))
         End Using
     End Sub
 
@@ -142,8 +138,8 @@ Public Class ReceiverTests
             s.Transfer(s.F.cmdWriteBank, 20000)
             s.Transfer(s.F.cmdReadBank, 20000)
             Assert.Equal("HAM", s.F.cmdBank0.Text)
-            Assert.Equal({"145.50000", "126.20000", "433.00000"}, Session.Column(s.F.DataGridViewBank, 2))
-            Assert.Equal({"CALL", "TOWER", "UHF"}, Session.Column(s.F.DataGridViewBank, 12))
+            Assert.Equal({"145.50000", "126.20000", "433.00000"}, Harness.Column(s.F.DataGridViewBank, 2))
+            Assert.Equal({"CALL", "TOWER", "UHF"}, Harness.Column(s.F.DataGridViewBank, 12))
         End Using
     End Sub
 
@@ -167,8 +163,8 @@ Public Class ReceiverTests
             Dim g = s.F.DataGridViewBand
             Assert.Equal({"A", "ON", "WAM", "9k", "OFF", "0.54000", "1.60200", "AM BCAST"}, From c As DataGridViewCell In g.Rows(0).Cells Select CStr(c.Value))
             Assert.Equal({"AM BCAST", "FM BCAST", "AIR BAND", "2M HAM", "70CM HAM", "CB", "10M HAM", "6M HAM", "BUSINESS", "TAXI",
-                          "MIL AIR", "DIGITAL", "SPECIFIED", "UHF PMR", "23CM HAM", "80M HAM", "40M HAM", "20M HAM", "JJY", "MARINE"}, Session.Column(g, 7))
-            Assert.Equal("abcdefghij", String.Concat(Session.Column(g, 0).Skip(10)))
+                          "MIL AIR", "DIGITAL", "SPECIFIED", "UHF PMR", "23CM HAM", "80M HAM", "40M HAM", "20M HAM", "JJY", "MARINE"}, Harness.Column(g, 7))
+            Assert.Equal("abcdefghij", String.Concat(Harness.Column(g, 0).Skip(10)))
         End Using
     End Sub
 

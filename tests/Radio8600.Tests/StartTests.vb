@@ -6,7 +6,7 @@ Public Class StartTests
             Dim f = h.Start()
             Assert.Equal("0", f.lblFunction.Text)
             Assert.Equal("BANK-A", f.lblBankNo.Text)
-            Dim freqs = (From r As DataGridViewRow In f.DataGridViewBank.Rows Where Not r.IsNewRow Select CStr(r.Cells(2).Value)).ToList()
+            Dim freqs = Harness.Column(f.DataGridViewBank, 2)
             Assert.Equal({"145.50000", "126.20000", "433.00000"}, freqs)
             Assert.Equal("TOWER", f.DataGridViewBank(12, 1).Value)
             Assert.Equal("HAM", f.cmdBank0.Text)
