@@ -321,14 +321,7 @@ K1000:
                     Call SubtitleFileClose()
 
                     '初期化ファイルに書き込み
-                    cmbPort.Text = Initial(1).I_Com                         'PORT
-                    cmbBps.Text = Initial(1).I_Bps                           'BPS"
-                    cmbAdjStep.Text = Initial(1).I_StepAdj                  '調整ステップ（AdjStep）
-                    cmbWriteBank.Text = Initial(1).I_WriteBank                           'バンク書込
-                    cmbStep.Text = Initial(1).I_Step                        'ステップ（Step）
-
-                    CmbPrioInterval.Text = Initial(1).I_PrioInterval        '優先チャンネルの間隔
-                    cmbShiftData.Text = Initial(1).I_ShiftData              'シフトデータ
+                    InitialComboSet()
 
                     '初期化ファイルの一旦クローズ
                     Call InitialFileClose()

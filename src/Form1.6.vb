@@ -105,13 +105,7 @@ Partial Public Class Form1
 
         ' Making a missing data file below saves Initial.csv from these controls, so they get the
         ' loaded settings first, as DataBaseFileMake does before it saves.
-        cmbPort.Text = Initial(1).I_Com
-        cmbBps.Text = Initial(1).I_Bps
-        cmbAdjStep.Text = Initial(1).I_StepAdj
-        cmbWriteBank.Text = Initial(1).I_WriteBank
-        cmbStep.Text = Initial(1).I_Step
-        CmbPrioInterval.Text = Initial(1).I_PrioInterval
-        cmbShiftData.Text = Initial(1).I_ShiftData
+        InitialComboSet()
 
         ' バンクーファイル オープン
         BankFileOpen()

@@ -241,6 +241,20 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' Puts the loaded settings into the setting combos, from which InitialFileClose saves them.
+    ''' </summary>
+    Private Sub InitialComboSet()
+        cmbPort.Text = Initial(1).I_Com                         'PORT
+        cmbBps.Text = Initial(1).I_Bps                           'BPS"
+        cmbAdjStep.Text = Initial(1).I_StepAdj                  '調整ステップ（AdjStep）
+        cmbWriteBank.Text = Initial(1).I_WriteBank                           'バンク書込
+        cmbStep.Text = Initial(1).I_Step                        'ステップ（Step）
+
+        CmbPrioInterval.Text = Initial(1).I_PrioInterval        '優先チャンネルの間隔
+        cmbShiftData.Text = Initial(1).I_ShiftData              'シフトデータ
+    End Sub
+
+    ''' <summary>
     ''' Writes the header row and the current on-screen settings to Initial.csv beside the
     ''' executable. The file names in Initial(1) are not taken from the screen; they stay as loaded,
     ''' as defaulted, or as set when a bank file was opened.
