@@ -108,7 +108,6 @@ Public Class DialogAndPrintTests
             Dim f = h.Start()
             Dim pages = 0
             AddHandler f.PrintDocumentLog.PrintPage, Sub(s, e) pages += 1
-            f.PrintDocumentLog.PrintController = New PreviewPrintController()
             h.Answer(DialogResult.OK)
             f.印刷ToolStripMenuItem2.PerformClick()
             Assert.True(pages > 1)
