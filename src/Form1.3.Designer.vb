@@ -715,7 +715,6 @@ Partial Class Form1
         Me.cmbWriteBank.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.cmbWriteBank.ForeColor = System.Drawing.Color.Black
         Me.cmbWriteBank.FormattingEnabled = True
-        Me.cmbWriteBank.ItemHeight = 13
         Me.cmbWriteBank.Items.AddRange(New Object() {"BANK-A", "BANK-B", "BANK-C", "BANK-D", "BANK-E", "BANK-F", "BANK-G", "BANK-H", "BANK-I", "BANK-J", "BANK-a", "BANK-b", "BANK-c", "BANK-d", "BANK-e", "BANK-f", "BANK-g", "BANK-h", "BANK-i", "BANK-j"})
         Me.cmbWriteBank.Location = New System.Drawing.Point(7, 70)
         Me.cmbWriteBank.Name = "cmbWriteBank"

@@ -25,4 +25,17 @@ Public Class StartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub WriteBankNamesFitTheirListRowsAndTheBox()
+        Using h As New Harness()
+            Dim c = h.Start().cmbWriteBank
+            Dim textWidth = c.ClientSize.Width - SystemInformation.VerticalScrollBarWidth - 2 * SystemInformation.Border3DSize.Width
+            For Each name As String In c.Items
+                Dim size = TextRenderer.MeasureText(name, c.Font, Drawing.Size.Empty, TextFormatFlags.NoPadding)
+                Assert.True(size.Height <= c.ItemHeight AndAlso size.Width <= textWidth,
+                            name & " is " & size.ToString() & " for rows of " & c.ItemHeight & " and a text area of " & textWidth)
+            Next
+        End Using
+    End Sub
+
 End Class
