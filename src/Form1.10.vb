@@ -31,6 +31,7 @@ K1000:
                             '「保存」がクリックされたとき
                             'カレントディレクトリを取得する
                             SubtitleFile_Path = System.IO.Path.GetDirectoryName(OpenFileDialogSubtitle.FileName)
+                            Dim OldSubtitleFile As String = Initial(1).I_SubtitleFile
                             '同じフォルダにあればファイル名だけ、違うフォルダならフルパス名をセットする
                             If SubtitleFile_Path = Radio8600_Path Then
                                 ' A bare file name is stored only when the chosen folder equals
@@ -44,6 +45,8 @@ K1000:
                             End If
                             'サブタイトルファイルを開く
                             Call SubtitleFileOpen()
+                            ' A file that cannot be read leaves the current list, so it keeps its own name.
+                            If Failure Then Initial(1).I_SubtitleFile = OldSubtitleFile
 
                             '初期化ファイルの一旦クローズ
                             Call InitialFileClose()

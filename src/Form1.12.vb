@@ -148,7 +148,9 @@ Partial Public Class Form1
                 Loop
 
                 If Port = "Open" Then
-                    PanelBox.DrawLine(New Pen(Color.FromArgb(&HFF, Color1, &H0), 27), 0, Panel2.Location.Y - 8, 996, Panel2.Location.Y - 8)
+                    Using BarPen As New Pen(Color.FromArgb(&HFF, Color1, &H0), 27)
+                        PanelBox.DrawLine(BarPen, 0, Panel2.Location.Y - 8, 996, Panel2.Location.Y - 8)
+                    End Using
                 End If
 
                 lblBandTitle.ForeColor = Color.Black
@@ -374,9 +376,9 @@ Partial Public Class Form1
     End Sub
     Private Sub CmdEnter_Click(sender As Object, e As EventArgs) Handles cmdEnter.Click
         Dim YOBI As Decimal
-        ' The typed text must be a number. An empty entry after C or BS, or text with two dots,
-        ' makes the conversion throw.
-        YOBI = CType(lblFrequency.Text, Decimal)
+        ' Text that is not a number, such as an empty entry after C or BS or text with two dots,
+        ' is left on the display and nothing is tuned.
+        If Not Decimal.TryParse(lblFrequency.Text, YOBI) Then Exit Sub
         Dim KK As Integer = 0
 
         'クリックした数字が0.1以上3000以下の場合
@@ -420,7 +422,9 @@ Partial Public Class Form1
             KK = KK + 1
         Loop
 
-        PanelBox.DrawLine(New Pen(Color.FromArgb(&HFF, Color1, &H0), 27), 0, Panel2.Location.Y - 8, 996, Panel2.Location.Y - 8)
+        Using BarPen As New Pen(Color.FromArgb(&HFF, Color1, &H0), 27)
+            PanelBox.DrawLine(BarPen, 0, Panel2.Location.Y - 8, 996, Panel2.Location.Y - 8)
+        End Using
 
     End Sub
     Private Sub Cmdbs_Click(sender As Object, e As EventArgs) Handles cmdBs.Click

@@ -191,13 +191,14 @@ Partial Public Class Form1
                     Case 2
                         Select Case True
                             ' The stored frequency is clamped to 0.1–2999.9, so 3500 is stored as
-                            ' 2999.9 and 0.05 as 0.1.
+                            ' 2999.9 and 0.05 as 0.1. Text that is not a number is stored as Val
+                            ' reads it, as the cell shows it below.
                             Case Val(DataGridViewBank(2, i).Value) < 0.1
                                 DataBank(CType(DataGridViewBank(14, i).Value, Integer)).Frequency = CDbl("0.10000")
                             Case 2999.9 < Val(DataGridViewBank(2, i).Value)
                                 DataBank(CType(DataGridViewBank(14, i).Value, Integer)).Frequency = CDbl("2999.90000")
                             Case Else
-                                DataBank(CType(DataGridViewBank(14, i).Value, Integer)).Frequency = DataGridViewBank(2, i).Value
+                                DataBank(CType(DataGridViewBank(14, i).Value, Integer)).Frequency = Val(DataGridViewBank(2, i).Value)
                         End Select
                         ' Reformats the frequency to five decimals and the memory number to three
                         ' digits, so 7 becomes "007". Cases 7 to 10 skip this reformatting.
@@ -291,7 +292,8 @@ Partial Public Class Form1
             ReDim Preserve DataBank(Data_Size)
             DataBank(Data_Size).Check = True
             DataBank(Data_Size).Prio = False
-            DataBank(Data_Size).Frequency = CType(DataGridViewBank(2, i).Value, Double)
+            ' Clamped to 0.1–2999.9 as an edited frequency is.
+            DataBank(Data_Size).Frequency = Math.Min(Math.Max(Val(DataGridViewBank(2, i).Value), 0.1), 2999.9)
             ' In AUTO the new channel is stored with Auto "ON" and Mode "AM". Otherwise it takes
             ' the displayed mode.
             If lblMode.Text = "AUTO" Then

@@ -186,6 +186,7 @@ Partial Public Class Form1
             ' after it do not shift.
             Subtitle(Z).Del = True '削除フラグ
             Subtitle_ListBox()
+            F.Dispose()
         ElseIf F.DialogResult = DialogResult.Cancel Then
             'キャンセル選択時の処理
             F.Dispose()

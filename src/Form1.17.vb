@@ -129,8 +129,8 @@ Partial Public Class Form1
             DataBand(H).BandAuto = DataGridViewBand.Item(1, H).Value
             DataBand(H).BandMode = DataGridViewBand.Item(2, H).Value
             ' The trailing unit character is stripped here the same way as for the bank step, so
-            ' "5k" becomes "5".
-            DataBand(H).BandStep = Strings.Left(DataGridViewBand.Item(3, H).Value, Len(DataGridViewBand.Item(3, H).Value) - 1)
+            ' "5k" becomes "5", and an empty cell an empty step.
+            DataBand(H).BandStep = Strings.Left(DataGridViewBand.Item(3, H).Value, Math.Max(Len(DataGridViewBand.Item(3, H).Value) - 1, 0))
             DataBand(H).BandAtt = DataGridViewBand.Item(4, H).Value
             DataBand(H).F_Frequency = DataGridViewBand.Item(5, H).Value
             DataBand(H).E_Frequency = DataGridViewBand.Item(6, H).Value
@@ -171,7 +171,9 @@ Partial Public Class Form1
 
             ' The bar is 27 px wide and 996 px long, drawn 8 px above Panel2. Its colour is red
             ' 255, green Color1, blue 0, so Color1 must stay within 0 to 255.
-            PanelBox.DrawLine(New Pen(Color.FromArgb(255, Color1, 0), 27), 0, Panel2.Location.Y - 8, 996, Panel2.Location.Y - 8)
+            Using BarPen As New Pen(Color.FromArgb(255, Color1, 0), 27)
+                PanelBox.DrawLine(BarPen, 0, Panel2.Location.Y - 8, 996, Panel2.Location.Y - 8)
+            End Using
         End If
 
         ' BandOpen is a one-shot flag. When it is "ON", the stored BandDataNo is used instead of

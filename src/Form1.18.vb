@@ -76,11 +76,12 @@ Partial Public Class Form1
             Case 3
                 BandStepTemp = Me.DataGridViewBand(3, CellRow).Value
                 ' Drops the last character, the "k" suffix shown in the grid, e.g. "12.5k" is
-                ' stored as "12.5".
-                DataBand(CellRow).BandStep = Microsoft.VisualBasic.Left(BandStepTemp, BandStepTemp.Length - 1)
+                ' stored as "12.5". An emptied cell gives an empty step, replaced just below.
+                DataBand(CellRow).BandStep = Microsoft.VisualBasic.Left(BandStepTemp, Math.Max(Len(BandStepTemp) - 1, 0))
                 If Len(Me.DataGridViewBand(3, CellRow).Value) = 0 Then
                     DataBand(CellRow).BandStep = "25"
-                    Me.DataGridViewBand(3, CellRow).Value = "25"
+                    ' Written with its "k", since this write comes back through the line above.
+                    Me.DataGridViewBand(3, CellRow).Value = "25k"
                 End If
                 BandStepTemp = Me.DataBand(BandDataNo).BandStep
                 cmbStep.Text = BandStepTemp & "k"
@@ -101,13 +102,15 @@ Partial Public Class Form1
                 End Select
                 AttChange = "ON"
             Case 5
-                Select Case Me.DataGridViewBand(5, CellRow).Value
-                    Case Is = (Me.DataGridViewBand(5, CellRow).Value < 0.1)
+                ' Val reads the typed text as a number, so text the key filter lets through, such
+                ' as "1.2.3" or ".", gives its leading number or 0.
+                Select Case Val(Me.DataGridViewBand(5, CellRow).Value)
+                    Case Is < 0.1
                         DataBand(CellRow).F_Frequency = "0.10000"
-                    Case Is = ((Val(Me.DataGridViewBand(5, CellRow).Value) > 2999.9))
+                    Case Is > 2999.9
                         DataBand(CellRow).F_Frequency = "0.10000"
                     Case Else
-                        DataBand(CellRow).F_Frequency = Me.DataGridViewBand(5, CellRow).Value
+                        DataBand(CellRow).F_Frequency = Val(Me.DataGridViewBand(5, CellRow).Value)
                 End Select
                 ' Rewrites the cell with five decimals, e.g. "80" becomes "80.00000". Val reads
                 ' only the leading number, so text with no leading number becomes "0.00000".
@@ -140,13 +143,15 @@ Partial Public Class Form1
                 lblScope_M.Text = Format(MidFQ, "0.00")
                 lblScope_E.Text = Format(HighFQ, "0.00")
             Case 6
-                Select Case Me.DataGridViewBand(6, CellRow).Value
-                    Case Is = (Me.DataGridViewBand(6, CellRow).Value < 0.1)
+                ' Val reads the typed text as a number, so text the key filter lets through, such
+                ' as "1.2.3" or ".", gives its leading number or 0.
+                Select Case Val(Me.DataGridViewBand(6, CellRow).Value)
+                    Case Is < 0.1
                         DataBand(CellRow).E_Frequency = "2999.90000"
-                    Case Is = ((Val(Me.DataGridViewBand(6, CellRow).Value) > 2999.9))
+                    Case Is > 2999.9
                         DataBand(CellRow).E_Frequency = "2999.90000"
                     Case Else
-                        DataBand(CellRow).E_Frequency = Me.DataGridViewBand(6, CellRow).Value
+                        DataBand(CellRow).E_Frequency = Val(Me.DataGridViewBand(6, CellRow).Value)
                 End Select
                 Me.DataGridViewBand(6, CellRow).Value = Format(Val(DataBand(CellRow).E_Frequency), "0.00000")
                 If Len(Me.DataGridViewBand(6, CellRow).Value) = 0 Then

@@ -253,6 +253,12 @@ Partial Public Class Form1
             DataBank(Data_Size).MemoryName = DataBank(DataGridViewBank.Item(14, Copy_No).Value).MemoryName
 
             Data_Size += 1
+
+            ' As after a delete, the bank view, list and scan data are rebuilt.
+            BankMake(lblFunction.Text, 0)
+            Bank_ListBox()
+            ScanMake()
+            ChCopyFrm.Dispose()
         ElseIf ChCopyFrm.DialogResult = DialogResult.Cancel Then
             'キャンセルボタンの処理
 
@@ -297,10 +303,11 @@ Partial Public Class Form1
 
             If Val(DataGridViewBank.Item(14, Sub_Data_No).Value) = DataNo Then
                 '上段の受信データでの削除処理
+                ' The shown entry moves to the row above, or from the top row to the one below.
                 If Sub_Data_No = 0 Then
-                    DataNo -= 1
+                    DataNo = Val(DataGridViewBank.Item(14, 1).Value)
                 Else
-                    DataNo = DataGridViewBank.Item(14, Sub_Data_No).Value
+                    DataNo = DataGridViewBank.Item(14, Sub_Data_No - 1).Value
                 End If
             End If
 
@@ -321,6 +328,7 @@ Partial Public Class Form1
             Bank_ListBox()
 
             ScanMake()
+            ChDeleteFrm.Dispose()
 
         ElseIf ChDeleteFrm.DialogResult = DialogResult.Cancel Then
             'キャンセルボタンの処理
@@ -386,6 +394,7 @@ Partial Public Class Form1
             'AR8600書き込み開始処理へ
 
             ChWrite8600 = "ON"
+            ChWriteFrm.Dispose()
 
         ElseIf ChWriteFrm.DialogResult = DialogResult.Cancel Then
             'キャンセルボタンの処理
@@ -472,6 +481,7 @@ Partial Public Class Form1
             'AR8600読み込み開始処理
 
             ReadTitleAction()
+            RDBankFrm.Dispose()
 
         ElseIf RDBankFrm.DialogResult = DialogResult.Cancel Then
             'キャンセルボタンの処理

@@ -97,6 +97,7 @@ Partial Public Class Form1
         Frm.ShowDialog()
         If Frm.DialogResult = Windows.Forms.DialogResult.OK Then
             Delete8600Action()
+            Frm.Dispose()
 
         ElseIf Frm.DialogResult = Windows.Forms.DialogResult.Cancel Then
             Frm.Dispose()
@@ -274,6 +275,7 @@ Partial Public Class Form1
         If Frm.DialogResult = Windows.Forms.DialogResult.OK Then
 
             ReadSearch()
+            Frm.Dispose()
 
         ElseIf Frm.DialogResult = Windows.Forms.DialogResult.Cancel Then
             Frm.Dispose()
@@ -342,6 +344,7 @@ Partial Public Class Form1
         If Frm.DialogResult = Windows.Forms.DialogResult.OK Then
 
             WriteSearchAction()
+            Frm.Dispose()
 
         ElseIf Frm.DialogResult = Windows.Forms.DialogResult.Cancel Then
             Frm.Dispose()

@@ -68,7 +68,8 @@ Partial Public Class Form1
 
                 End If
                 ' Kept entries are compacted in place. MemoryCount never exceeds J, so no unread
-                ' entry is overwritten. Del is not copied.
+                ' entry is overwritten. Del is copied too, since the slot may be a deleted one.
+                DataBank(MemoryCount).Del = DataBank(J).Del
                 DataBank(MemoryCount).Check = DataBank(J).Check
                 DataBank(MemoryCount).Prio = DataBank(J).Prio
                 DataBank(MemoryCount).Frequency = DataBank(J).Frequency

@@ -293,12 +293,14 @@ Partial Public Class Form1
                 PrintBankIndex += 1
                 If ItemNum - itemIndex < 1 Then
                     e.HasMorePages = True
+                    fnt.Dispose()
                     Return
                 End If
             End With
         Next
         e.HasMorePages = False
         itemIndex = 0
+        fnt.Dispose()
 
     End Sub
 
@@ -400,12 +402,14 @@ Partial Public Class Form1
                 ' request another page.
                 If ItemNum - itemIndex < 1 Then
                     e.HasMorePages = True
+                    fnt.Dispose()
                     Return
                 End If
             End With
         Next
         e.HasMorePages = False
         itemIndex = 0
+        fnt.Dispose()
 
     End Sub
 
@@ -504,6 +508,8 @@ Partial Public Class Form1
             ' top. An empty log prints one blank page.
             StrPrint = txtLog.Text
         End If
+        fnt.Dispose()
+        strFormat.Dispose()
 
     End Sub
 

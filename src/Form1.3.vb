@@ -440,14 +440,13 @@ Partial Public Class Form1
                 End Select
                 ModeChange = "ON"
             End If
-            ' rebootsw is a local that is still "" at this point, so this only tests whether
-            ' TempAtt is non-empty.
-            If TempAtt <> rebootsw Then
+            ' The label takes the priority memory's attenuator when it differs from the saved one.
+            If TempAtt <> IIf(PrioData(0).Att = "ON", "ATT", "") Then
                 Select Case PrioData(0).Att
                     Case "OFF"
-                        rebootsw = ""
+                        Me.lblAtt.Text = ""
                     Case "ON"
-                        rebootsw = "ATT"
+                        Me.lblAtt.Text = "ATT"
                     Case Else
                 End Select
                 AttChange = "ON"
@@ -604,9 +603,8 @@ Partial Public Class Form1
 
                 ModeChange = "ON"
             End If
-            ' rebootsw is only assigned in the PrioBegin branch, so in this branch it is always ""
-            ' and the test is TempAtt <> "".
-            If TempAtt <> rebootsw Then
+            ' The saved attenuator comes back when the priority memory's one differs from it.
+            If TempAtt <> Me.lblAtt.Text Then
                 Me.lblAtt.Text = TempAtt
                 AttChange = "ON"
             End If
@@ -942,10 +940,7 @@ Partial Public Class Form1
                     ONsw = "ON"
                 End If
 
-                Me.lblStep.ForeColor = System.Drawing.Color.Black
-                Me.lblStep.Text = Space(5 - Len(ScanBank(Ch).M_Step)) & ScanBank(Ch).M_Step
-
-                Me.cmbStep.Text = ScanBank(Ch).M_Step & "k"
+                ' The step is compared with the label before the label takes it.
                 If ScanBank(Ch).M_Step <> Trim(Me.lblStep.Text) Then
                     SerialPort1.Write("ST" & ScanBank(Ch).M_Step & vbCrLf)
                     If SrialCheck = 1 Then
@@ -953,6 +948,10 @@ Partial Public Class Form1
                     Else
                     End If
                 End If
+                Me.lblStep.ForeColor = System.Drawing.Color.Black
+                Me.lblStep.Text = Space(5 - Len(ScanBank(Ch).M_Step)) & ScanBank(Ch).M_Step
+
+                Me.cmbStep.Text = ScanBank(Ch).M_Step & "k"
                 ' Clearing CutAuto makes the next AUTO channel send AU1 again.
                 CutAuto = 0
 

@@ -164,7 +164,7 @@ Partial Public Class Form1
             End Select
         End If
         '    デフォルトパス
-        Radio8600_Path = Microsoft.VisualBasic.Left(Assembly.GetExecutingAssembly().Location, Len(Assembly.GetExecutingAssembly().Location) - 15)
+        Radio8600_Path = System.IO.Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
         '   サブタイトルーファイル更新
         SubtitleFileKousin()
         '   サブタイトル名　表示

@@ -56,9 +56,10 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Loads Initial.csv into Initial(0) and Initial(1). The first record is the header line
-    ''' written by InitialFileClose and the second holds the settings. Initial must already have
-    ''' room for indices 0 and 1.
+    ''' Loads Initial.csv from beside the executable, where InitialFileClose writes it, into
+    ''' Initial(0) and Initial(1). The first record is the header line written by
+    ''' InitialFileClose and the second holds the settings. Initial must already have room for
+    ''' indices 0 and 1.
     ''' </summary>
     Private Sub InitialFileOpen()
         Dim FileNo As Integer
@@ -67,7 +68,7 @@ Partial Public Class Form1
         FileNo = FreeFile()
 
         Try
-            FileOpen(FileNo, "Initial.csv", OpenMode.Input)
+            FileOpen(FileNo, My.Application.Info.DirectoryPath & "\Initial.csv", OpenMode.Input)
 
             MyCount = 0
             ' Each pass reads one record of 43 fields. The order here must match the WriteLine
@@ -501,6 +502,7 @@ Partial Public Class Form1
         If OpenFileDialogBank.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             BankFile_Path = System.IO.Path.GetDirectoryName(OpenFileDialogBank.FileName)
+            Dim OldBankFile As String = Initial(1).I_BankFile
             ' A file in the Radio8600_Path folder is stored by name only; a file anywhere else
             ' keeps its full path.
             If BankFile_Path = Radio8600_Path Then
@@ -510,6 +512,8 @@ Partial Public Class Form1
             End If
 
             BankFileOpen()
+            ' A file that cannot be read leaves the current data, so it keeps its own name.
+            If Failure Then Initial(1).I_BankFile = OldBankFile
             ' Saves Initial.csv at once, so the new bank file name is kept even if the program
             ' later closes with No.
             InitialFileClose()

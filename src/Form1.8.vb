@@ -369,10 +369,10 @@ Partial Public Class Form1
                 Case DialogResult.No
                 Case Else
             End Select
+            BankFileMake()              'バンクファイルを作る
         Else
             MessageBox.Show("ポートクローズ後、おこなってください")
         End If
-        BankFileMake()              'バンクファイルを作る
     End Sub
     ''' <summary>
     ''' Creates a new bank file holding one default air-band record, saves it under the chosen name
@@ -466,12 +466,15 @@ Partial Public Class Form1
             OpenFileDialogBand.FileName = Initial(1).I_BandFile
             If OpenFileDialogBand.ShowDialog() = DialogResult.OK Then
                 BandFile_Path = System.IO.Path.GetDirectoryName(OpenFileDialogBand.FileName)
+                Dim OldBandFile As String = Initial(1).I_BandFile
                 If BandFile_Path = Radio8600_Path Then
                     Initial(1).I_BandFile = System.IO.Path.GetFileName(OpenFileDialogBand.FileName)
                 Else
                     Initial(1).I_BandFile = OpenFileDialogBand.FileName
                 End If
                 BandFileOpen()
+                ' A file that cannot be read leaves the current data, so it keeps its own name.
+                If Failure Then Initial(1).I_BandFile = OldBandFile
                 InitialFileClose()
                 ' The selection is reset to the first entry of the new band file.
                 BandDataNo = 0

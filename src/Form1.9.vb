@@ -191,6 +191,9 @@ Partial Public Class Form1
             SaveFileDialogBand.Title = "新規作成（バンドファイル）"
             SaveFileDialogBand.FileName = "BandTemp.csv"
             If SaveFileDialogBand.ShowDialog() = DialogResult.OK Then
+                ' A band file of fewer bands has left DataBand that short, so it gets the twenty
+                ' slots back first.
+                ReDim Preserve DataBand(19)
                 'BAND Data
                 DataBand(0).BandNo = "BAND-A"
                 DataBand(0).BandAuto = "ON"
@@ -409,6 +412,7 @@ Partial Public Class Form1
             OpenFileDialogLog.FileName = Initial(1).I_LogFile
             If OpenFileDialogLog.ShowDialog() = DialogResult.OK Then
                 LogFile_Path = Path.GetDirectoryName(OpenFileDialogLog.FileName)
+                Dim OldLogFile As String = Initial(1).I_LogFile
                 If LogFile_Path = Radio8600_Path Then
                     'ファイル名のみ
                     Initial(1).I_LogFile = Path.GetFileName(OpenFileDialogLog.FileName)
@@ -417,9 +421,11 @@ Partial Public Class Form1
                     Initial(1).I_LogFile = OpenFileDialogLog.FileName
                 End If
                 LogFileOpen()
+                ' A file that cannot be read leaves the current data, so it keeps its own name.
+                If Failure Then Initial(1).I_LogFile = OldLogFile
 
-                ' This runs whether or not LogFileOpen succeeded; I_LogFile already holds the new
-                ' name either way.
+                ' This runs whether or not LogFileOpen succeeded; I_LogFile holds the new name
+                ' only if it did.
                 InitialFileClose()
                 TabArea.SelectedTab = LogPage
 

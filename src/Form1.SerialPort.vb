@@ -7,8 +7,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Handles one reply line from the receiver, chosen by its first two characters. Every reply,
-    ''' of any kind, ends by starting Timer2 and stopping Timer21, so Timer21 only fires when no
-    ''' reply has arrived.
+    ''' of any kind, stops Timer21, so Timer21 only fires when no reply has arrived. All but the
+    ''' data lines of a memory dump also start Timer2.
     ''' </summary>
     Private Sub AddData(ByVal str As String)
         Dim i As Integer
@@ -122,6 +122,8 @@ Partial Public Class Form1
                     TxtMessage.Text = TxtMessage.Text & vbCrLf & ">" & str
                 End If
                 ARReadNo += 1
+                ' A data line is a reply too, so the no-reply check ends here as well.
+                Timer21.Enabled = False
                 Exit Sub
             ElseIf Microsoft.VisualBasic.Mid(str, 5, 1) = "9" Then
                 ' "j49" at characters 3 to 5 marks the last line. It is stored at ARReadNo, so

@@ -19,6 +19,8 @@ Public Class BankGridTests
             f.DataGridViewBank(2, 1).Value = "127.5"
             Assert.Equal("127.50000", CStr(f.DataGridViewBank(2, 1).Value))
             Assert.Equal(127.5, h.Record("DataBank", 1, "Frequency"))
+            f.DataGridViewBank(2, 1).Value = "128.5.1"
+            Assert.Equal(128.5, h.Record("DataBank", 1, "Frequency"))
         End Using
     End Sub
 
@@ -40,6 +42,10 @@ Public Class BankGridTests
             f.BankDeleteToolStripMenuItem.PerformClick()
             Dim freqs = Harness.Column(f.DataGridViewBank, 2)
             Assert.Equal({"145.50000", "126.20000"}, freqs)
+            f.DataGridViewBank.CurrentCell = f.DataGridViewBank(2, 0) ' the channel shown above the grid
+            h.Answer(DialogResult.OK)
+            f.BankDeleteToolStripMenuItem.PerformClick()
+            Assert.Equal(1, h.Field("DataNo"))
         End Using
     End Sub
 

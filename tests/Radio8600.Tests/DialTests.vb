@@ -28,6 +28,8 @@ Public Class DialTests
             s.Open()
             Type(s.F, "3500")
             Assert.Equal("3000.00000", s.F.lblFrequency.Text)
+            Type(s.F, "")
+            Assert.Equal("", s.F.lblFrequency.Text)
         End Using
     End Sub
 

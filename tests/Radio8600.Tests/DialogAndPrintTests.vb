@@ -27,6 +27,13 @@ Public Class DialogAndPrintTests
             Assert.Equal("FM", item("BankTitle"))
             Assert.Equal("TOWER", item("MemoryTitle"))
             Assert.Equal(126.2, item("Frequency"))
+            f.DataGridViewBank.CurrentCell = f.DataGridViewBank(2, 1)
+            h.Answer(Sub(d)
+                         CType(d, ChCopyForm).cmbCopyDataBank.SelectedItem = "BANK-A"
+                         d.DialogResult = DialogResult.OK
+                     End Sub)
+            f.BankCopyToolStripMenuItem.PerformClick()
+            Assert.Equal({"145.50000", "126.20000", "126.20000", "433.00000"}, Harness.Column(f.DataGridViewBank, 2))
         End Using
     End Sub
 

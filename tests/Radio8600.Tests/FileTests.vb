@@ -13,13 +13,10 @@ Public Class FileTests
                End Sub
     End Function
 
-    ''' <summary>Initial.csv is written beside the program's assembly (My.Application.Info.DirectoryPath).</summary>
-    Private Shared ReadOnly SavedInitial As String = Path.Combine(Path.GetDirectoryName(GetType(Form1).Assembly.Location), "Initial.csv")
-
     <Fact>
     Public Sub MissingInitialFileAnsweredYesGivesTheDefaults()
         Using h As New Harness()
-            File.Delete(Path.Combine(h.Folder, "Initial.csv"))
+            File.Delete(Harness.InitialFile)
             h.Answer(DialogResult.OK)
             h.Answer(DialogResult.Yes)
             Dim f = h.Start()
@@ -48,22 +45,17 @@ Public Class FileTests
 
     <Fact>
     Public Sub ClosingWithYesSavesTheFilesAndTheNextStartReadsThem()
-        Try
-            Using h As New Harness()
-                Dim f = h.Start()
-                f.Bank0Title.Text = "HAMS"
-                f.TrackBarLevel.Value = 42
-                h.Answer(DialogResult.Yes)
-                f.Close()
-                Assert.Contains("""HAMS""", File.ReadAllText(Path.Combine(h.Folder, "Bank.csv")))
-                File.Copy(SavedInitial, Path.Combine(h.Folder, "Initial.csv"), True)
-                f = h.Start()
-                Assert.Equal("HAMS", f.cmdBank0.Text)
-                Assert.Equal(42, f.TrackBarLevel.Value)
-            End Using
-        Finally
-            File.Delete(SavedInitial)
-        End Try
+        Using h As New Harness()
+            Dim f = h.Start()
+            f.Bank0Title.Text = "HAMS"
+            f.TrackBarLevel.Value = 42
+            h.Answer(DialogResult.Yes)
+            f.Close()
+            Assert.Contains("""HAMS""", File.ReadAllText(Path.Combine(h.Folder, "Bank.csv")))
+            f = h.Start()
+            Assert.Equal("HAMS", f.cmdBank0.Text)
+            Assert.Equal(42, f.TrackBarLevel.Value)
+        End Using
     End Sub
 
     <Fact>
@@ -71,7 +63,12 @@ Public Class FileTests
         Using h As New Harness()
             File.WriteAllText(Path.Combine(h.Folder, "Other.csv"),
                 "#TRUE#,#FALSE#,118.1,""OFF"",""AM"",""25k"",""OFF"",#2024-01-15#,#0001-01-01 14:30:00#,0,""BANK-A"",""AIR"",""0"",""APP"",""Approach""" & vbCrLf)
+            File.WriteAllText(Path.Combine(h.Folder, "Broken.csv"), "#TRUE#,#FALSE#,118.1" & vbCrLf)
             Dim f = h.Start()
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.OpenFileDialogBank, "Broken.csv"))
+            f.バンクファイルを開くToolStripMenuItem.PerformClick()
+            Assert.Equal("Bank.csv", h.Record("Initial", 1, "I_BankFile"))
             h.Answer(DialogResult.No)
             h.Answer(Choose(h, Function(x) x.OpenFileDialogBank, "Other.csv"))
             f.バンクファイルを開くToolStripMenuItem.PerformClick()
@@ -104,7 +101,12 @@ Public Class FileTests
     Public Sub BandFileMenuOpensSavesAsAndCreates()
         Using h As New Harness()
             File.WriteAllText(Path.Combine(h.Folder, "Other.csv"), File.ReadAllText(Path.Combine(h.Folder, "Band.csv")).Replace("AM BCAST", "MW"))
+            File.WriteAllText(Path.Combine(h.Folder, "Broken.csv"), "BAND-A,ON" & vbCrLf)
             Dim f = h.Start()
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.OpenFileDialogBand, "Broken.csv"))
+            f.バンドファイルを開くToolStripMenuItem.PerformClick()
+            Assert.Equal("Band.csv", h.Record("Initial", 1, "I_BandFile"))
             h.Answer(DialogResult.No)
             h.Answer(Choose(h, Function(x) x.OpenFileDialogBand, "Other.csv"))
             f.バンドファイルを開くToolStripMenuItem.PerformClick()
@@ -123,7 +125,12 @@ Public Class FileTests
     Public Sub LogFileMenuOpensSavesAsAndCreates()
         Using h As New Harness()
             File.WriteAllText(Path.Combine(h.Folder, "Other.txt"), """older log""" & vbCrLf)
+            File.WriteAllText(Path.Combine(h.Folder, "Empty.txt"), "")
             Dim f = h.Start()
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.OpenFileDialogLog, "Empty.txt"))
+            f.ログファイルを開くToolStripMenuItem.PerformClick()
+            Assert.Equal("Log.txt", h.Record("Initial", 1, "I_LogFile"))
             h.Answer(DialogResult.No)
             h.Answer(Choose(h, Function(x) x.OpenFileDialogLog, "Other.txt"))
             f.ログファイルを開くToolStripMenuItem.PerformClick()
@@ -143,7 +150,12 @@ Public Class FileTests
     Public Sub SubtitleFileMenuOpensAndCreates()
         Using h As New Harness()
             File.WriteAllText(Path.Combine(h.Folder, "Other.csv"), "433,""UHF"",""Uhf call""" & vbCrLf)
+            File.WriteAllText(Path.Combine(h.Folder, "Broken.csv"), "433,UHF" & vbCrLf)
             Dim f = h.Start()
+            h.Answer(DialogResult.No)
+            h.Answer(Choose(h, Function(x) x.OpenFileDialogSubtitle, "Broken.csv"))
+            f.サブタイトルファイルを開くToolStripMenuItem.PerformClick()
+            Assert.Equal("Subtitle.csv", h.Record("Initial", 1, "I_SubtitleFile"))
             h.Answer(DialogResult.No)
             h.Answer(Choose(h, Function(x) x.OpenFileDialogSubtitle, "Other.csv"))
             f.サブタイトルファイルを開くToolStripMenuItem.PerformClick()

@@ -36,6 +36,11 @@ Public Class GridTests
             f.DataGridViewBand.CurrentCell = f.DataGridViewBand(5, 3)
             f.DataGridViewBand(5, 3).Value = "144.5"
             Assert.Equal(144.5, s.H.Record("DataBand", 3, "F_Frequency"))
+            f.DataGridViewBand(5, 3).Value = "144.5.2"
+            Assert.Equal(144.5, s.H.Record("DataBand", 3, "F_Frequency"))
+            f.DataGridViewBand.CurrentCell = f.DataGridViewBand(3, 3)
+            f.DataGridViewBand(3, 3).Value = ""
+            Assert.Equal({"25", "25k"}, {s.H.Record("DataBand", 3, "BandStep"), f.DataGridViewBand(3, 3).Value})
             s.H.CallPrivate("BandHeaderMouseClick")
             Assert.Equal("BAND-D", f.lblBandNo.Text)
             Assert.Equal("2M", f.lblBandTitle.Text)

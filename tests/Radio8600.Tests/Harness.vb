@@ -4,14 +4,15 @@ Imports System.Reflection
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Runs Form1 as the program does: from a working folder of data files, with each modal
-''' dialog answered in turn. TrialInput, shown on every start after the first during the trial,
+''' Runs Form1 as the program does: from a working folder of data files, with Initial.csv beside
+''' the program's assembly and each modal dialog answered in turn. TrialInput, shown on every start after the first during the trial,
 ''' is always answered OK.
 ''' </summary>
 Friend Class Harness
     Implements IDisposable
 
     Public ReadOnly Folder As String
+    Public Shared ReadOnly InitialFile As String = Path.Combine(Path.GetDirectoryName(GetType(Form1).Assembly.Location), "Initial.csv")
     Public Form As Form1
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
     Private ReadOnly Watch As New Timer With {.Interval = 100}
@@ -21,9 +22,10 @@ Friend Class Harness
     Public Sub New(Optional withFiles As Boolean = True)
         Folder = Path.Combine(Path.GetTempPath(), "radio8600-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Folder)
+        File.Delete(InitialFile)
         If withFiles Then
             For Each f In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data"))
-                File.Copy(f, Path.Combine(Folder, Path.GetFileName(f)))
+                File.Copy(f, If(Path.GetFileName(f) = "Initial.csv", InitialFile, Path.Combine(Folder, Path.GetFileName(f))))
             Next
         End If
         Environment.CurrentDirectory = Folder
@@ -118,6 +120,7 @@ Friend Class Harness
         Watch.Stop()
         Watch.Dispose()
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        File.Delete(InitialFile)
         Try
             Directory.Delete(Folder, True)
         Catch

@@ -135,11 +135,26 @@ Public Class ReceiverTests
     Public Sub WriteAllBankStoresTheFilesBanksInTheReceiver()
         Using s As New Session()
             s.Open()
+            s.F.DataGridViewBank.CurrentCell = s.F.DataGridViewBank(2, 0)
+            s.H.Answer(DialogResult.OK)
+            s.F.BankDeleteToolStripMenuItem.PerformClick()
             s.Transfer(s.F.cmdWriteBank, 20000)
+            s.F.cmdBank0.PerformClick()
+            Assert.Equal({"126.20000", "433.00000"}, Harness.Column(s.F.DataGridViewBank, 2))
             s.Transfer(s.F.cmdReadBank, 20000)
             Assert.Equal("HAM", s.F.cmdBank0.Text)
-            Assert.Equal({"145.50000", "126.20000", "433.00000"}, Harness.Column(s.F.DataGridViewBank, 2))
-            Assert.Equal({"CALL", "TOWER", "UHF"}, Harness.Column(s.F.DataGridViewBank, 12))
+            Assert.Equal({"126.20000", "433.00000"}, Harness.Column(s.F.DataGridViewBank, 2))
+            Assert.Equal({"TOWER", "UHF"}, Harness.Column(s.F.DataGridViewBank, 12))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ALineOfAMemoryDumpEndsTheNoReplyCheck()
+        Using h As New Harness()
+            Dim f = h.Start()
+            f.Timer21.Enabled = True
+            h.CallPrivate("AddData", "MXA00 MP0 RF0145500000 ST012500 AU0 MD1 AT0 TMCALL")
+            Assert.False(f.Timer21.Enabled)
         End Using
     End Sub
 

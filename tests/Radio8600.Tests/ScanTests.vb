@@ -23,6 +23,7 @@ Public Class ScanTests
             Slide(f.TrackBarPause, 1)
             f.DataGridViewBank(0, 1).Value = False ' TOWER out of the scan, the quiet UHF channel in
             f.DataGridViewBank(0, 2).Value = True
+            f.cmbStep.Text = "25k" ' the channels' 12.5k goes out with the first of them
             f.cmdSoftScan.PerformClick()
             Assert.True(Harness.WaitFor(Function() f.lblFrequency.Text.Trim() = "433.00000"), f.TxtMessage.Text)
             Assert.True(Harness.WaitFor(Function() f.lblFrequency.Text.Trim() = "145.50000" AndAlso f.lblSql.Text = "SQL"), f.TxtMessage.Text)
@@ -30,6 +31,7 @@ Public Class ScanTests
             Assert.Equal("145.50000", f.lblFrequency.Text.Trim())
             Assert.True(Harness.WaitFor(Function() f.lblFrequency.Text.Trim() = "433.00000", 3000), f.TxtMessage.Text)
             Assert.DoesNotContain("VF126.2", Lines(f))
+            Assert.Contains("ST12.5", Lines(f))
         End Using
     End Sub
 
@@ -68,10 +70,12 @@ Public Class ScanTests
             s.Open()
             s.Monitor()
             Slide(f.TrackBarPause, 1) ' the priority channel is active: listen 1 s, then go back
+            f.cmdAtt.PerformClick() ' the priority channel has no ATT, so it is switched off for it
             f.CmbPrioInterval.Text = "1s"
             f.cmdPrioSet.PerformClick()
             Assert.Equal("PRIO", f.lblPrio.Text)
             Assert.True(Harness.WaitFor(Function() Lines(f).Count(Function(l) l = "VF126.2") >= 2, 8000), f.TxtMessage.Text)
+            Assert.Contains("AT0", Lines(f).SkipWhile(Function(l) l <> "VF126.2"))
         End Using
     End Sub
 
