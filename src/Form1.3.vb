@@ -16,7 +16,6 @@ Partial Public Class Form1
         Dim data2b As Integer
         Dim data3b As Integer
         Dim ONsw As String = "ON"
-        Dim rebootsw As String = ""
         If Kiroku = "NO" And Delay = "Run" Then Kiroku = "OK"
         ' Each request toggles SrialCheck between 0 and 1. While it is 1, every command sent is
         ' also appended to TxtMessage.
