@@ -320,9 +320,9 @@ Partial Public Class Form1
         End Select      '各ボタンの背景色の設定
         Select Case lblPrio.Text
             Case "PRIO"
-                ' With Prio1 "ON" the button is red on white whatever Color3 is, so the theme
+                ' With PrioListening "ON" the button is red on white whatever Color3 is, so the theme
                 ' slider has no effect on it in that state.
-                If Prio1 = "ON" Then
+                If PrioListening = "ON" Then
                     cmdPrioSet.BackColor = System.Drawing.Color.Red
                     cmdPrioSet.ForeColor = System.Drawing.Color.White
                 Else

@@ -470,7 +470,7 @@ Partial Public Class Form1
             ' With the port closed, the priority memory's bank is mapped to an index (BANK-A to J
             ' = 0 to 9, BANK-a to j = 10 to 19). An unknown bank leaves lblFunction unchanged.
             If Port = "Open" Then
-                Prio1 = "ON"
+                PrioListening = "ON"
 
             ElseIf Port = "Close" Then
                 Select Case PrioData(0).BankNo
@@ -787,28 +787,28 @@ Partial Public Class Form1
         ElseIf Scan = "ON" And Me.lblFunction.Text <> "BAND" Then
             ' This clamps Ch in case the scan list shrank since the last tick.
             If Ch > Scandata_Size - 1 Then Ch = Scandata_Size - 1
-            ' CutAtt remembers the last attenuator command sent during the scan (1 = AT0, 2 =
+            ' SentAtt remembers the last attenuator command sent during the scan (1 = AT0, 2 =
             ' AT1), so AT is only sent when a channel's setting differs from the previous one.
-            If ScanBank(Ch).Att = "OFF" And Me.CutAtt <> 1 Then
+            If ScanBank(Ch).Att = "OFF" And Me.SentAtt <> 1 Then
                 Me.lblAtt.Text = ""
                 SerialPort1.Write("AT0" & vbCrLf)
                 If SrialCheck = 1 Then
                     Me.TxtMessage.Text &= vbCrLf & "AT0"
                 Else
                 End If
-                CutAtt = 1
+                SentAtt = 1
             End If
-            If ScanBank(Ch).Att = "ON" And Me.CutAtt <> 2 Then
+            If ScanBank(Ch).Att = "ON" And Me.SentAtt <> 2 Then
                 Me.lblAtt.Text = "ATT"
                 SerialPort1.Write("AT1" & vbCrLf)
                 If SrialCheck = 1 Then
                     Me.TxtMessage.Text &= vbCrLf & "AT1"
                 Else
                 End If
-                CutAtt = 2
+                SentAtt = 2
             End If
             If ScanBank(Ch).Auto = "ON" Then
-                If CutAuto <> 1 Then
+                If SentAuto <> 1 Then
                     Me.lblMode.Text = "AUTO"
                     SerialPort1.Write("AU1" & vbCrLf)
                     If SrialCheck = 1 Then
@@ -816,12 +816,12 @@ Partial Public Class Form1
                     Else
                     End If
                     Me.lblStep.ForeColor = System.Drawing.Color.Gray
-                    CutAuto = 1
+                    SentAuto = 1
                 End If
 
-                ' Resetting CutMd to 0 forces the next non-AUTO channel to resend its MD command,
+                ' Resetting SentMd to 0 forces the next non-AUTO channel to resend its MD command,
                 ' even if its mode matches the one before AUTO.
-                CutMd = 0
+                SentMd = 0
                 ONsw = "OFF"
 
             Else
@@ -830,104 +830,104 @@ Partial Public Class Form1
                     Case "WFM"
                         data1 = "0"
                         Me.lblMode.Text = "WFM"
-                        ' CutMd holds the mode index plus one (WFM = 1 to NAM = 9), so MD is
+                        ' SentMd holds the mode index plus one (WFM = 1 to NAM = 9), so MD is
                         ' skipped when consecutive channels share a mode.
-                        If Me.CutMd <> 1 Then
+                        If Me.SentMd <> 1 Then
                             SerialPort1.Write("MD" & data1 & vbCrLf)
                             If SrialCheck = 1 Then
                                 Me.TxtMessage.Text &= vbCrLf & "MD" & data1
                             Else
                             End If
                         End If
-                        CutMd = 1
+                        SentMd = 1
                     Case "NFM"
                         data1 = "1"
                         Me.lblMode.Text = "NFM"
-                        If Me.CutMd <> 2 Then
+                        If Me.SentMd <> 2 Then
                             SerialPort1.Write("MD" & data1 & vbCrLf)
                             If SrialCheck = 1 Then
                                 Me.TxtMessage.Text &= vbCrLf & "MD" & data1
                             Else
                             End If
                         End If
-                        CutMd = 2
+                        SentMd = 2
                     Case "AM"
                         data1 = "2"
                         Me.lblMode.Text = "AM"
-                        If CutMd <> 3 Then
+                        If SentMd <> 3 Then
                             SerialPort1.Write("MD" & data1 & vbCrLf)
                             If SrialCheck = 1 Then
                                 Me.TxtMessage.Text &= vbCrLf & "MD" & data1
                             Else
                             End If
                         End If
-                        CutMd = 3
+                        SentMd = 3
                     Case "USB"
                         data1 = "3"
                         Me.lblMode.Text = "USB"
-                        If CutMd <> 4 Then
+                        If SentMd <> 4 Then
                             SerialPort1.Write("MD" & data1 & vbCrLf)
                             If SrialCheck = 1 Then
                                 Me.TxtMessage.Text &= vbCrLf & "MD" & data1
                             Else
                             End If
                         End If
-                        CutMd = 4
+                        SentMd = 4
                     Case "LSB"
                         data1 = "4"
                         Me.lblMode.Text = "LSB"
-                        If Me.CutMd <> 5 Then
+                        If Me.SentMd <> 5 Then
                             SerialPort1.Write("MD" & data1 & vbCrLf)
                             If SrialCheck = 1 Then
                                 Me.TxtMessage.Text &= vbCrLf & "MD" & data1
                             Else
                             End If
                         End If
-                        CutMd = 5
+                        SentMd = 5
                     Case "CW"
                         data1 = "5"
                         Me.lblMode.Text = "CW"
-                        If CutMd <> 6 Then
+                        If SentMd <> 6 Then
                             SerialPort1.Write("MD" & data1 & vbCrLf)
                             If SrialCheck = 1 Then
                                 Me.TxtMessage.Text &= vbCrLf & "MD" & data1
                             Else
                             End If
                         End If
-                        CutMd = 6
+                        SentMd = 6
                     Case "SFM"
                         data1 = "6"
                         Me.lblMode.Text = "SFM"
-                        If Me.CutMd <> 7 Then
+                        If Me.SentMd <> 7 Then
                             SerialPort1.Write("MD" & data1 & vbCrLf)
                             If SrialCheck = 1 Then
                                 Me.TxtMessage.Text &= vbCrLf & "MD" & data1
                             Else
                             End If
                         End If
-                        CutMd = 7
+                        SentMd = 7
                     Case "WAM"
                         data1 = "7"
                         Me.lblMode.Text = "WAM"
-                        If Me.CutMd <> 8 Then
+                        If Me.SentMd <> 8 Then
                             SerialPort1.Write("MD" & data1 & vbCrLf)
                             If SrialCheck = 1 Then
                                 Me.TxtMessage.Text &= vbCrLf & "MD" & data1
                             Else
                             End If
                         End If
-                        CutMd = 8
+                        SentMd = 8
                     Case "NAM"
                         data1 = "8"
                         Me.lblMode.Text = "NAM"
-                        If CutMd <> 9 Then
+                        If SentMd <> 9 Then
                             SerialPort1.Write("MD" & data1 & vbCrLf)
                             If SrialCheck = 1 Then
                                 Me.TxtMessage.Text &= vbCrLf & "MD" & data1
                             Else
                             End If
                         End If
-                        CutMd = 9
+                        SentMd = 9
                 End Select
                 If ONsw = "OFF" Then
 
@@ -951,8 +951,8 @@ Partial Public Class Form1
                 Me.lblStep.Text = Space(5 - Len(ScanBank(Ch).M_Step)) & ScanBank(Ch).M_Step
 
                 Me.cmbStep.Text = ScanBank(Ch).M_Step & "k"
-                ' Clearing CutAuto makes the next AUTO channel send AU1 again.
-                CutAuto = 0
+                ' Clearing SentAuto makes the next AUTO channel send AU1 again.
+                SentAuto = 0
 
             End If
             Me.lblFrequency.Text = Space(10 - Len(Format(ScanBank(Ch).Frequency, "0.00000"))) & Format(ScanBank(Ch).Frequency, "0.00000")
@@ -993,9 +993,9 @@ Partial Public Class Form1
                 HardScan = "OFF"
                 BandHardScanSwOFF = "ON"
                 Exit Sub
-            ElseIf OptionCheckBox.Checked = True And Count = 0 Then
+            ElseIf OptionCheckBox.Checked = True And OptionPrioStarted = 0 Then
                 PrioBegin = "ON"
-                Count = 1
+                OptionPrioStarted = 1
                 Exit Sub
             Else
                 Timer1.Interval = 100
@@ -1114,13 +1114,13 @@ Partial Public Class Form1
 
             End Select
             ' Bar height is the signal value divided by 13. For example, 130 gives a 10 px bar.
-            Y_position = CDec(ProgressBar.Value / 13)
+            BarHeight = CDec(ProgressBar.Value / 13)
             If (Val(Me.lblScope_F.Text) <= X_position <= Val(Me.lblScope_E.Text)) Then
 
                 ' The 20 px band above the baseline is wiped in the background colour before the
                 ' new bar is drawn, so only the latest bar stays visible.
                 Me.PanelBox.DrawLine(New Pen(Color.FromArgb(255, Color1, 0), 20), 0, Me.Panel2.Location.Y - 10, 996, Me.Panel2.Location.Y - 10)
-                Me.PanelBox.DrawLine(New Pen(Color.Red, 3), 18 + Int(X_position), Me.Panel2.Location.Y, 18 + Int(X_position), CDec(Me.Panel2.Location.Y - Y_position))
+                Me.PanelBox.DrawLine(New Pen(Color.Red, 3), 18 + Int(X_position), Me.Panel2.Location.Y, 18 + Int(X_position), CDec(Me.Panel2.Location.Y - BarHeight))
                 Me.PanelBox.DrawLine(New Pen(Color.Blue, 3), 18 + Int(X_position), Me.Panel2.Location.Y + 1, 18 + Int(X_position), Me.Panel2.Location.Y + 3)
                 Me.PanelBox.DrawLine(New Pen(Color.White, 3), 18 + Int(X_position), Me.Panel2.Location.Y + 3, 18 + Int(X_position), Me.Panel2.Location.Y + 5)
             End If

@@ -680,7 +680,7 @@ Partial Public Class Form1
 
         ' Text changes request a frequency send only in DIAL view, when no priority state is
         ' active.
-        If Port = "Open" And PrioBegin = "OFF" And PrioDialEnd = "OFF" And Prio1 = "OFF" And lblFunction.Text = "DIAL" Then
+        If Port = "Open" And PrioBegin = "OFF" And PrioDialEnd = "OFF" And PrioListening = "OFF" And lblFunction.Text = "DIAL" Then
             FrequencyChange = "ON"
         End If
 

@@ -12,9 +12,9 @@ Partial Public Class Form1
         ' digits, for example "cmdBank12" gives "12". Renaming the buttons breaks the Select Case
         ' below.
         lblFunction.Text = Mid(CType(sender, Button).Name, 8)
-        CutAtt = 0
-        CutAuto = 0
-        CutMd = 0
+        SentAtt = 0
+        SentAuto = 0
+        SentMd = 0
         Kiroku = "NO"
         ' Recording stays armed while a soft scan runs. It is only disarmed when no scan is
         ' active.
@@ -350,14 +350,14 @@ Partial Public Class Form1
         Timer3.Interval = CDbl(Microsoft.VisualBasic.Left(CmbPrioInterval.Text, Len(CmbPrioInterval.Text) - 1)) * 1000
     End Sub
     ''' <summary>
-    ''' Runs only while neither write button is highlighted and Prio1 is "OFF". It copies the
+    ''' Runs only while neither write button is highlighted and PrioListening is "OFF". It copies the
     ''' current display state into the Temp fields and then raises Prio.
     ''' </summary>
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
 
         If cmdWriteBank.BackColor = Color.White And cmdWriteSearch.BackColor = Color.White Then
 
-            If Prio1 = "OFF" Then
+            If PrioListening = "OFF" Then
 
                 TempFunction = lblFunction.Text
                 TempMode = lblMode.Text

@@ -57,9 +57,9 @@ Partial Public Class Form1
             ElseIf Prio <> "ON" And ProgressBar.Value <= ScanLevel And Delay = "Run" Then
                 Pause = "Stop"
                 Timer5.Enabled = False
-                If Prio1 = "ON" Then
+                If PrioListening = "ON" Then
                     PrioDialEnd = "ON"
-                    Prio1 = "OFF"
+                    PrioListening = "OFF"
                     Ch = TempCh
                     Beginning = TempBeginning
                 ElseIf ScanSw = "ON" Then
@@ -100,8 +100,8 @@ Partial Public Class Form1
                         End If
                         Timer5.Enabled = True
                     ElseIf Pause = "Run" Then
-                        If Prio1 = "ON" Then
-                            Prio1 = "OFF"
+                        If PrioListening = "ON" Then
+                            PrioListening = "OFF"
                             Ch = TempCh
                             Beginning = TempBeginning
                             PrioDialEnd = "ON"
@@ -385,7 +385,7 @@ Partial Public Class Form1
 
         PortClose()
 
-        Count = 0
+        OptionPrioStarted = 0
         ScanSw = "OFF"
         Scan = "OFF"
         Ch = 0

@@ -207,15 +207,15 @@ Partial Public Class Form1
 	Private Sub LogKiroku()
 		' Writes one formatted line to each memo box for the current hit, in the layout that
 		' matches the scan mode.
-		Dim Hairetu As String = ""
+		Dim ShortMemoryName As String = ""
 
 		' Nothing is logged unless the port is "Open" and Normal is selected.
 		If Port = "Open" And rdoNormal.Checked = True Then
 			' A line is appended only when the frequency or the minute differs from the last call.
 			' The same frequency twice within 12:34 logs once, and again at 12:35 logs a second
 			' line.
-			FrequencyTemp = lblFrequency.Text
-			NowTemp = Format(Now, "HH:mm")
+			LogFrequency = lblFrequency.Text
+			LogMinute = Format(Now, "HH:mm")
 			'============================================================ 
 			'[BAND]メモリーされた周波数を一時的にMessage Boxに記録 
 			'============================================================ 
@@ -223,103 +223,103 @@ Partial Public Class Form1
 				' Log layout: frequency right-aligned in 11 characters, mode in 5, signal in 4 and
 				' title padded to 13. For example, "145.50000" (9 characters) gets 2 leading
 				' spaces. Space throws on a negative count, so longer label text fails here.
-				Dim mesg0 As String = Format(Now(), "yyyy/MM/dd HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
+				Dim DatedLine As String = Format(Now(), "yyyy/MM/dd HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
 								  Space(5 - Len(lblMode.Text)) & lblMode.Text & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblMemoryTitle.Text & Space(13 - Len(lblMemoryTitle.Text)) & lblMemoryName.Text
 				If Len(lblMemoryName.Text) > 15 Then
-					Hairetu = Strings.Left(lblMemoryName.Text, 15)
+					ShortMemoryName = Strings.Left(lblMemoryName.Text, 15)
 				Else
-					Hairetu = lblMemoryName.Text
+					ShortMemoryName = lblMemoryName.Text
 				End If
 				' TxtMemo_org gets the dated line with the full name; TxtMemo gets the time-only
 				' line with the name cut to 15 characters.
-				Dim mesg As String = Format(Now(), "HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
-								  Space(5 - Len(lblMode.Text)) & lblMode.Text & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblMemoryTitle.Text & Space(13 - Len(lblMemoryTitle.Text)) & Hairetu
-				If FrequencyTemp2 <> FrequencyTemp Or NowTemp2 <> NowTemp Then
-					TxtMemo_org.Text = TxtMemo_org.Text & vbCrLf & mesg0
-					TxtMemo.Text = TxtMemo.Text & vbCrLf & mesg
+				Dim TimeLine As String = Format(Now(), "HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
+								  Space(5 - Len(lblMode.Text)) & lblMode.Text & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblMemoryTitle.Text & Space(13 - Len(lblMemoryTitle.Text)) & ShortMemoryName
+				If LastLogFrequency <> LogFrequency Or LastLogMinute <> LogMinute Then
+					TxtMemo_org.Text = TxtMemo_org.Text & vbCrLf & DatedLine
+					TxtMemo.Text = TxtMemo.Text & vbCrLf & TimeLine
 				End If
 				' The last values are stored even when nothing was appended, so a held signal
 				' keeps being suppressed until the frequency or minute changes.
-				FrequencyTemp2 = FrequencyTemp
-				NowTemp2 = NowTemp
+				LastLogFrequency = LogFrequency
+				LastLogMinute = LogMinute
 
 			ElseIf lblFunction.Text <> "BAND" And ScanSw = "ON" Then
-				Dim mesg1 As String = Format(Now(), "yyyy/MM/dd HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
+				Dim DatedLine As String = Format(Now(), "yyyy/MM/dd HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
 								  Space(5 - Len(lblMode.Text)) & lblMode.Text & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblMemoryTitle.Text & Space(13 - Len(lblMemoryTitle.Text)) & lblMemoryName.Text
 				If Len(lblMemoryName.Text) > 15 Then
-					Hairetu = Strings.Left(lblMemoryName.Text, 15)
+					ShortMemoryName = Strings.Left(lblMemoryName.Text, 15)
 				Else
-					Hairetu = lblMemoryName.Text
+					ShortMemoryName = lblMemoryName.Text
 				End If
-				Dim mesg00 As String = Format(Now(), "HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
-								  Space(5 - Len(lblMode.Text)) & lblMode.Text & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblMemoryTitle.Text & Space(13 - Len(lblMemoryTitle.Text)) & Hairetu
-				If FrequencyTemp2 <> FrequencyTemp Or NowTemp2 <> NowTemp Then
-					TxtMemo_org.Text = TxtMemo_org.Text & vbCrLf & mesg1
-					TxtMemo.Text = TxtMemo.Text & vbCrLf & mesg00
+				Dim TimeLine As String = Format(Now(), "HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
+								  Space(5 - Len(lblMode.Text)) & lblMode.Text & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblMemoryTitle.Text & Space(13 - Len(lblMemoryTitle.Text)) & ShortMemoryName
+				If LastLogFrequency <> LogFrequency Or LastLogMinute <> LogMinute Then
+					TxtMemo_org.Text = TxtMemo_org.Text & vbCrLf & DatedLine
+					TxtMemo.Text = TxtMemo.Text & vbCrLf & TimeLine
 				End If
-				FrequencyTemp2 = FrequencyTemp
-				NowTemp2 = NowTemp
+				LastLogFrequency = LogFrequency
+				LastLogMinute = LogMinute
 
 			ElseIf lblFunction.Text = "BAND" And HardScan = "ON" Then
 				' Hard-scan lines leave the mode column blank and show the band number in place of
 				' the title. The name is cut to 18 characters here.
-				Dim mesg1 As String = Format(Now(), "yyyy/MM/dd HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
+				Dim DatedLine As String = Format(Now(), "yyyy/MM/dd HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
 								  Space(5) & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblBandNo.Text & Space(1) & lblMemoryName.Text
 
 				If Len(lblMemoryName.Text) > 18 Then
-					Hairetu = Strings.Left(lblMemoryName.Text, 18)
+					ShortMemoryName = Strings.Left(lblMemoryName.Text, 18)
 				Else
-					Hairetu = lblMemoryName.Text
+					ShortMemoryName = lblMemoryName.Text
 				End If
-				Dim mesg11 As String = Format(Now(), "HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
-								  Space(5) & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblBandNo.Text & Space(1) & Hairetu
-				If FrequencyTemp2 <> FrequencyTemp Or NowTemp2 <> NowTemp Then
-					TxtMemo_org.Text = TxtMemo_org.Text & vbCrLf & mesg1
-					TxtMemo.Text = TxtMemo.Text & vbCrLf & mesg11
+				Dim TimeLine As String = Format(Now(), "HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
+								  Space(5) & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblBandNo.Text & Space(1) & ShortMemoryName
+				If LastLogFrequency <> LogFrequency Or LastLogMinute <> LogMinute Then
+					TxtMemo_org.Text = TxtMemo_org.Text & vbCrLf & DatedLine
+					TxtMemo.Text = TxtMemo.Text & vbCrLf & TimeLine
 				End If
-				FrequencyTemp2 = FrequencyTemp
-				NowTemp2 = NowTemp
+				LastLogFrequency = LogFrequency
+				LastLogMinute = LogMinute
 
 			ElseIf lblFunction.Text <> "BAND" And HardScan = "ON" Then
 				' The memory number is trimmed and right-aligned in 2 places after "No", so "5"
 				' becomes "No 5". It must not exceed 2 characters.
-				Dim mesg3 As String = Format(Now(), "yyyy/MM/dd HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
+				Dim DatedLine As String = Format(Now(), "yyyy/MM/dd HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
 								  Space(5) & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblBankNo.Text & Space(1) & Space(4 - Len(lblMemoryNo.Text)) & "No" & Space(2 - Trim(lblMemoryNo.Text).Length) & Trim(lblMemoryNo.Text) & Space(1) & lblMemoryName.Text
 				If Len(lblMemoryName.Text) > 16 Then
-					Hairetu = Strings.Left(lblMemoryName.Text, 16)
+					ShortMemoryName = Strings.Left(lblMemoryName.Text, 16)
 				Else
-					Hairetu = lblMemoryName.Text
+					ShortMemoryName = lblMemoryName.Text
 				End If
-				Dim mesg33 As String = Format(Now(), "HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
-								  Space(5) & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblBankNo.Text & Space(1) & Space(4 - Len(lblMemoryNo.Text)) & "No" & Space(2 - Trim(lblMemoryNo.Text).Length) & Trim(lblMemoryNo.Text) & Space(1) & Hairetu
-				If FrequencyTemp2 <> FrequencyTemp Or NowTemp2 <> NowTemp Then
-					TxtMemo_org.Text = TxtMemo_org.Text & vbCrLf & mesg3
-					TxtMemo.Text = TxtMemo.Text & vbCrLf & mesg33
+				Dim TimeLine As String = Format(Now(), "HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
+								  Space(5) & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblBankNo.Text & Space(1) & Space(4 - Len(lblMemoryNo.Text)) & "No" & Space(2 - Trim(lblMemoryNo.Text).Length) & Trim(lblMemoryNo.Text) & Space(1) & ShortMemoryName
+				If LastLogFrequency <> LogFrequency Or LastLogMinute <> LogMinute Then
+					TxtMemo_org.Text = TxtMemo_org.Text & vbCrLf & DatedLine
+					TxtMemo.Text = TxtMemo.Text & vbCrLf & TimeLine
 				End If
-				FrequencyTemp2 = FrequencyTemp
-				NowTemp2 = NowTemp
+				LastLogFrequency = LogFrequency
+				LastLogMinute = LogMinute
 
 
 			ElseIf lblFunction.Text <> "BAND" And ScanSw = "OFF" And HardScan = "OFF" Then
-				Dim mesg3 As String = Format(Now(), "yyyy/MM/dd HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
+				Dim DatedLine As String = Format(Now(), "yyyy/MM/dd HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
 								  Space(5 - Len(lblMode.Text)) & lblMode.Text & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblMemoryTitle.Text & Space(13 - Len(lblMemoryTitle.Text)) & lblMemoryName.Text
 
 
 				If Len(lblMemoryName.Text) > 15 Then
-					Hairetu = Strings.Left(lblMemoryName.Text, 15)
+					ShortMemoryName = Strings.Left(lblMemoryName.Text, 15)
 				Else
-					Hairetu = lblMemoryName.Text
+					ShortMemoryName = lblMemoryName.Text
 				End If
 
-				Dim mesg33 As String = Format(Now(), "HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
-					  Space(5 - Len(lblMode.Text)) & lblMode.Text & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblMemoryTitle.Text & Space(13 - Len(lblMemoryTitle.Text)) & Hairetu
+				Dim TimeLine As String = Format(Now(), "HH:mm") & Space(11 - Len(lblFrequency.Text)) & lblFrequency.Text & _
+					  Space(5 - Len(lblMode.Text)) & lblMode.Text & Space(4 - Len(Format(ProgressBar.Value, "000"))) & Format(ProgressBar.Value, "000") & Space(1) & lblMemoryTitle.Text & Space(13 - Len(lblMemoryTitle.Text)) & ShortMemoryName
 
-				If FrequencyTemp2 <> FrequencyTemp Or NowTemp2 <> NowTemp Then
-					TxtMemo_org.Text = TxtMemo_org.Text & vbCrLf & mesg3
-					TxtMemo.Text = TxtMemo.Text & vbCrLf & mesg33
+				If LastLogFrequency <> LogFrequency Or LastLogMinute <> LogMinute Then
+					TxtMemo_org.Text = TxtMemo_org.Text & vbCrLf & DatedLine
+					TxtMemo.Text = TxtMemo.Text & vbCrLf & TimeLine
 				End If
-				FrequencyTemp2 = FrequencyTemp
-				NowTemp2 = NowTemp
+				LastLogFrequency = LogFrequency
+				LastLogMinute = LogMinute
 
 			End If
 

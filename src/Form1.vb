@@ -32,13 +32,13 @@ Partial Public Class Form1
     Private SrialCheckSw As String = "OFF"  '1:0.1 秒毎 0:エラー表示(SRW,SRG)
     Private SrialCheck As Integer = 0
     Private Speed As Integer = 0
-    Private Count As Integer = 0
+    Private OptionPrioStarted As Integer = 0
     Private Scan As String = "OFF"
-    Private CutAtt As Integer = 0
-    Private CutAuto As Integer = 0
-    Private CutMd As Integer = 0
+    Private SentAtt As Integer = 0
+    Private SentAuto As Integer = 0
+    Private SentMd As Integer = 0
     Private X_position As Decimal = 0
-    Private Y_position As Decimal = 0
+    Private BarHeight As Decimal = 0
     Private PrioNow As String = "OFF"
     Private LcdBritnessChange As String = "OFF"
     Private DelayChange As String = "OFF"
@@ -106,7 +106,7 @@ Partial Public Class Form1
     Private BandHardScanSwOFF As String = "OFF"  'Stopはキーボードから指示2012.7.22
     Private Scandata_Size As Integer = 0
     Private Prio As String = "OFF"
-    Private Prio1 As String = "OFF"
+    Private PrioListening As String = "OFF"
 
     Private TempFunction As String = ""
     Private TempMode As String = ""
@@ -131,10 +131,10 @@ Partial Public Class Form1
     Private PrioDialEnd As String = "OFF"
     Private Kakikomi As String = "OK"
     Private Temp_Size As Integer = 0
-    Private FrequencyTemp As String = ""
-    Private FrequencyTemp2 As String = ""
-    Private NowTemp As String = ""
-    Private NowTemp2 As String = ""
+    Private LogFrequency As String = ""
+    Private LastLogFrequency As String = ""
+    Private LogMinute As String = ""
+    Private LastLogMinute As String = ""
     Private Kiroku As String = "OK"
     Private SelectMemory As String = "OFF"
     Private BankSelectRowNonScan As Integer = 0 'SelectMemoryの行取得用
