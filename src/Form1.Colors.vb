@@ -456,10 +456,10 @@ Partial Public Class Form1
         Color2 = 110
         Color3 = 165
         Color4 = 227
-        TrackBarColor1.Value = 216
-        TrackBarColor2.Value = 110
-        TrackBarColor3.Value = 165
-        TrackBarColor4.Value = 227
+        TrackBarColor1.Value = Color1
+        TrackBarColor2.Value = Color2
+        TrackBarColor3.Value = Color3
+        TrackBarColor4.Value = Color4
     End Sub
 
     ''' <summary>

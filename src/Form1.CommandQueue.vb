@@ -10,11 +10,11 @@ Partial Public Class Form1
         ' ElseIf chain in a fixed order. A flag set while another is pending therefore waits until
         ' every earlier flag has been cleared. Ticks that reach the end switch Timer2 off, so
         ' something else must re-enable it before the next step runs.
-        Dim data1b As Decimal = Nothing
-        Dim data1 As String = ""
+        Dim PrioFrequency As Decimal = Nothing
+        Dim ModeDigit As String = ""
         Dim YajirusiFreq As String = ""
-        Dim data2b As Integer
-        Dim data3b As Integer
+        Dim BandRow As Integer
+        Dim TempRow As Integer
         Dim ONsw As String = "ON"
         If Kiroku = "NO" And Delay = "Run" Then Kiroku = "OK"
         ' Each request toggles SrialCheck between 0 and 1. While it is 1, every command sent is
@@ -52,9 +52,9 @@ Partial Public Class Form1
                 Else
                 End If
             ElseIf 0 < Me.TrackBarDelay.Value And Me.TrackBarDelay.Value < 10 Then
-                SerialPort1.Write("DD" & Format(Val(Me.TrackBarDelay.Value) * 10, "00") & vbCrLf)
+                SerialPort1.Write("DD" & Format(Me.TrackBarDelay.Value * 10, "00") & vbCrLf)
                 If SrialCheck = 1 Then
-                    Me.TxtMessage.Text &= vbCrLf & "DD" & Format(Val(Me.TrackBarDelay.Value) * 10, "00")
+                    Me.TxtMessage.Text &= vbCrLf & "DD" & Format(Me.TrackBarDelay.Value * 10, "00")
                 Else
                 End If
             ElseIf Me.TrackBarDelay.Value = 10 Then
@@ -290,10 +290,8 @@ Partial Public Class Form1
         ElseIf SelectTempMemory = "ON" Then
             ' The temp memory row uses column 2 for frequency, 3 for mode, 4 for step and 5 for
             ' ATT. Attenuator, AUTO or step and mode are sent first, and the frequency last.
-            Dim pos As Point
-            pos = DataGridViewTemp.CurrentCellAddress
-            data3b = pos.Y
-            Select Case Me.DataGridViewTemp.Item(5, data3b).Value
+            TempRow = DataGridViewTemp.CurrentCellAddress.Y
+            Select Case Me.DataGridViewTemp.Item(5, TempRow).Value
                 Case "OFF"
                     SerialPort1.Write("AT0" & vbCrLf)
                     If SrialCheck = 1 Then
@@ -307,13 +305,13 @@ Partial Public Class Form1
                     Else
                     End If
             End Select
-            If (Me.DataGridViewTemp.Item(3, data3b).Value = "AUTO") Then
+            If (Me.DataGridViewTemp.Item(3, TempRow).Value = "AUTO") Then
                 SerialPort1.Write("AU1" & vbCrLf)
                 If SrialCheck = 1 Then
                     Me.TxtMessage.Text &= vbCrLf & "AU1"
                 Else
                 End If
-            ElseIf Me.DataGridViewTemp.Item(3, data3b).Value <> "AUTO" Then
+            ElseIf Me.DataGridViewTemp.Item(3, TempRow).Value <> "AUTO" Then
                 SerialPort1.Write("AU0" & vbCrLf)
                 If SrialCheck = 1 Then
                     Me.TxtMessage.Text &= vbCrLf & "AU0"
@@ -321,13 +319,13 @@ Partial Public Class Form1
                 End If
 
                 ' Step and mode are only sent for non-AUTO rows.
-                SerialPort1.Write("ST" & Me.DataGridViewTemp.Item(4, data3b).Value & Chr(13) & Chr(10))
+                SerialPort1.Write("ST" & Me.DataGridViewTemp.Item(4, TempRow).Value & vbCrLf)
                 If SrialCheck = 1 Then
-                    Me.TxtMessage.Text &= vbCrLf & "ST" & Me.DataGridViewTemp.Item(4, data3b).Value
+                    Me.TxtMessage.Text &= vbCrLf & "ST" & Me.DataGridViewTemp.Item(4, TempRow).Value
                 Else
                 End If
 
-                Select Case Me.DataGridViewTemp.Item(3, data3b).Value
+                Select Case Me.DataGridViewTemp.Item(3, TempRow).Value
                     Case "WFM"
                         SerialPort1.Write("MD0" & vbCrLf)
                         If SrialCheck = 1 Then
@@ -384,9 +382,9 @@ Partial Public Class Form1
                         End If
                 End Select
             End If
-            SerialPort1.Write("VF" & Me.DataGridViewTemp.Item(2, data3b).Value & Chr(13) & Chr(10))
+            SerialPort1.Write("VF" & Me.DataGridViewTemp.Item(2, TempRow).Value & vbCrLf)
             If SrialCheck = 1 Then
-                Me.TxtMessage.Text &= vbCrLf & "VF" & Me.DataGridViewTemp.Item(2, data3b).Value
+                Me.TxtMessage.Text &= vbCrLf & "VF" & Me.DataGridViewTemp.Item(2, TempRow).Value
             Else
             End If
             SelectTempMemory = "OFF"
@@ -405,12 +403,12 @@ Partial Public Class Form1
             Me.lblMemoryNo.Visible = True
             Me.lblCH.Visible = True
             Me.lblMemoryName.Visible = True
-            data1b = PrioData(0).Frequency
+            PrioFrequency = PrioData(0).Frequency
 
             ' This right-aligns the frequency to 10 characters. For example, 145.5 becomes
             ' "145.50000" with one leading space. Values of 10000 or more make the pad length
             ' negative, which Space rejects with an exception.
-            Me.lblFrequency.Text = Space(10 - Len(Format(data1b, "0.00000"))) & Format(data1b, "0.00000")
+            Me.lblFrequency.Text = Space(10 - Len(Format(PrioFrequency, "0.00000"))) & Format(PrioFrequency, "0.00000")
             ' Str adds a leading space for non-negative numbers. For example, 5 becomes " 5" and
             ' then "   5" after padding to 4.
             Me.lblMemoryNo.Text = Space(4 - Len(Str(PrioData(0).MemoryNo))) & Str(PrioData(0).MemoryNo)
@@ -452,7 +450,7 @@ Partial Public Class Form1
             End If
             ' If the receiver is already on the priority frequency, only LM is sent. Val ignores
             ' the padding spaces in the comparison.
-            If Val(TempFrequency) = Val(PrioData(0).Frequency) Then
+            If Val(TempFrequency) = PrioData(0).Frequency Then
                 SerialPort1.Write("LM" & vbCrLf)
                 If SrialCheck = 1 Then
                     Me.TxtMessage.Text &= vbCrLf & "LM"
@@ -611,7 +609,7 @@ Partial Public Class Form1
 
             ' When the saved frequency equals the priority frequency, LM is sent instead of VF.
             ' Otherwise the saved text is shown and sent trimmed.
-            If Val(TempFrequency) = Val(PrioData(0).Frequency) Then
+            If Val(TempFrequency) = PrioData(0).Frequency Then
                 SerialPort1.Write("LM" & vbCrLf)
                 If SrialCheck = 1 Then
                     Me.TxtMessage.Text &= vbCrLf & "LM"
@@ -646,13 +644,11 @@ Partial Public Class Form1
             BankHardScanSwOFF = "OFF"
         ElseIf BandHardScanSw = "ON" Then
 
-            Dim pos As Point
-            pos = DataGridViewBand.CurrentCellAddress
-            data2b = pos.Y
+            BandRow = DataGridViewBand.CurrentCellAddress.Y
             ' Column 0 of the selected band row is passed with SS.
-            SerialPort1.Write("SS" & Me.DataGridViewBand.Item(0, data2b).Value & Chr(13) & Chr(10))
+            SerialPort1.Write("SS" & Me.DataGridViewBand.Item(0, BandRow).Value & vbCrLf)
             If SrialCheck = 1 Then
-                Me.TxtMessage.Text &= vbCrLf & "SS" & Me.DataGridViewBand.Item(0, data2b).Value
+                Me.TxtMessage.Text &= vbCrLf & "SS" & Me.DataGridViewBand.Item(0, BandRow).Value
             Else
             End If
             BandHardScanSw = "OFF"
@@ -762,9 +758,9 @@ Partial Public Class Form1
             ' keeps the frequency just sent. For example, 100.000 with BandStep 0.025 sends VF100
             ' and leaves Beginning at 100.025.
             Me.lblFrequency.Text = Space(10 - Len(Format(Beginning, "0.00000"))) & Format(Beginning, "0.00000")
-            SerialPort1.Write("VF" & Trim(Beginning) & vbCrLf)
+            SerialPort1.Write("VF" & Beginning & vbCrLf)
             If SrialCheck = 1 Then
-                Me.TxtMessage.Text &= vbCrLf & "VF" & Trim(Beginning)
+                Me.TxtMessage.Text &= vbCrLf & "VF" & Beginning
             Else
             End If
 
@@ -828,102 +824,102 @@ Partial Public Class Form1
 
                 Select Case ScanBank(Ch).Mode
                     Case "WFM"
-                        data1 = "0"
+                        ModeDigit = "0"
                         Me.lblMode.Text = "WFM"
                         ' SentMd holds the mode index plus one (WFM = 1 to NAM = 9), so MD is
                         ' skipped when consecutive channels share a mode.
                         If Me.SentMd <> 1 Then
-                            SerialPort1.Write("MD" & data1 & vbCrLf)
+                            SerialPort1.Write("MD" & ModeDigit & vbCrLf)
                             If SrialCheck = 1 Then
-                                Me.TxtMessage.Text &= vbCrLf & "MD" & data1
+                                Me.TxtMessage.Text &= vbCrLf & "MD" & ModeDigit
                             Else
                             End If
                         End If
                         SentMd = 1
                     Case "NFM"
-                        data1 = "1"
+                        ModeDigit = "1"
                         Me.lblMode.Text = "NFM"
                         If Me.SentMd <> 2 Then
-                            SerialPort1.Write("MD" & data1 & vbCrLf)
+                            SerialPort1.Write("MD" & ModeDigit & vbCrLf)
                             If SrialCheck = 1 Then
-                                Me.TxtMessage.Text &= vbCrLf & "MD" & data1
+                                Me.TxtMessage.Text &= vbCrLf & "MD" & ModeDigit
                             Else
                             End If
                         End If
                         SentMd = 2
                     Case "AM"
-                        data1 = "2"
+                        ModeDigit = "2"
                         Me.lblMode.Text = "AM"
                         If SentMd <> 3 Then
-                            SerialPort1.Write("MD" & data1 & vbCrLf)
+                            SerialPort1.Write("MD" & ModeDigit & vbCrLf)
                             If SrialCheck = 1 Then
-                                Me.TxtMessage.Text &= vbCrLf & "MD" & data1
+                                Me.TxtMessage.Text &= vbCrLf & "MD" & ModeDigit
                             Else
                             End If
                         End If
                         SentMd = 3
                     Case "USB"
-                        data1 = "3"
+                        ModeDigit = "3"
                         Me.lblMode.Text = "USB"
                         If SentMd <> 4 Then
-                            SerialPort1.Write("MD" & data1 & vbCrLf)
+                            SerialPort1.Write("MD" & ModeDigit & vbCrLf)
                             If SrialCheck = 1 Then
-                                Me.TxtMessage.Text &= vbCrLf & "MD" & data1
+                                Me.TxtMessage.Text &= vbCrLf & "MD" & ModeDigit
                             Else
                             End If
                         End If
                         SentMd = 4
                     Case "LSB"
-                        data1 = "4"
+                        ModeDigit = "4"
                         Me.lblMode.Text = "LSB"
                         If Me.SentMd <> 5 Then
-                            SerialPort1.Write("MD" & data1 & vbCrLf)
+                            SerialPort1.Write("MD" & ModeDigit & vbCrLf)
                             If SrialCheck = 1 Then
-                                Me.TxtMessage.Text &= vbCrLf & "MD" & data1
+                                Me.TxtMessage.Text &= vbCrLf & "MD" & ModeDigit
                             Else
                             End If
                         End If
                         SentMd = 5
                     Case "CW"
-                        data1 = "5"
+                        ModeDigit = "5"
                         Me.lblMode.Text = "CW"
                         If SentMd <> 6 Then
-                            SerialPort1.Write("MD" & data1 & vbCrLf)
+                            SerialPort1.Write("MD" & ModeDigit & vbCrLf)
                             If SrialCheck = 1 Then
-                                Me.TxtMessage.Text &= vbCrLf & "MD" & data1
+                                Me.TxtMessage.Text &= vbCrLf & "MD" & ModeDigit
                             Else
                             End If
                         End If
                         SentMd = 6
                     Case "SFM"
-                        data1 = "6"
+                        ModeDigit = "6"
                         Me.lblMode.Text = "SFM"
                         If Me.SentMd <> 7 Then
-                            SerialPort1.Write("MD" & data1 & vbCrLf)
+                            SerialPort1.Write("MD" & ModeDigit & vbCrLf)
                             If SrialCheck = 1 Then
-                                Me.TxtMessage.Text &= vbCrLf & "MD" & data1
+                                Me.TxtMessage.Text &= vbCrLf & "MD" & ModeDigit
                             Else
                             End If
                         End If
                         SentMd = 7
                     Case "WAM"
-                        data1 = "7"
+                        ModeDigit = "7"
                         Me.lblMode.Text = "WAM"
                         If Me.SentMd <> 8 Then
-                            SerialPort1.Write("MD" & data1 & vbCrLf)
+                            SerialPort1.Write("MD" & ModeDigit & vbCrLf)
                             If SrialCheck = 1 Then
-                                Me.TxtMessage.Text &= vbCrLf & "MD" & data1
+                                Me.TxtMessage.Text &= vbCrLf & "MD" & ModeDigit
                             Else
                             End If
                         End If
                         SentMd = 8
                     Case "NAM"
-                        data1 = "8"
+                        ModeDigit = "8"
                         Me.lblMode.Text = "NAM"
                         If SentMd <> 9 Then
-                            SerialPort1.Write("MD" & data1 & vbCrLf)
+                            SerialPort1.Write("MD" & ModeDigit & vbCrLf)
                             If SrialCheck = 1 Then
-                                Me.TxtMessage.Text &= vbCrLf & "MD" & data1
+                                Me.TxtMessage.Text &= vbCrLf & "MD" & ModeDigit
                             Else
                             End If
                         End If
@@ -1098,10 +1094,10 @@ Partial Public Class Form1
                     ' In BAND mode, LowFQ to HighFQ maps to 0 to 960. For example, LowFQ 100 and
                     ' HighFQ 200 at 150 gives 480. A zero-width band is placed at the centre (480)
                     ' so there is no division by zero.
-                    If CDec(HighFQ - LowFQ) = 0 Then
+                    If HighFQ - LowFQ = 0 Then
                         X_position = 480
                     Else
-                        X_position = CDec(960 / (HighFQ - LowFQ)) * (Val(Me.lblFrequency.Text) - LowFQ)
+                        X_position = 960 / (HighFQ - LowFQ) * (Val(Me.lblFrequency.Text) - LowFQ)
                     End If
                 Case Else
                     ' Other functions map the scope range lblScope_F to lblScope_E in the same
@@ -1120,7 +1116,7 @@ Partial Public Class Form1
                 ' The 20 px band above the baseline is wiped in the background colour before the
                 ' new bar is drawn, so only the latest bar stays visible.
                 Me.PanelBox.DrawLine(New Pen(Color.FromArgb(255, Color1, 0), 20), 0, Me.Panel2.Location.Y - 10, 996, Me.Panel2.Location.Y - 10)
-                Me.PanelBox.DrawLine(New Pen(Color.Red, 3), 18 + Int(X_position), Me.Panel2.Location.Y, 18 + Int(X_position), CDec(Me.Panel2.Location.Y - BarHeight))
+                Me.PanelBox.DrawLine(New Pen(Color.Red, 3), 18 + Int(X_position), Me.Panel2.Location.Y, 18 + Int(X_position), Me.Panel2.Location.Y - BarHeight)
                 Me.PanelBox.DrawLine(New Pen(Color.Blue, 3), 18 + Int(X_position), Me.Panel2.Location.Y + 1, 18 + Int(X_position), Me.Panel2.Location.Y + 3)
                 Me.PanelBox.DrawLine(New Pen(Color.White, 3), 18 + Int(X_position), Me.Panel2.Location.Y + 3, 18 + Int(X_position), Me.Panel2.Location.Y + 5)
             End If
