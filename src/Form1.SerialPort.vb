@@ -11,20 +11,18 @@ Partial Public Class Form1
     ''' data lines of a memory dump also start Timer2.
     ''' </summary>
     Private Sub AddData(ByVal str As String)
-        Dim i As Integer
         Dim SqlHex As String
         Dim SignalLevel As Integer
         Dim StepString As String
         Dim MemoryNumS As String
-        Dim ArrayString As Integer
+        Dim SubtitleIndex As Integer
         Dim MemoryTitle As String
         Dim MemoryName As String
-        i = 1
         SqlHex = ""
         SignalLevel = 0
         StepString = ""
         MemoryNumS = ""
-        ArrayString = 0
+        SubtitleIndex = 0
         MemoryTitle = ""
         MemoryName = ""
         If Microsoft.VisualBasic.Left(str, 2) = "LM" Then
@@ -68,10 +66,10 @@ Partial Public Class Form1
 
             ElseIf Prio <> "ON" And ProgressBar.Value <= ScanLevel And Delay = "Stop" Then
                 Pause = "Stop"
-                If TrackBarDelay.Value = ("0") Then
+                If TrackBarDelay.Value = 0 Then
                     Timer4.Interval = 1
                 Else
-                    Timer4.Interval = Val(TrackBarDelay.Value) * 1000
+                    Timer4.Interval = TrackBarDelay.Value * 1000
                 End If
                 Timer4.Enabled = True
                 Timer5.Enabled = False
@@ -89,14 +87,14 @@ Partial Public Class Form1
                 If rdoScope.Checked = True Then
                     Scan = "ON"
                     Delay = "Run"
-                ElseIf TrackBarPause.Value <> ("60") Then
+                ElseIf TrackBarPause.Value <> 60 Then
                     ' Timer5 is armed only once per hit. Later level replies while it runs change
                     ' nothing here.
                     If Pause = "Stop" And Timer5.Enabled = False Then
-                        If TrackBarPause.Value = ("0") Then
+                        If TrackBarPause.Value = 0 Then
                             Timer5.Interval = 1
                         Else
-                            Timer5.Interval = Val(TrackBarPause.Value) * 1000
+                            Timer5.Interval = TrackBarPause.Value * 1000
                         End If
                         Timer5.Enabled = True
                     ElseIf Pause = "Run" Then
@@ -236,7 +234,7 @@ Partial Public Class Form1
             ' String divided by number becomes a Double, for example "12500" gives 12.5. The label
             ' pad assumes the result fits in 5 characters, because Space rejects a negative count.
             StepString = Microsoft.VisualBasic.Mid(str, 3) / 1000
-            lblStep.Text = Space(5 - Len(StepString)) & (Microsoft.VisualBasic.Mid(str, 3) / 1000)
+            lblStep.Text = Space(5 - Len(StepString)) & StepString
             cmbStep.Text = StepString & "k"
             If SrialCheck = 1 Then
                 TxtMessage.Text = TxtMessage.Text & vbCrLf & ">" & Microsoft.VisualBasic.Mid(str, 3)
@@ -257,7 +255,7 @@ Partial Public Class Form1
                             lblMemoryNo.Text = "   0"
                         Else
                             MemoryNumS = Val(Microsoft.VisualBasic.Mid(str, 10, 2))
-                            lblMemoryNo.Text = Space(4 - Len(MemoryNumS)) & Val(Microsoft.VisualBasic.Mid(str, 10, 2))
+                            lblMemoryNo.Text = Space(4 - Len(MemoryNumS)) & MemoryNumS
                         End If
                         lblFrequency.Text = Space(10 - Len(Format(Val(Microsoft.VisualBasic.Mid(str, 15, 8)) / 10000, "0.00000"))) & Format(Val(Microsoft.VisualBasic.Mid(str, 15, 8)) / 10000, "0.00000")
                     End If
@@ -265,10 +263,10 @@ Partial Public Class Form1
                     MemoryName = "Unknown"
                     ' Matches on exact Double equality with the label text. The last match wins,
                     ' and an empty list leaves "Unknown".
-                    For ArrayString = 0 To Subtitle_Size - 1
-                        If Subtitle(ArrayString).Frequency = CDbl(lblFrequency.Text) Then
-                            MemoryTitle = Subtitle(ArrayString).MemoryTitle
-                            MemoryName = Subtitle(ArrayString).MemoryName
+                    For SubtitleIndex = 0 To Subtitle_Size - 1
+                        If Subtitle(SubtitleIndex).Frequency = CDbl(lblFrequency.Text) Then
+                            MemoryTitle = Subtitle(SubtitleIndex).MemoryTitle
+                            MemoryName = Subtitle(SubtitleIndex).MemoryName
                         End If
                     Next
                     If cmdBand.BackColor = Color.FromArgb(255, 255, 224) Then
@@ -333,8 +331,8 @@ Partial Public Class Form1
                 End If
             End If
         End If
-        ' i is 1, so Timer2 runs about 1 ms after every reply.
-        Timer2.Interval = i
+        ' Timer2 runs about 1 ms after every reply.
+        Timer2.Interval = 1
         Timer2.Enabled = True
         Timer21.Enabled = False
     End Sub
