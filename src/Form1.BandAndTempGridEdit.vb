@@ -225,7 +225,7 @@ Partial Public Class Form1
     ''' Row and column come from the current cell. Column 13 holds the DataBank index for the row,
     ''' so records are found through that cell and not by row position.
     ''' </summary>
-    Private Sub DataGridViewTemp_CellValueChanged1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewTemp.CellValueChanged
+    Private Sub DataGridViewTemp_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewTemp.CellValueChanged
         Dim CellRow As Integer = 0
         Dim CellColumn As Integer = 0
 

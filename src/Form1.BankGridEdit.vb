@@ -10,10 +10,8 @@ Partial Public Class Form1
         Dim fq As Decimal = 0
         Dim fq_Step As String = ""
         Dim i As Integer
-        Dim j As Integer
 
         i = DataGridViewBank.CurrentCellAddress.Y
-        j = DataGridViewBank.CurrentCellAddress.X
 
         ' This is recorded even when the row is not loaded below.
         BankSelectRowNonScan = i

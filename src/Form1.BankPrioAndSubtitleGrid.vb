@@ -195,10 +195,10 @@ Partial Public Class Form1
 
 #End Region
 
-#Region "cmdSelect_Click_1(：SELECT)"
+#Region "cmdSelect_Click(：SELECT)"
 
     '選択クリックイベント
-    Private Sub cmdSelect_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelect.Click
+    Private Sub cmdSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelect.Click
 
         Dim i As Integer
 

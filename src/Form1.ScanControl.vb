@@ -121,9 +121,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub SoftScan()
         Dim R As Integer = 0
-        Dim X As Integer = 0
         R = DataGridViewBand.CurrentCellAddress.Y
-        X = DataGridViewBand.CurrentCellAddress.X
         If ScanSw = "OFF" Then
             cmdHardScan.Enabled = False
             If lblFunction.Text <> "BAND" And lblFunction.Text <> "DIAL" Then
@@ -391,13 +389,13 @@ Partial Public Class Form1
     Private Function AdjBeginning(ByVal Frequency_org As String, ByVal BandStep_kHz As Decimal) As String
         Dim AdjFQ As Decimal = 0
         Dim BandStep_MHz As Decimal = 0
-        Dim Dummyfq As Decimal = 0
+        Dim StepCount As Decimal = 0
         BandStep_MHz = Val(BandStep_kHz) / 1000
-        Dummyfq = Frequency_org / BandStep_MHz
-        If (Dummyfq - Int(Dummyfq)) = 0 Then
-            AdjFQ = Dummyfq * BandStep_MHz
+        StepCount = Frequency_org / BandStep_MHz
+        If (StepCount - Int(StepCount)) = 0 Then
+            AdjFQ = StepCount * BandStep_MHz
         Else
-            AdjFQ = (Int(Dummyfq) + 1) * BandStep_MHz
+            AdjFQ = (Int(StepCount) + 1) * BandStep_MHz
         End If
         Return AdjFQ
     End Function

@@ -9,7 +9,7 @@ Partial Public Class Form1
 
 #Region "バンクをクリック"
 
-    Private Sub cmdRelease_Click_1(sender As Object, e As EventArgs) Handles cmdRelease.Click
+    Private Sub cmdRelease_Click(sender As Object, e As EventArgs) Handles cmdRelease.Click
         Dim i As Integer = 0
         Try
             For i = 0 To Bank_Size - 1
@@ -148,10 +148,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BandHeaderMouseClick()
-        Dim I As String = ""
+        Dim StepText As String = ""
 
         Dim Dno As Integer = 0
-        Dim Dno2 As Integer = 0
         ' The display is recoloured and the band bar redrawn only while the port state is "Open".
         If Port = "Open" Then
             lblBandTitle.ForeColor = Color.Black
@@ -183,7 +182,6 @@ Partial Public Class Form1
             BandOpen = "OFF"
         Else
             Dno = DataGridViewBand.CurrentCellAddress.Y
-            Dno2 = DataGridViewBand.CurrentCellAddress.X
         End If
 
         lblBandNo.Text = "BAND-" & DataGridViewBand.Item(0, Dno).Value
@@ -266,11 +264,11 @@ Partial Public Class Form1
         AttChange = "ON"
 
 
-        I = DataBand(BandDataNo).BandStep
-        cmbStep.Text = I & "k"
+        StepText = DataBand(BandDataNo).BandStep
+        cmbStep.Text = StepText & "k"
         ' The step is right-aligned in five characters, so "12.5" gets one leading space. A step
         ' longer than five characters makes the Space count negative and throws.
-        lblStep.Text = Space(5 - I.Length) & I
+        lblStep.Text = Space(5 - StepText.Length) & StepText
 
         ' StepChange is raised only for a manual mode. In AUTO the step is shown grey.
         Select Case DataBand(BandDataNo).BandAuto

@@ -52,7 +52,7 @@ Partial Public Class Form1
         End Select
     End Sub
 
-    Private Sub TrackBarLebel_ValueChanged(sender As Object, e As EventArgs) Handles TrackBarLevel.ValueChanged
+    Private Sub TrackBarLevel_ValueChanged(sender As Object, e As EventArgs) Handles TrackBarLevel.ValueChanged
         ' Initial must already hold index 1 before the level moves. The level is kept there as
         ' text.
         Initial(1).I_Level = CStr(TrackBarLevel.Value)

@@ -18,9 +18,6 @@ Partial Public Class Form1
 		' Runs once per enable and then switches itself off. The active function and squelch
 		' labels pick which record is made before logging.
 		Dim ii As Integer = 0
-		Dim RowNo As Integer = DataGridViewBank.CurrentCellAddress.Y ' Indexはゼロから始まります
-
-		Dim ColumnNo As Integer = DataGridViewBank.CurrentCellAddress.X ' Indexはゼロから始まります
 
 
 		'DIAL ﾓｰﾄﾞ時 SQL Open をログ記録
