@@ -112,9 +112,8 @@ Partial Public Class Form1
                     Case Else
                         DataBand(CellRow).F_Frequency = Val(Me.DataGridViewBand(5, CellRow).Value)
                 End Select
-                ' Rewrites the cell with five decimals, e.g. "80" becomes "80.00000". Val reads
-                ' only the leading number, so text with no leading number becomes "0.00000".
-                Me.DataGridViewBand(5, CellRow).Value = Format(Val(DataBand(CellRow).F_Frequency), "0.00000")
+                ' Rewrites the cell with five decimals, e.g. "80" becomes "80.00000".
+                Me.DataGridViewBand(5, CellRow).Value = Format(DataBand(CellRow).F_Frequency, "0.00000")
                 If Len(Me.DataGridViewBand(5, CellRow).Value) = 0 Then
                     DataBand(CellRow).F_Frequency = "0.10000"
                     Me.DataGridViewBand(5, CellRow).Value = "0.10000"
@@ -153,7 +152,7 @@ Partial Public Class Form1
                     Case Else
                         DataBand(CellRow).E_Frequency = Val(Me.DataGridViewBand(6, CellRow).Value)
                 End Select
-                Me.DataGridViewBand(6, CellRow).Value = Format(Val(DataBand(CellRow).E_Frequency), "0.00000")
+                Me.DataGridViewBand(6, CellRow).Value = Format(DataBand(CellRow).E_Frequency, "0.00000")
                 If Len(Me.DataGridViewBand(6, CellRow).Value) = 0 Then
                     DataBand(CellRow).E_Frequency = "2999.90000"
                     Me.DataGridViewBand(6, CellRow).Value = "2999.90000"

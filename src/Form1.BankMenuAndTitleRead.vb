@@ -382,7 +382,7 @@ Partial Public Class Form1
         End Select
 
         'AR8600用書き込みテキスト作成
-        ChWriteData = Microsoft.VisualBasic.Right(ListBank(WSub_Data_No).BankNo, 1) & Format(Val(ListBank(WSub_Data_No).MemoryNo), "00") &
+        ChWriteData = Microsoft.VisualBasic.Right(ListBank(WSub_Data_No).BankNo, 1) & Format(ListBank(WSub_Data_No).MemoryNo, "00") &
             Space(1) & "RF" & ListBank(WSub_Data_No).Frequency &
             Space(1) & "MD" & DataMode &
             Space(1) & "ST" & ListBank(WSub_Data_No).M_Step &

@@ -54,16 +54,16 @@ Partial Public Class Form1
                     ' Only the last character of BankNo is used, and MemoryNo is padded to two
                     ' digits. For example, BankNo "A", MemoryNo "5" and Frequency "145.5" give
                     ' "A05 RF145.50000 AU0 MD1 ...".
-                    ARWriteData(MemoryCount) = Microsoft.VisualBasic.Right(DataBank(J).BankNo, 1) & Format(Val(DataBank(J).MemoryNo), "00") & Space(1) _
-                        & "RF" & Format(Val(DataBank(J).Frequency), "0.00000") & Space(1) & "AU" & CMD_AU & Space(1) _
+                    ARWriteData(MemoryCount) = Microsoft.VisualBasic.Right(DataBank(J).BankNo, 1) & Format(DataBank(J).MemoryNo, "00") & Space(1) _
+                        & "RF" & Format(DataBank(J).Frequency, "0.00000") & Space(1) & "AU" & CMD_AU & Space(1) _
                         & "MD" & CMD_MD & Space(1) & "ST" & DataBank(J).M_Step & Space(1) _
                         & "AT" & CMD_AT & Space(1) & "TM" & DataBank(J).MemoryTitle
 
 
                 ElseIf CMD_AU = 1 Then
                     ' With auto mode on, the MD and ST fields are left out of the command.
-                    ARWriteData(MemoryCount) = Microsoft.VisualBasic.Right(DataBank(J).BankNo, 1) & Format(Val(DataBank(J).MemoryNo), "00") & Space(1) _
-                        & "RF" & Format(Val(DataBank(J).Frequency), "0.00000") & Space(1) & "AU" & CMD_AU & Space(1) _
+                    ARWriteData(MemoryCount) = Microsoft.VisualBasic.Right(DataBank(J).BankNo, 1) & Format(DataBank(J).MemoryNo, "00") & Space(1) _
+                        & "RF" & Format(DataBank(J).Frequency, "0.00000") & Space(1) & "AU" & CMD_AU & Space(1) _
                          & "AT" & CMD_AT & Space(1) & "TM" & DataBank(J).MemoryTitle
 
                 End If
@@ -156,8 +156,8 @@ Partial Public Class Form1
             ' Only the last character of BandNo is used. The limits go out in MHz and the step in
             ' kHz, as DataBand holds them.
             ARWriteSearchData(J) = Microsoft.VisualBasic.Right(DataBand(J).BandNo, 1) & Space(1) _
-                & "SL" & Format(Val(DataBand(J).F_Frequency), "0.00000") & Space(1) _
-                & "SU" & Format(Val(DataBand(J).E_Frequency), "0.00000") & Space(1) _
+                & "SL" & Format(DataBand(J).F_Frequency, "0.00000") & Space(1) _
+                & "SU" & Format(DataBand(J).E_Frequency, "0.00000") & Space(1) _
                 & "ST" & DataBand(J).BandStep & Space(1) & "AU" & CMD_AU & Space(1) _
                 & "MD" & CMD_MD & Space(1) & "AT" & CMD_AT & Space(1) & "TT" & CMD_TT
 

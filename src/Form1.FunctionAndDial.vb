@@ -138,7 +138,7 @@ Partial Public Class Form1
                     ' stored frequency. Each miss writes "Unknown" and the first exact match stops
                     ' the search. With Subtitle_Size 0 the loop never runs, and the previous name
                     ' stays shown.
-                    If Val(lblFrequency.Text) = Val(Subtitle(KK).Frequency) Then
+                    If Val(lblFrequency.Text) = Subtitle(KK).Frequency Then
                         lblMemoryName.Text = Subtitle(KK).MemoryName
                         Exit Do
                     Else
@@ -375,21 +375,21 @@ Partial Public Class Form1
 
     End Sub
     Private Sub CmdEnter_Click(sender As Object, e As EventArgs) Handles cmdEnter.Click
-        Dim YOBI As Decimal
+        Dim EnteredFrequency As Decimal
         ' Text that is not a number, such as an empty entry after C or BS or text with two dots,
         ' is left on the display and nothing is tuned.
-        If Not Decimal.TryParse(lblFrequency.Text, YOBI) Then Exit Sub
+        If Not Decimal.TryParse(lblFrequency.Text, EnteredFrequency) Then Exit Sub
         Dim KK As Integer = 0
 
         'クリックした数字が0.1以上3000以下の場合
-        If CDbl(YOBI) <= 0.1 Then
-            YOBI = 0.1D
-        ElseIf YOBI >= 3000 Then
-            YOBI = 3000
+        If EnteredFrequency <= 0.1 Then
+            EnteredFrequency = 0.1D
+        ElseIf EnteredFrequency >= 3000 Then
+            EnteredFrequency = 3000
         End If
         ' Pads to the 10-character display width. 3000 gives "3000.00000", which needs no spaces.
         ' 145.5 gives "145.50000" with one leading space.
-        lblFrequency.Text = Space(10 - Len(Format(YOBI, "0.00000"))) & Format(YOBI, "0.00000")
+        lblFrequency.Text = Space(10 - Len(Format(EnteredFrequency, "0.00000"))) & Format(EnteredFrequency, "0.00000")
 
         'Enterした時の、TrackBarＳｙｎｃ
         If Val(lblFrequency.Text) >= 3000 Then
@@ -413,7 +413,7 @@ Partial Public Class Form1
         Dim ii As Integer = Subtitle_Size - 1
         KK = 0
         Do Until KK > ii
-            If Val(lblFrequency.Text) = Val(Subtitle(KK).Frequency) Then
+            If Val(lblFrequency.Text) = Subtitle(KK).Frequency Then
                 lblMemoryName.Text = Subtitle(KK).MemoryName
                 Exit Do
             Else
@@ -497,20 +497,20 @@ Partial Public Class Form1
     Private Sub CmdShiftUp_Click(sender As Object, e As EventArgs) Handles cmdShiftUp.Click
 
         Dim shiftdata As String = ""
-        Dim dataInt32 As Decimal = 0
+        Dim ShiftOffset As Decimal = 0
         Dim KK As Integer = 0
 
         shiftdata = CStr(cmbShiftData.SelectedItem)
         ' Drops the unit letter from the selected shift. "k" values are converted to MHz ("600k"
         ' gives 0.6), "M" values are kept, and any other suffix is used unconverted. An item must
         ' be selected, because an empty string makes Strings.Left throw.
-        dataInt32 = CType(Val(Strings.Left(shiftdata, Len(shiftdata) - 1)), Decimal)
+        ShiftOffset = CType(Val(Strings.Left(shiftdata, Len(shiftdata) - 1)), Decimal)
 
         Select Case Strings.Right(shiftdata, 1)
             Case "k"
-                dataInt32 = (dataInt32 / 1000)
+                ShiftOffset = (ShiftOffset / 1000)
             Case "M"
-                dataInt32 = (dataInt32)
+                ShiftOffset = (ShiftOffset)
         End Select
 
         ' The first press takes the current frequency as the upper end and stores current minus
@@ -523,7 +523,7 @@ Partial Public Class Form1
             ShiftUpFrequency = CType(Val(lblFrequency.Text), Decimal)
             TextShiftUp.Text = Format((ShiftUpFrequency), "0.00000")
 
-            ShiftDownFrequency = CType(CDbl(Val(lblFrequency.Text) - dataInt32), Decimal)
+            ShiftDownFrequency = CType(Val(lblFrequency.Text) - ShiftOffset, Decimal)
             TextShiftDown.Text = Format((ShiftDownFrequency), "0.00000")
 
         Else
@@ -542,7 +542,7 @@ Partial Public Class Form1
         Dim ii As Integer = Subtitle_Size - 1
         KK = 0
         Do Until KK > ii
-            If Val(lblFrequency.Text) = Val(Subtitle(KK).Frequency) Then
+            If Val(lblFrequency.Text) = Subtitle(KK).Frequency Then
                 lblMemoryName.Text = Subtitle(KK).MemoryName
                 Exit Do
             Else
@@ -556,17 +556,17 @@ Partial Public Class Form1
     Private Sub CmdShiftDown_Click(sender As Object, e As EventArgs) Handles cmdShiftDown.Click
 
         Dim shiftdata As String = ""
-        Dim dataInt32 As Decimal = 0
+        Dim ShiftOffset As Decimal = 0
         Dim KK As Integer = 0
 
         shiftdata = CStr(cmbShiftData.SelectedItem)
-        dataInt32 = CType(Val(Strings.Left(shiftdata, Len(shiftdata) - 1)), Decimal)
+        ShiftOffset = CType(Val(Strings.Left(shiftdata, Len(shiftdata) - 1)), Decimal)
 
         Select Case Strings.Right(shiftdata, 1)
             Case "k"
-                dataInt32 = dataInt32 / 1000
+                ShiftOffset = ShiftOffset / 1000
             Case "M"
-                dataInt32 = dataInt32
+                ShiftOffset = ShiftOffset
         End Select
 
         ' Mirror of the up button. The first press takes the current frequency as the lower end
@@ -578,7 +578,7 @@ Partial Public Class Form1
             ShiftDownFrequency = CType(Val(lblFrequency.Text), Decimal)
             TextShiftDown.Text = Format((ShiftDownFrequency), "0.00000")
 
-            ShiftUpFrequency = CType(CDbl(Val(lblFrequency.Text) + dataInt32), Decimal)
+            ShiftUpFrequency = CType(Val(lblFrequency.Text) + ShiftOffset, Decimal)
             TextShiftUp.Text = Format((ShiftUpFrequency), "0.00000")
 
         Else
@@ -595,7 +595,7 @@ Partial Public Class Form1
         Dim ii As Integer = Subtitle_Size - 1
         KK = 0
         Do Until KK > ii
-            If Val(lblFrequency.Text) = Val(Subtitle(KK).Frequency) Then
+            If Val(lblFrequency.Text) = Subtitle(KK).Frequency Then
                 lblMemoryName.Text = Subtitle(KK).MemoryName
                 Exit Do
             Else
@@ -651,9 +651,9 @@ Partial Public Class Form1
             ' Keeps the tuned value within 0.1 to 3000 MHz, the same range that keypad entry
             ' enforces.
             If TuneDecimal >= 3000 Then
-                TuneDecimal = CType(3000, Decimal)
+                TuneDecimal = 3000D
             End If
-            If CDbl(TuneDecimal) <= 0.1 Then
+            If TuneDecimal <= 0.1 Then
                 TuneDecimal = 0.1D
             End If
 
@@ -663,7 +663,7 @@ Partial Public Class Form1
         Dim ii As Integer = Subtitle_Size - 1
         KK = 0
         Do Until KK > ii
-            If Val(lblFrequency.Text) = Val(Subtitle(KK).Frequency) Then
+            If Val(lblFrequency.Text) = Subtitle(KK).Frequency Then
                 lblMemoryName.Text = Subtitle(KK).MemoryName
                 Exit Do
             Else

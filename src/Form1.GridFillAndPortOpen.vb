@@ -250,7 +250,7 @@ Partial Public Class Form1
                 If ListBank(i).MemoryNo = BankMinBar Then
                     DataGridViewBank.Rows.Add(ListBank(i).Check,
                                             ListBank(i).Prio,
-                                            Format(Val(ListBank(i).Frequency), "0.00000"),
+                                            Format(ListBank(i).Frequency, "0.00000"),
                                             ListBank(i).Auto,
                                             ListBank(i).Mode,
                                             ListBank(i).M_Step & "k",
@@ -259,7 +259,7 @@ Partial Public Class Form1
                                             Format(ListBank(i).Now_Time, "HH:mm"),
                                             Format(ListBank(i).Sql, "000"),
                                             ListBank(i).BankNo,
-                                            Format(Val(ListBank(i).MemoryNo), "000"),
+                                            Format(ListBank(i).MemoryNo, "000"),
                                             ListBank(i).MemoryTitle,
                                             ListBank(i).MemoryName,
                                             ListBank(i).List_to_Bank)
@@ -286,8 +286,8 @@ Partial Public Class Form1
                                     DataBand(i).BandMode,
                                     DataBand(i).BandStep & "k",
                                     DataBand(i).BandAtt,
-                                    Format(Val(DataBand(i).F_Frequency), "0.00000"),
-                                    Format(Val(DataBand(i).E_Frequency), "0.00000"),
+                                    Format(DataBand(i).F_Frequency, "0.00000"),
+                                    Format(DataBand(i).E_Frequency, "0.00000"),
                                     DataBand(i).BandTitle)
         Next
     End Sub
@@ -324,7 +324,7 @@ Partial Public Class Form1
             ' Entries flagged Del are skipped but keep their slot, so grid row numbers can differ
             ' from Subtitle indices.
             If Subtitle(i).Del = False Then
-                DataGridViewDataBase.Rows.Add(Format(Val(Subtitle(i).Frequency), "0.00000"),
+                DataGridViewDataBase.Rows.Add(Format(Subtitle(i).Frequency, "0.00000"),
                                               Subtitle(i).MemoryTitle,
                                               Subtitle(i).MemoryName)
             End If

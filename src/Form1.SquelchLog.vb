@@ -67,7 +67,7 @@ Partial Public Class Form1
 			For ii = 0 To Subtitle_Size - 1
 				' Val compares numerically, so "145.50000" matches "145.5". The first match stops
 				' the search; each miss before it writes "Unknown".
-				If Val(lblFrequency.Text) = Val(Subtitle(ii).Frequency) Then
+				If Val(lblFrequency.Text) = Subtitle(ii).Frequency Then
 					lblMemoryTitle.Text = Subtitle(ii).MemoryTitle
 					lblMemoryName.Text = Subtitle(ii).MemoryName
 					DataBank(Data_Size).Frequency = Subtitle(ii).Frequency

@@ -372,13 +372,13 @@ Partial Public Class Form1
                 e.Graphics.DrawString(prt, fnt, Brushes.Black, x, y + itemIndex * dy)
                 ' For example, 145.5 formats as "145.50000Hz". The letters after the digits are
                 ' copied as literal text.
-                prt = Format(Val(.F_Frequency), "0.00000Hz")
+                prt = Format(.F_Frequency, "0.00000Hz")
                 e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 57, y + itemIndex * dy)
                 prt = "→"
                 ' Columns sit at fixed offsets from the left margin. LineTab pushes the later
                 ' columns right, and twice for those after the second frequency.
                 e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 123 + LineTab, y + itemIndex * dy)
-                prt = Format(Val(.E_Frequency), "0.00000Hz")
+                prt = Format(.E_Frequency, "0.00000Hz")
                 e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 148 + LineTab, y + itemIndex * dy)
                 prt = .BandMode
                 e.Graphics.DrawString(prt, fnt, Brushes.Black, x + 218 + LineTab + LineTab, y + itemIndex * dy)
