@@ -8,8 +8,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ARBankMake()
 
-        Dim Point As Integer = 0
-        Dim NameData As Integer = 0
+        Dim LineIndex As Integer = 0
+        Dim SubtitleIndex As Integer = 0
 
         ' Each split reply holds two 2-character fields, at positions 6 and 11. Bank N's combo
         ' gets the first and Bank(10+N)Split gets the second. Only the first is kept in
@@ -59,9 +59,9 @@ Partial Public Class Form1
         ' length.
         Data_Size = 0
 
-        For Point = 0 To 999 Step 1
+        For LineIndex = 0 To 999 Step 1
             ' Replies of 10 characters or fewer count as empty slots and add no entry.
-            If Len(AR8600ReadRawData(Point)) > 10 Then
+            If Len(AR8600ReadRawData(LineIndex)) > 10 Then
 
                 ' The array grows by one per kept record, so entries 0 to Data_Size-1 are always
                 ' filled.
@@ -70,32 +70,32 @@ Partial Public Class Form1
                 DataBank(Data_Size).Prio = False
                 ' Character 3 is the bank letter. Upper-case A to J use titles 0 to 9, and
                 ' lower-case a to j use titles 10 to 19.
-                DataBank(Data_Size).BankNo = ("BANK-" & Mid(AR8600ReadRawData(Point), 3, 1))
+                DataBank(Data_Size).BankNo = ("BANK-" & Mid(AR8600ReadRawData(LineIndex), 3, 1))
                 ' Characters 4-5 give the channel number, for example "07" gives 7.
-                DataBank(Data_Size).MemoryNo = Val(Mid(AR8600ReadRawData(Point), 4, 2))
+                DataBank(Data_Size).MemoryNo = Val(Mid(AR8600ReadRawData(LineIndex), 4, 2))
                 ' The 10-digit field is divided by 1,000,000, for example "0145500000" gives
                 ' 145.5.
-                DataBank(Data_Size).Frequency = Val(Mid(AR8600ReadRawData(Point), 13, 10)) / 1000000
+                DataBank(Data_Size).Frequency = Val(Mid(AR8600ReadRawData(LineIndex), 13, 10)) / 1000000
                 ' The 6-digit field is divided by 1,000, for example "012500" gives 12.5.
-                DataBank(Data_Size).M_Step = (Val(Mid(AR8600ReadRawData(Point), 26, 6)) / 1000)
+                DataBank(Data_Size).M_Step = (Val(Mid(AR8600ReadRawData(LineIndex), 26, 6)) / 1000)
 
                 ' Character 32 is either a space or "+". With "+", every later field sits one
                 ' position further right (35 becomes 36, 39 becomes 40, 43 becomes 44, 47 becomes
                 ' 48). Any other character leaves Auto, Mode, Att and MemoryTitle at their
                 ' defaults.
-                If Mid(AR8600ReadRawData(Point), 32, 1) = " " Then
+                If Mid(AR8600ReadRawData(LineIndex), 32, 1) = " " Then
 
-                    If Mid(AR8600ReadRawData(Point), 35, 1) = "0" Then
+                    If Mid(AR8600ReadRawData(LineIndex), 35, 1) = "0" Then
                         DataBank(Data_Size).Auto = "OFF"
 
-                    ElseIf Mid(AR8600ReadRawData(Point), 35, 1) = "1" Then
+                    ElseIf Mid(AR8600ReadRawData(LineIndex), 35, 1) = "1" Then
                         DataBank(Data_Size).Auto = "ON"
 
                     End If
 
                     ' The mode character is compared as a number. Any value outside 0 to 8 leaves
                     ' Mode unset.
-                    Select Case (Mid(AR8600ReadRawData(Point), 39, 1))
+                    Select Case (Mid(AR8600ReadRawData(LineIndex), 39, 1))
                         Case (0)
                             DataBank(Data_Size).Mode = "WFM"
 
@@ -125,27 +125,27 @@ Partial Public Class Form1
 
                     End Select
 
-                    If Mid(AR8600ReadRawData(Point), 43, 1) = "0" Then
+                    If Mid(AR8600ReadRawData(LineIndex), 43, 1) = "0" Then
                         DataBank(Data_Size).Att = "OFF"
 
-                    ElseIf Mid(AR8600ReadRawData(Point), 43, 1) = "1" Then
+                    ElseIf Mid(AR8600ReadRawData(LineIndex), 43, 1) = "1" Then
                         DataBank(Data_Size).Att = "ON"
 
                     End If
 
                     ' The title runs from the given position to the end of the reply, without its
                     ' final character.
-                    DataBank(Data_Size).MemoryTitle = Microsoft.VisualBasic.Left(Mid(AR8600ReadRawData(Point), 47), Len(Mid(AR8600ReadRawData(Point), 47)) - 1)
+                    DataBank(Data_Size).MemoryTitle = Microsoft.VisualBasic.Left(Mid(AR8600ReadRawData(LineIndex), 47), Len(Mid(AR8600ReadRawData(LineIndex), 47)) - 1)
 
-                ElseIf Mid(AR8600ReadRawData(Point), 32, 1) = "+" Then
+                ElseIf Mid(AR8600ReadRawData(LineIndex), 32, 1) = "+" Then
 
-                    If Mid(AR8600ReadRawData(Point), 36, 1) = "0" Then
+                    If Mid(AR8600ReadRawData(LineIndex), 36, 1) = "0" Then
                         DataBank(Data_Size).Auto = "OFF"
-                    ElseIf Mid(AR8600ReadRawData(Point), 36, 1) = "1" Then
+                    ElseIf Mid(AR8600ReadRawData(LineIndex), 36, 1) = "1" Then
                         DataBank(Data_Size).Auto = "ON"
                     End If
 
-                    Select Case (Mid(AR8600ReadRawData(Point), 40, 1))
+                    Select Case (Mid(AR8600ReadRawData(LineIndex), 40, 1))
                         Case (0)
                             DataBank(Data_Size).Mode = "WFM"
 
@@ -175,15 +175,15 @@ Partial Public Class Form1
 
                     End Select
 
-                    If Mid(AR8600ReadRawData(Point), 44, 1) = "0" Then
+                    If Mid(AR8600ReadRawData(LineIndex), 44, 1) = "0" Then
                         DataBank(Data_Size).Att = "OFF"
 
-                    ElseIf Mid(AR8600ReadRawData(Point), 44, 1) = "1" Then
+                    ElseIf Mid(AR8600ReadRawData(LineIndex), 44, 1) = "1" Then
                         DataBank(Data_Size).Att = "ON"
 
                     End If
 
-                    DataBank(Data_Size).MemoryTitle = Microsoft.VisualBasic.Left(Mid(AR8600ReadRawData(Point), 48), Len(Mid(AR8600ReadRawData(Point), 48)) - 1)
+                    DataBank(Data_Size).MemoryTitle = Microsoft.VisualBasic.Left(Mid(AR8600ReadRawData(LineIndex), 48), Len(Mid(AR8600ReadRawData(LineIndex), 48)) - 1)
 
                 End If
 
@@ -262,10 +262,10 @@ Partial Public Class Form1
                 ' The first Subtitle entry whose frequency is exactly equal supplies the name. If
                 ' none matches, the name is "?". When Subtitle_Size is 0 the loop never runs and
                 ' MemoryName stays unset.
-                For NameData = 0 To (Subtitle_Size - 1)
+                For SubtitleIndex = 0 To (Subtitle_Size - 1)
 
-                    If DataBank(Data_Size).Frequency = Subtitle(NameData).Frequency Then
-                        DataBank(Data_Size).MemoryName = Subtitle(NameData).MemoryName
+                    If DataBank(Data_Size).Frequency = Subtitle(SubtitleIndex).Frequency Then
+                        DataBank(Data_Size).MemoryName = Subtitle(SubtitleIndex).MemoryName
                         Exit For
                     Else
                         DataBank(Data_Size).MemoryName = "?"
@@ -373,31 +373,31 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub DataBandDataMake()
 
-        Dim Point As Integer = 0
+        Dim LineIndex As Integer = 0
 
         'AR8600バンドサーチデータ(SR)からDataBandを作成
         Band_Size = 0
 
-        For Point = 0 To 19 Step 1
+        For LineIndex = 0 To 19 Step 1
 
             ReDim Preserve DataBand(Band_Size)
             ' Character 3 is the band letter, for example "SRA ..." gives "BAND-A".
-            DataBand(Band_Size).BandNo = ("BAND-" & Mid(AR8600SearchRawData(Point), 3, 1))
+            DataBand(Band_Size).BandNo = ("BAND-" & Mid(AR8600SearchRawData(LineIndex), 3, 1))
             ' The 10-digit limits are in Hz, for example "0000540000" gives 0.54 (MHz).
-            DataBand(Band_Size).F_Frequency = Val(Mid(AR8600SearchRawData(Point), 7, 10)) / 1000000
-            DataBand(Band_Size).E_Frequency = Val(Mid(AR8600SearchRawData(Point), 20, 10)) / 1000000
+            DataBand(Band_Size).F_Frequency = Val(Mid(AR8600SearchRawData(LineIndex), 7, 10)) / 1000000
+            DataBand(Band_Size).E_Frequency = Val(Mid(AR8600SearchRawData(LineIndex), 20, 10)) / 1000000
             ' The 6-digit step is in Hz, for example "012500" gives 12.5 (kHz).
-            DataBand(Band_Size).BandStep = (Val(Mid(AR8600SearchRawData(Point), 33, 6)) / 1000)
+            DataBand(Band_Size).BandStep = (Val(Mid(AR8600SearchRawData(LineIndex), 33, 6)) / 1000)
 
-            If Mid(AR8600SearchRawData(Point), 42, 1) = "0" Then
+            If Mid(AR8600SearchRawData(LineIndex), 42, 1) = "0" Then
                 DataBand(Band_Size).BandAuto = "OFF"
 
-            ElseIf Mid(AR8600SearchRawData(Point), 42, 1) = "1" Then
+            ElseIf Mid(AR8600SearchRawData(LineIndex), 42, 1) = "1" Then
                 DataBand(Band_Size).BandAuto = "ON"
 
             End If
 
-            Select Case (Mid(AR8600SearchRawData(Point), 46, 1))
+            Select Case (Mid(AR8600SearchRawData(LineIndex), 46, 1))
                 Case (0)
                     DataBand(Band_Size).BandMode = "WFM"
 
@@ -427,16 +427,16 @@ Partial Public Class Form1
 
             End Select
 
-            If Mid(AR8600SearchRawData(Point), 50, 1) = "0" Then
+            If Mid(AR8600SearchRawData(LineIndex), 50, 1) = "0" Then
                 DataBand(Band_Size).BandAtt = "OFF"
 
-            ElseIf Mid(AR8600SearchRawData(Point), 50, 1) = "1" Then
+            ElseIf Mid(AR8600SearchRawData(LineIndex), 50, 1) = "1" Then
                 DataBand(Band_Size).BandAtt = "ON"
 
             End If
 
             ' The title runs from position 54 to the end of the reply, without its final character.
-            DataBand(Band_Size).BandTitle = Microsoft.VisualBasic.Left(Mid(AR8600SearchRawData(Point), 54), Len(Mid(AR8600SearchRawData(Point), 54)) - 1)
+            DataBand(Band_Size).BandTitle = Microsoft.VisualBasic.Left(Mid(AR8600SearchRawData(LineIndex), 54), Len(Mid(AR8600SearchRawData(LineIndex), 54)) - 1)
 
             DataBand(Band_Size).Del = False
             Band_Size += 1

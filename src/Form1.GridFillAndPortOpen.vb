@@ -238,16 +238,16 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Bank_ListBox()
         Dim i As Integer = 0
-        Dim BankMinBar As Integer = 0
-        Dim OneCount As Integer = 0
+        Dim MemoryNumber As Integer = 0
+        Dim GridRow As Integer = 0
         TexBankFileName.Text = Initial(1).I_BankFile
         DataGridViewBank.Rows.Clear()
         ' Rows come out in ascending MemoryNo. An entry numbered outside 0 to 999 is never shown,
         ' and entries that share a number appear in ListBank order. The cost is 1000 × Bank_Size
         ' comparisons.
-        For BankMinBar = 0 To 999
+        For MemoryNumber = 0 To 999
             For i = 0 To Bank_Size - 1
-                If ListBank(i).MemoryNo = BankMinBar Then
+                If ListBank(i).MemoryNo = MemoryNumber Then
                     DataGridViewBank.Rows.Add(ListBank(i).Check,
                                             ListBank(i).Prio,
                                             Format(ListBank(i).Frequency, "0.00000"),
@@ -263,13 +263,13 @@ Partial Public Class Form1
                                             ListBank(i).MemoryTitle,
                                             ListBank(i).MemoryName,
                                             ListBank(i).List_to_Bank)
-                    ' OneCount is the grid row index of the row just added, so PrioPosition ends
+                    ' GridRow is the grid row index of the row just added, so PrioPosition ends
                     ' on the row of the last priority entry. If there is none, it keeps its
                     ' earlier value.
                     If ListBank(i).Prio = True Then
-                        PrioPosition = OneCount
+                        PrioPosition = GridRow
                     End If
-                    OneCount += 1
+                    GridRow += 1
                 End If
             Next
         Next
