@@ -7,8 +7,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub BankFileOpen()
 
-        Dim BankTemp As Boolean = False               'バンクデータ を取り込む
-        Dim CheckTemp As Boolean = False              'バンクデータ を取り込む
+        Dim CheckTemp As Boolean = False               'バンクデータ を取り込む
+        Dim PrioTemp As Boolean = False              'バンクデータ を取り込む
         Dim FrequencyTemp As String = ""              'バンクデータ を取り込む
         Dim AutoTemp As String = ""              'バンクデータ を取り込む
         Dim ModeTemp As String = ""              'バンクデータ を取り込む
@@ -38,8 +38,8 @@ Partial Public Class Form1
                 ' Each record is fifteen fields in the order BankFileClose writes them. EOF is
                 ' only checked between records, so a short last record raises an error and fails
                 ' the load.
-                Input(FileNum, BankTemp)
                 Input(FileNum, CheckTemp)
+                Input(FileNum, PrioTemp)
                 Input(FileNum, FrequencyTemp)
                 Input(FileNum, AutoTemp)
                 Input(FileNum, ModeTemp)
@@ -56,8 +56,8 @@ Partial Public Class Form1
                 ' The buffer grows by one per record. Index 0 on the first record drops entries
                 ' left in DataBankTemp from an earlier load.
                 ReDim Preserve DataBankTemp(Temp_DataSpace)  'フリースペース確保
-                DataBankTemp(Temp_DataSpace).Check = BankTemp
-                DataBankTemp(Temp_DataSpace).Prio = CheckTemp
+                DataBankTemp(Temp_DataSpace).Check = CheckTemp
+                DataBankTemp(Temp_DataSpace).Prio = PrioTemp
                 DataBankTemp(Temp_DataSpace).Frequency = Str(FrequencyTemp)
                 DataBankTemp(Temp_DataSpace).Auto = AutoTemp
                 DataBankTemp(Temp_DataSpace).Mode = ModeTemp
@@ -277,7 +277,7 @@ Partial Public Class Form1
         '------------------------------------------------------------------------------------------------
         Dim FileNum As Integer = FreeFile()              'データファイル #1 に保存する
         Dim i As Integer = 0                        'データベースファイル #0 に保存する
-        Dim temp_string As String = ""
+        Dim BankTitleText As String = ""
 
         Try
             ' Output mode replaces the file's previous contents.
@@ -285,49 +285,49 @@ Partial Public Class Form1
             For i = 0 To Data_Size - 1
                 Select Case DataBank(i).BankNo
                     Case "BANK-A"
-                        temp_string = cmdBank0.Text
+                        BankTitleText = cmdBank0.Text
                     Case "BANK-B"
-                        temp_string = cmdBank1.Text
+                        BankTitleText = cmdBank1.Text
                     Case "BANK-C"
-                        temp_string = cmdBank2.Text
+                        BankTitleText = cmdBank2.Text
                     Case "BANK-D"
-                        temp_string = cmdBank3.Text
+                        BankTitleText = cmdBank3.Text
                     Case "BANK-E"
-                        temp_string = cmdBank4.Text
+                        BankTitleText = cmdBank4.Text
                     Case "BANK-F"
-                        temp_string = cmdBank5.Text
+                        BankTitleText = cmdBank5.Text
                     Case "BANK-G"
-                        temp_string = cmdBank6.Text
+                        BankTitleText = cmdBank6.Text
                     Case "BANK-H"
-                        temp_string = cmdBank7.Text
+                        BankTitleText = cmdBank7.Text
                     Case "BANK-I"
-                        temp_string = cmdBank8.Text
+                        BankTitleText = cmdBank8.Text
                     Case "BANK-J"
-                        temp_string = cmdBank9.Text
+                        BankTitleText = cmdBank9.Text
                     Case "BANK-a"
-                        temp_string = cmdBank10.Text
+                        BankTitleText = cmdBank10.Text
                     Case "BANK-b"
-                        temp_string = cmdBank11.Text
+                        BankTitleText = cmdBank11.Text
                     Case "BANK-c"
-                        temp_string = cmdBank12.Text
+                        BankTitleText = cmdBank12.Text
                     Case "BANK-d"
-                        temp_string = cmdBank13.Text
+                        BankTitleText = cmdBank13.Text
                     Case "BANK-e"
-                        temp_string = cmdBank14.Text
+                        BankTitleText = cmdBank14.Text
                     Case "BANK-f"
-                        temp_string = cmdBank15.Text
+                        BankTitleText = cmdBank15.Text
                     Case "BANK-g"
-                        temp_string = cmdBank16.Text
+                        BankTitleText = cmdBank16.Text
                     Case "BANK-h"
-                        temp_string = cmdBank17.Text
+                        BankTitleText = cmdBank17.Text
                     Case "BANK-i"
-                        temp_string = cmdBank18.Text
+                        BankTitleText = cmdBank18.Text
                     Case "BANK-j"
-                        temp_string = cmdBank19.Text
+                        BankTitleText = cmdBank19.Text
                 End Select
                 ' Titles edited on the bank buttons are copied into every record of that bank
                 ' before writing, with trailing spaces trimmed.
-                DataBank(i).BankTitle = temp_string.TrimEnd()
+                DataBank(i).BankTitle = BankTitleText.TrimEnd()
                 ' TEMP and deleted records are left out of the file, so a deletion reaches the
                 ' disk only here.
                 If DataBank(i).BankNo = "TEMP" Then 'データベースファイル #0 に保存する
