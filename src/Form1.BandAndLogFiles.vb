@@ -16,15 +16,15 @@ Partial Public Class Form1
     ''' DataBand and Band_Size keep their previous values and Failure is True.
     ''' </summary>
     Private Sub BandFileOpen() '8600初期データ取得フリー
-        Dim data1 As String = ""
-        Dim data2 As String = ""
-        Dim data3 As String = ""
-        Dim data4 As String = ""
-        Dim data5 As String = ""
-        Dim data6 As String = ""
-        Dim data7 As String = ""
-        Dim data8 As String = ""
-        Dim headLoop As Integer = 0
+        Dim BandNoTemp As String = ""
+        Dim BandAutoTemp As String = ""
+        Dim BandModeTemp As String = ""
+        Dim BandStepTemp As String = ""
+        Dim BandAttTemp As String = ""
+        Dim F_FrequencyTemp As String = ""
+        Dim E_FrequencyTemp As String = ""
+        Dim BandTitleTemp As String = ""
+        Dim i As Integer = 0
         Dim band_No As Integer = 0
         Dim BandFile As Integer = FreeFile()
         band_No = 0
@@ -37,31 +37,31 @@ Partial Public Class Form1
             ' field count is not a multiple of eight fails on a read past the end and is reported
             ' as unreadable.
             Do While Not EOF(BandFile)
-                Input(BandFile, data1)
-                Input(BandFile, data2)
-                Input(BandFile, data3)
-                Input(BandFile, data4)
-                Input(BandFile, data5)
-                Input(BandFile, data6)
-                Input(BandFile, data7)
-                Input(BandFile, data8)
+                Input(BandFile, BandNoTemp)
+                Input(BandFile, BandAutoTemp)
+                Input(BandFile, BandModeTemp)
+                Input(BandFile, BandStepTemp)
+                Input(BandFile, BandAttTemp)
+                Input(BandFile, F_FrequencyTemp)
+                Input(BandFile, E_FrequencyTemp)
+                Input(BandFile, BandTitleTemp)
 
                 ' Records go into DataBandTemp first, so a file that fails partway leaves DataBand
                 ' and Band_Size untouched. This array is never cleared, so entries past band_No
                 ' can remain from an earlier, longer file; only the first Band_Size are copied
                 ' below.
                 ReDim Preserve DataBandTemp(band_No)
-                DataBandTemp(band_No).BandNo = data1
-                DataBandTemp(band_No).BandAuto = data2
-                DataBandTemp(band_No).BandMode = data3
+                DataBandTemp(band_No).BandNo = BandNoTemp
+                DataBandTemp(band_No).BandAuto = BandAutoTemp
+                DataBandTemp(band_No).BandMode = BandModeTemp
                 ' BandFileClose adds a trailing "k" to the step when it saves, so the last
                 ' character is cut off here; "12.5k" reads back as "12.5". An empty step field
                 ' gives Left a length of -1, which throws and ends in the Catch.
-                DataBandTemp(band_No).BandStep = Strings.Left(data4, Len(data4) - 1)
-                DataBandTemp(band_No).BandAtt = data5
-                DataBandTemp(band_No).F_Frequency = CDbl(data6)
-                DataBandTemp(band_No).E_Frequency = CDbl(data7)
-                DataBandTemp(band_No).BandTitle = data8
+                DataBandTemp(band_No).BandStep = Strings.Left(BandStepTemp, Len(BandStepTemp) - 1)
+                DataBandTemp(band_No).BandAtt = BandAttTemp
+                DataBandTemp(band_No).F_Frequency = CDbl(F_FrequencyTemp)
+                DataBandTemp(band_No).E_Frequency = CDbl(E_FrequencyTemp)
+                DataBandTemp(band_No).BandTitle = BandTitleTemp
 
                 band_No += 1
             Loop
@@ -75,19 +75,19 @@ Partial Public Class Form1
         If Not Failure Then
             Band_Size = band_No
             With Me
-                For headLoop = 0 To Band_Size - 1
+                For i = 0 To Band_Size - 1
                     ' At index 0 this shrinks DataBand to one entry, so after the loop it holds
                     ' exactly Band_Size entries. An empty file sets Band_Size to 0 and leaves
                     ' DataBand as it was.
-                    ReDim Preserve DataBand(headLoop)
-                    DataBand(headLoop).BandNo = DataBandTemp(headLoop).BandNo
-                    DataBand(headLoop).BandAuto = DataBandTemp(headLoop).BandAuto
-                    DataBand(headLoop).BandMode = DataBandTemp(headLoop).BandMode
-                    DataBand(headLoop).BandStep = DataBandTemp(headLoop).BandStep
-                    DataBand(headLoop).BandAtt = DataBandTemp(headLoop).BandAtt
-                    DataBand(headLoop).F_Frequency = DataBandTemp(headLoop).F_Frequency
-                    DataBand(headLoop).E_Frequency = DataBandTemp(headLoop).E_Frequency
-                    DataBand(headLoop).BandTitle = DataBandTemp(headLoop).BandTitle
+                    ReDim Preserve DataBand(i)
+                    DataBand(i).BandNo = DataBandTemp(i).BandNo
+                    DataBand(i).BandAuto = DataBandTemp(i).BandAuto
+                    DataBand(i).BandMode = DataBandTemp(i).BandMode
+                    DataBand(i).BandStep = DataBandTemp(i).BandStep
+                    DataBand(i).BandAtt = DataBandTemp(i).BandAtt
+                    DataBand(i).F_Frequency = DataBandTemp(i).F_Frequency
+                    DataBand(i).E_Frequency = DataBandTemp(i).E_Frequency
+                    DataBand(i).BandTitle = DataBandTemp(i).BandTitle
                 Next
             End With
         End If
@@ -137,20 +137,20 @@ Partial Public Class Form1
     ''' A write error is only shown to the user; Failure is not set.
     ''' </summary>
     Private Sub BandFileClose()
-        Dim LogFile As Integer = FreeFile()
-        Dim head_Loop As Integer = 0
+        Dim BandFile As Integer = FreeFile()
+        Dim i As Integer = 0
         Try
-            FileOpen(LogFile, Initial(1).I_BandFile, OpenMode.Output)
-            For head_Loop = 0 To Band_Size - 1
+            FileOpen(BandFile, Initial(1).I_BandFile, OpenMode.Output)
+            For i = 0 To Band_Size - 1
                 ' WriteLine separates the fields with commas and quotes the strings, which is the
                 ' form Input reads back in BandFileOpen. Output mode truncates the file, so with
                 ' Band_Size at 0 the file is left empty.
-                WriteLine(LogFile, DataBand(head_Loop).BandNo, DataBand(head_Loop).BandAuto, DataBand(head_Loop).BandMode, DataBand(head_Loop).BandStep + "k", DataBand(head_Loop).BandAtt, DataBand(head_Loop).F_Frequency, DataBand(head_Loop).E_Frequency, DataBand(head_Loop).BandTitle)
+                WriteLine(BandFile, DataBand(i).BandNo, DataBand(i).BandAuto, DataBand(i).BandMode, DataBand(i).BandStep + "k", DataBand(i).BandAtt, DataBand(i).F_Frequency, DataBand(i).E_Frequency, DataBand(i).BandTitle)
             Next
         Catch
             MessageBox.Show("バンドデータが書き込めませんでした")
         Finally
-            FileClose(LogFile)
+            FileClose(BandFile)
         End Try
     End Sub
 
@@ -440,9 +440,8 @@ Partial Public Class Form1
     ''' Loads the log named in Initial(1).I_LogFile into txtLog and clears TxtMemo_org.
     ''' </summary>
     Private Sub LogFileOpen()
-        Dim Log_Head1 As String = ""
         Dim LogFile As Integer
-        Dim LogHead As String = ""
+        Dim LogText As String = ""
         LogFile = FreeFile()
 
         Failure = False
@@ -451,8 +450,7 @@ Partial Public Class Form1
             FileOpen(LogFile, Initial(1).I_LogFile, OpenMode.Input)
             ' Only the first field is read. LogFileClose writes the whole log as one quoted
             ' string, so that single field is the full text.
-            Input(LogFile, Log_Head1)
-            LogHead = Log_Head1
+            Input(LogFile, LogText)
         Catch
             Failure = True
             MessageBox.Show("Logデータが開けませんでした")
@@ -464,7 +462,7 @@ Partial Public Class Form1
         If Failure Then
         Else
             TexLogFileName.Text = Initial(1).I_LogFile
-            txtLog.Text = LogHead
+            txtLog.Text = LogText
             TxtMemo_org.Text = ""
             TabArea.SelectedTab = LogPage
         End If
@@ -472,8 +470,6 @@ Partial Public Class Form1
 
     Private Sub ログファイルを保存ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ログファイルを保存ToolStripMenuItem1.Click
         'テキストファイルにデータ書き出し
-        Dim LogFile As Integer
-        LogFile = FreeFile()
         SaveFileDialogLog.Title = "名前をつけて保存（ログファイル）"
         SaveFileDialogLog.FileName = Initial(1).I_LogFile
 
