@@ -10,9 +10,7 @@ Partial Public Class Form1
         'バンクタイトル変更処理
         Dim k As Integer = 0
 
-        Dim Name As String = DirectCast(sender, System.Windows.Forms.TextBox).Name
-
-        Select Case Name
+        Select Case DirectCast(sender, System.Windows.Forms.TextBox).Name
 
             Case "Bank0Title"
 

@@ -263,7 +263,6 @@ Partial Public Class Form1
     Private Sub InitialFileClose()
         Dim MyCount As Integer
         Dim FileNo As Integer
-        Dim SaveDataTime As String
 
         FileNo = FreeFile()
 
@@ -446,12 +445,11 @@ Partial Public Class Form1
         Initial(1).I_BankI_Split = cmbBank8Split.Text  'バンクIスプリット
         Initial(1).I_BankJ_Split = cmbBank9Split.Text  'バンクJスプリット
 
-        SaveDataTime = My.Application.Info.DirectoryPath
         Try
             ' Output mode replaces the whole file. A write failure after opening can leave fewer
             ' than the two records InitialFileOpen expects, which sends the next start to the
             ' defaults prompt.
-            FileOpen(FileNo, SaveDataTime & "\Initial.csv", OpenMode.Output)
+            FileOpen(FileNo, My.Application.Info.DirectoryPath & "\Initial.csv", OpenMode.Output)
             MyCount = 0
             ' Row 0 is the header and row 1 the settings, in the same field order InitialFileOpen
             ' reads.

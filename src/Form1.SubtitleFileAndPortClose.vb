@@ -19,10 +19,10 @@ Partial Public Class Form1
                         ' Yes saves the current data to the file named before the dialog, then
                         ' jumps into the No branch so both answers share the open path. The save
                         ' happens even if the dialog is then cancelled.
-                        GoTo K1000
+                        GoTo SelectSubtitleFile
                     Case System.Windows.Forms.DialogResult.No
                         '「いいえ」が選択された時の処理
-K1000:
+SelectSubtitleFile:
                         'ファイル名を指定して、ファイル名変更ダイアログを表示する
                         OpenFileDialogSubtitle.Title = "サブタイトルファイルを選択してください"
                         OpenFileDialogSubtitle.FileName = Initial(1).I_SubtitleFile
