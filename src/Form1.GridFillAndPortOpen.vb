@@ -177,7 +177,7 @@ Partial Public Class Form1
                     B_Bank = 19
             End Select
             ' TEMP records are excluded here by name, whatever bank index they carried over.
-            If SelectBank = B_Bank And DataBank(i).Del = "False" And DataBank(i).BankNo <> "TEMP" Then
+            If SelectBank = B_Bank And DataBank(i).Del = False And DataBank(i).BankNo <> "TEMP" Then
                 ' With Re_number = 1 the stored MemoryNo is rewritten to the record's position
                 ' within its bank (0, 1, 2, ...) in DataBank order, so numbering skips deleted
                 ' records without leaving gaps.

@@ -57,8 +57,7 @@ Partial Public Class Form1
 			End If
 			DataBank(Data_Size).Now_Date = Format(Now(), "yyyy/MM/dd")
 			DataBank(Data_Size).Now_Time = Format(Now(), "HH:mm")
-			' Signal level is kept as three-digit text, so 7 becomes "007".
-			DataBank(Data_Size).Sql = Format(ProgressBar.Value, "000")
+			DataBank(Data_Size).Sql = ProgressBar.Value
 			DataBank(Data_Size).BankNo = "TEMP"
 			DataBank(Data_Size).MemoryNo = "0"
 
@@ -124,7 +123,7 @@ Partial Public Class Form1
 			End If
 			DataBank(Data_Size).Now_Date = Format(Now(), "yyyy/MM/dd")
 			DataBank(Data_Size).Now_Time = Format(Now(), "HH:mm")
-			DataBank(Data_Size).Sql = Format(ProgressBar.Value, "000")
+			DataBank(Data_Size).Sql = ProgressBar.Value
 			DataBank(Data_Size).BankNo = "TEMP"
 			DataBank(Data_Size).MemoryNo = "0"
 			lblMemoryTitle.Text = "Unknown"
@@ -168,7 +167,7 @@ Partial Public Class Form1
 
 						DataBank(DataNo).Now_Date = Format(Now(), "yyyy/MM/dd")
 						DataBank(DataNo).Now_Time = Format(Now(), "HH:mm")
-						DataBank(DataNo).Sql = Format(ProgressBar.Value, "000")
+						DataBank(DataNo).Sql = ProgressBar.Value
 						If TempCh > Bank_Size - 1 Then TempCh = Bank_Size - 1
 						' Columns 7, 8 and 9 of the bank grid hold date, time and signal level.
 						DataGridViewBank.Item(7, TempCh).Value = Format(Now(), "yyyy/MM/dd")
