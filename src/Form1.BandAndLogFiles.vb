@@ -47,9 +47,8 @@ Partial Public Class Form1
                 Input(BandFile, BandTitleTemp)
 
                 ' Records go into DataBandTemp first, so a file that fails partway leaves DataBand
-                ' and Band_Size untouched. This array is never cleared, so entries past band_No
-                ' can remain from an earlier, longer file; only the first Band_Size are copied
-                ' below.
+                ' and Band_Size untouched. Index 0 on the first record drops entries left in
+                ' DataBandTemp from an earlier load.
                 ReDim Preserve DataBandTemp(band_No)
                 DataBandTemp(band_No).BandNo = BandNoTemp
                 DataBandTemp(band_No).BandAuto = BandAutoTemp
@@ -384,8 +383,6 @@ Partial Public Class Form1
                 End If
 
                 ' This must be set before BandFileClose, which writes exactly Band_Size entries.
-                ' Entries past index 19 are not written, and BandFileOpen then trims DataBand to
-                ' twenty.
                 Band_Size = 20
                 lblFunction.Text = "BAND"
                 BandFileClose()

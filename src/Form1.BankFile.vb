@@ -81,7 +81,6 @@ Partial Public Class Form1
             Failure = True
             MessageBox.Show("バンクデータが開けませんでした")
         Finally
-            ' Runs on success and failure alike, so the file number is always released.
             FileClose(FileNum)
         End Try
 
@@ -280,7 +279,6 @@ Partial Public Class Form1
         Dim BankTitleText As String = ""
 
         Try
-            ' Output mode replaces the file's previous contents.
             FileOpen(FileNum, Initial(1).I_BankFile, OpenMode.Output)   'データファイル #1 に保存する
             For i = 0 To Data_Size - 1
                 Select Case DataBank(i).BankNo

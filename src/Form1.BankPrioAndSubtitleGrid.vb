@@ -149,8 +149,6 @@ Partial Public Class Form1
         Else     '変更元が追加レコードのcところの場合、FrequencyとmemoryName不足情報を補い追加
 
             If r = Subtitle_Size Then
-                ' Grows the array by one and keeps the existing records, e.g. size 5 gives indices
-                ' 0 to 5.
                 ReDim Preserve Subtitle(Subtitle_Size)
                 ' Defaults fill the field the user did not type into, so a new record never has an
                 ' empty frequency or name.

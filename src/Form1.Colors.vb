@@ -476,7 +476,6 @@ Partial Public Class Form1
     ''' scroll time, so the position at tick time is the one used.
     ''' </summary>
     Private Sub Timer14_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer14.Tick
-        ' The Integer is turned into text implicitly, which Option Strict Off allows.
         LcdHyouji.Text = TrackBarLcd.Value
         ' No command is sent here. This only marks that a brightness change is pending.
         LcdBritnessChange = "ON"

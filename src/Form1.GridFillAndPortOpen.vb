@@ -575,8 +575,8 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' This runs on every text change, including changes made by code, so any assignment to
-    ''' lblFunction.Text triggers FunctionAction.
+    ''' This runs on every text change, including changes made by code, so any assignment that
+    ''' changes lblFunction.Text triggers FunctionAction.
     ''' </summary>
     Private Sub LblFunction_TextChanged(sender As Object, e As EventArgs) Handles lblFunction.TextChanged
         Call FunctionAction()

@@ -283,9 +283,9 @@ Partial Public Class Form1
         End If
     End Sub
     ''' <summary>
-    ''' Rebuilds ScanBank from the grid rows ticked in column 0. The array only grows and is never
-    ''' shrunk, so entries at or past Scandata_Size can be left over from an earlier build. Readers
-    ''' must bound loops by Scandata_Size, not by the array length.
+    ''' Rebuilds ScanBank from the grid rows ticked in column 0. With no row ticked the array keeps
+    ''' the entries of an earlier build, so readers must bound loops by Scandata_Size, not by the
+    ''' array length.
     ''' </summary>
     Private Sub ScanMake()
         Dim x As Integer = 0

@@ -310,7 +310,7 @@ SelectSubtitleFile:
                     '重複データを削除する
                     For iLoop_T = 0 To Subtitle_Size - 1
                         ' The first occurrence of a frequency is kept and every later one is
-                        ' marked Del. Frequencies are compared as exact strings. Example: the
+                        ' marked Del. Frequencies are compared as exact numbers. Example: the
                         ' sequence A, B, A, A marks indices 2 and 3. This loop only sets Del and
                         ' never clears it.
                         For iLoop_S = iLoop_T + 1 To Subtitle_Size - 1

@@ -144,8 +144,7 @@ Partial Public Class Form1
 		Else
 			DataBank(Data_Size).Att = "OFF"
 		End If
-		' In a custom format string "/" is the culture's date separator, so the stored text can
-		' differ between machines. The time uses a 24-hour clock.
+		' The time uses a 24-hour clock.
 		DataBank(Data_Size).Now_Date = Format(Now, "yyyy/MM/dd")
 		DataBank(Data_Size).Now_Time = Format(Now, "HH:mm")
 		' The squelch level is taken from the progress bar's current value.
@@ -155,8 +154,7 @@ Partial Public Class Form1
 		DataBank(Data_Size).MemoryTitle = "NEWTITLE"
 		DataBank(Data_Size).MemoryName = "NEW MEMORY NAME"
 		DataBank(Data_Size).Del = False
-		' S carries the bank index as text. With Option Strict Off it is converted when passed to
-		' BankMake.
+		' S carries the bank index as the text BankMake takes.
 		Select Case DataBank(Data_Size).BankNo
 			Case "BANK-A"
 				S = 0

@@ -13,10 +13,6 @@ Partial Public Class Form1
     'Windows フォーム デザイナで必要です。
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Array bounds in Visual Basic are the highest index, so (1000) holds 1001 entries, 0 to 1000,
-    ''' and (19) holds 20. ARDataBank and ARWriteData share this bound of 1000.
-    ''' </summary>
     Private AR8600ReadRawData(1000) As String
     Private AR8600ReadTitleRawData(19) As String
     Private AR8600SearchRawData(19) As String
@@ -48,9 +44,6 @@ Partial Public Class Form1
     Private Pause As String = "Stop"
     Private LevelChange As String = "OFF"
     Private Port As String = "Close"
-    ''' <summary>
-    ''' Two slots, index 0 and 1.
-    ''' </summary>
     Private Initial(1) As InitialData   '初期設定データ(Read,Write)用
     Private DataBand(19) As BandData    '分割データ(Read,Write)用
     Private ARDataBank(1000) As BankData    'ノーマルデータ(Read,Write)用
@@ -138,9 +131,6 @@ Partial Public Class Form1
     Private Kiroku As String = "OK"
     Private SelectMemory As String = "OFF"
     Private BankSelectRowNonScan As Integer = 0 'SelectMemoryの行取得用
-    ''' <summary>
-    ''' (0) declares one element at index 0, not an empty array.
-    ''' </summary>
     Private PrioData(0) As ListBankData
     Private SelectTempMemory As String = "OFF"
     Private SelectTempWriteData As String = ""
@@ -150,9 +140,6 @@ Partial Public Class Form1
     Private ARTitleNo As Integer = 0
     Private AR8600ReadSplit As String = "OFF"
     Private ARSplitNo As Integer = 0
-    ''' <summary>
-    ''' Ten slots, 0 to 9, the same bound as AR8600ReadSplitRawData and AR8600SplitData.
-    ''' </summary>
     Private BankSplitStok(9) As String
     Private AR8600ReadData As String = "OFF"
     Private ARReadNo As Integer = 0
@@ -179,10 +166,6 @@ Partial Public Class Form1
     Private PageSettingBand As New System.Drawing.Printing.PageSettings  'BAND情報ページ設定用インスタンス
     Private PageSettingLog As New System.Drawing.Printing.PageSettings   'プリントページ設定用インスタンスを生成する
 
-    ''' <summary>
-    ''' InitializeComponent has to run before any code touches the controls, because it is the call
-    ''' that creates them.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -190,12 +173,7 @@ Partial Public Class Form1
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' Finally runs MyBase.Dispose even when components.Dispose throws, so the form's window
-        ' handle and the controls are still released.
         Try
-            ' components stays Nothing when the form holds no designer components, and when
-            ' disposing is False the call comes from the finalizer, where other managed objects
-            ' must not be touched.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
