@@ -281,8 +281,6 @@ Partial Public Class Form1
             'データ件数のカウント処理
             If DataBank(J).Del = False Then Data_Count += 1
         Next J
-        Data_Count += 1
-        Data_Count -= 1
 
         ' At least one undeleted entry must remain, so deletion is refused when only one is left.
         ' Because of this, at least one undeleted entry still exists after the deletion below.
